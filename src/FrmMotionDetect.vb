@@ -1,0 +1,82 @@
+Public Class FrmMotionDetect
+
+    Private Sub FrmMotionDetect_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Cancelling and hiding keeps this instance, so the grid and its conditions survive
+        ' closing and reopening.
+        e.Cancel = True
+        Me.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' 96 cells, one per 15 minutes, in four rows of six hours; index is row * 24 + cell, so row 1
+    ''' cell 5 is 29, which is 7:15.
+    ''' </summary>
+    Private labels(24 * 4 - 1) As Label
+    Private conditions(24 * 4 - 1) As Integer
+    Private titles(23) As Label
+
+    Private Sub FrmMotionDetect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'グリッドの大きさ
+        Dim gridX, gridY As Integer
+        Dim offset_X As Integer = 10
+        Dim X, Y As Integer
+        gridX = 20
+        gridY = 1
+        For i = 0 To 3
+            'Construct Hour Controller
+            Y = 42 * i + 26
+            For h = 0 To 5
+                ' Each hour label spans four 11 px cells, so hour h starts at 44 * h + 6.
+                X = (offset_X + gridY) * 4 * h + 6
+                titles(h) = New Label
+                Me.Panel1.Controls.Add(titles(h))
+                Application.DoEvents()
+                titles(h).BackColor = System.Drawing.SystemColors.Control
+                titles(h).BorderStyle = BorderStyle.FixedSingle
+                titles(h).Location = New System.Drawing.Point(X, Y - 16 - 1)
+                titles(h).Name = "Titles"
+                titles(h).Size = New System.Drawing.Size((offset_X + gridY) * 4 - 1, 16)
+                titles(h).TabIndex = 1
+                titles(h).Text = CStr(i * 6 + h) & ":00"
+            Next
+            For s = 0 To 23
+                'Construct Label
+                X = (offset_X + gridY) * s + 6
+                Dim linerIndex As Integer = i * 24 + s
+                conditions(linerIndex) = 0   '初期状態
+                labels(linerIndex) = New Label
+                Me.Panel1.Controls.Add(labels(linerIndex))
+                Application.DoEvents()
+                labels(linerIndex).BackColor = System.Drawing.Color.Gray
+                labels(linerIndex).BorderStyle = BorderStyle.None
+                labels(linerIndex).Location = New System.Drawing.Point(X, Y)
+                ' The click handler reads the cell index back from Name, so Name must stay the
+                ' plain number.
+                labels(linerIndex).Name = CStr(linerIndex)
+                labels(linerIndex).Size = New System.Drawing.Size(offset_X, gridX)
+                labels(linerIndex).TabIndex = 1
+                AddHandler labels(linerIndex).Click, AddressOf Me.Label_Click
+            Next
+        Next
+    End Sub
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Me.Hide()
+    End Sub
+    Private Sub Label_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim targetLabel As Label
+        targetLabel = CType(sender, Label)
+        Dim i As Integer = CInt(Val(targetLabel.Name))
+        Dim a As Integer = conditions(i)
+        a += 1
+        ' States cycle 0, 1, 2, 0 and are colored like the legend: gray no picture, green no
+        ' motion, red detected.
+        If a > 2 Then a = 0
+        conditions(i) = a
+        Select Case a
+            Case 0 : Me.labels(i).BackColor = System.Drawing.Color.Gray
+            Case 1 : Me.labels(i).BackColor = System.Drawing.Color.Green
+            Case 2 : Me.labels(i).BackColor = System.Drawing.Color.Red
+        End Select
+        Me.labels(i).Refresh()
+    End Sub
+End Class

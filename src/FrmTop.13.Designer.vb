@@ -1,0 +1,66 @@
+Partial Class FrmTop
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox84 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox85 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label166 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox81 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox82 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label159 As System.Windows.Forms.Label
+    Friend WithEvents Button74 As System.Windows.Forms.Button
+    Friend WithEvents CheckBox18 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button75 As System.Windows.Forms.Button
+    Friend WithEvents Button76 As System.Windows.Forms.Button
+    Friend WithEvents CheckBox88 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox89 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label169 As System.Windows.Forms.Label
+    Friend WithEvents Label171 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown32 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label172 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown33 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CheckBox90 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label156 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown29 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents Label128 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar7 As System.Windows.Forms.TrackBar
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label174 As System.Windows.Forms.Label
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents Label179 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown34 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar8 As System.Windows.Forms.TrackBar
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents CheckBox73 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button77 As System.Windows.Forms.Button
+    Friend WithEvents Label181 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown35 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label180 As System.Windows.Forms.Label
+    Friend WithEvents Label182 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox91 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown36 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar9 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents CheckBox94 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox95 As System.Windows.Forms.CheckBox
+    Friend WithEvents TrackBar10 As System.Windows.Forms.TrackBar
+    Friend WithEvents NumericUpDown7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox92 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
+
+End Class

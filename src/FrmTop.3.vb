@@ -1,0 +1,907 @@
+Imports System.Threading
+Imports System.IO
+
+
+Partial Public Class FrmTop
+    Inherits System.Windows.Forms.Form
+
+    Sub set_monitor_flag(ByVal flag As Boolean)
+        ' CheckedChanged fires only when the value differs, so passing the current state does
+        ' nothing.
+        CheckBox11.Checked = flag
+    End Sub
+
+    'モニターＯＮ／ＯＦＦ
+    Private Sub CheckBox11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
+        Dim str As String = "モニターON"
+        ' The caption names the action the next click takes: while the monitor is shown, it reads
+        ' モニターOFF. Button10 mirrors it.
+        If CheckBox11.Checked Then
+            str = "モニターOFF"
+        End If
+        CheckBox11.Text = str
+        Button10.Text = str
+
+        frmMon.Visible = CheckBox11.Checked
+        frmMon.Text = get_camera_text()
+        If frmMon.Visible Then
+            ' A monitor that was minimized while hidden comes back at normal size when shown.
+            frmMon.WindowState = FormWindowState.Normal
+        End If
+
+        ' The monitor is placed under the main window on every toggle, hidden or shown.
+        frmMon.Form.Top = _form.Bottom
+        frmMon.Form.Left = _form.Left
+    End Sub
+
+    'フォント設定[ボタン]
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'フォントダイアローグの設定
+        FontDialog1.ShowColor = True
+        FontDialog1.ShowEffects = True
+        FontDialog1.ShowHelp = False      'ヘルプ
+        FontDialog1.ShowApply = False     'Applyボタン
+
+        Dim btn As Button = sender
+        Dim fm As Font = Nothing
+        Dim cl As Color = Nothing
+        Dim key As String = ""
+        Select Case btn.Name
+            Case "Button7"
+                key = "timestamp"
+            Case "Button8"
+                key = "camera"
+            Case "Button9"
+                key = "place"
+        End Select
+
+        ' A sender with any other name leaves key empty; the dialog still opens, but the choice is
+        ' discarded.
+        If key <> "" Then
+            ' A key absent from ComposeString converts to an empty structure whose font is
+            ' Nothing, so the dialog then keeps its previous font and color.
+            Dim compose As ComposeStringStruct = CType(ComposeString(key), ComposeStringStruct)
+            fm = compose.font
+            cl = compose.color
+        End If
+
+        If Not fm Is Nothing Then
+            FontDialog1.Font = fm
+            FontDialog1.Color = cl
+        End If
+
+        'ダイアログを表示する
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            '選択されたフォントを表示する
+            fm = FontDialog1.Font
+            cl = FontDialog1.Color
+
+            If key <> "" Then
+                ' ComposeStringStruct is a structure, so the table holds a copy; the new value
+                ' takes effect only by being written back under the key.
+                Dim comp As ComposeStringStruct
+                comp.font = fm
+                comp.color = cl
+
+                ComposeString(key) = comp
+                enable_save()
+            End If
+        End If
+    End Sub
+
+    'キャプチャー画像の分解能を設定する
+    Private Sub set_capture_resolution(ByVal resolution As String)
+        ' A Static local keeps its value across calls, so the same string twice in a row does no
+        ' work. It is stored only after a valid parse, so a rejected string is parsed again on the
+        ' next call.
+        Static old_resolution As String = ""
+
+        If old_resolution <> resolution Then
+            ' "640x480" gives width 640 and height 480; "640" has no second part and is ignored;
+            ' extra parts after the height are ignored. A non-numeric part makes CInt throw.
+            Dim res() As String = Split(resolution, "x")
+            If res.Length > 1 Then
+                Dim width_ As Integer
+                Dim height_ As Integer
+                width_ = CInt(res(0))
+                height_ = CInt(res(1))
+                If width_ > 0 And height_ > 0 Then
+                    old_resolution = resolution
+
+                    compose_capture_width = width_
+                    compose_capture_height = height_
+                    set_compose_image("capture")
+                    set_compose_image("net")
+
+
+                    Label35.Text = "キャプチャー画像:" & width_ & "x" & height_ & "ピクセル"
+                End If
+            End If
+        End If
+
+    End Sub
+
+    Private Sub set_compose_image(ByVal mode As String)
+        If compose_capture_width > 0 Then
+            If compose_capture_height > 0 Then
+                Dim source_file As String = ""
+                ' Mode is compared case-insensitively; any mode other than capture or net returns
+                ' without changing anything.
+                Select Case mode.ToUpper
+                    Case "CAPTURE"
+                        source_file = TextBox41.Text
+                    Case "NET"
+                        source_file = TextBox29.Text
+                    Case Else
+                        Exit Sub
+                End Select
+
+                ' A missing file leaves the previous composed image in place, still at the size it
+                ' was built for.
+                If Not IO.File.Exists(source_file) Then
+                    Exit Sub
+                End If
+
+                Dim bmp1 As Drawing.Bitmap
+                bmp1 = draw_picture(source_file)
+                Dim bmp2 As Drawing.Bitmap
+                bmp2 = trans_compose_image(bmp1, compose_capture_width, compose_capture_height)
+                ' bmp1 is disposed right after scaling, so trans_compose_image must return a
+                ' bitmap that does not depend on it.
+                bmp1.Dispose()
+                bmp1 = Nothing
+
+                Select Case mode.ToUpper
+                    Case "CAPTURE"
+                        ' The old image is disposed before replacement; this method owns
+                        ' compose_capture_image and compose_net_image.
+                        If Not compose_capture_image Is Nothing Then
+                            compose_capture_image.Dispose()
+                            compose_capture_image = Nothing
+                        End If
+                        compose_capture_image = bmp2
+                    Case "NET"
+                        If Not compose_net_image Is Nothing Then
+                            compose_net_image.Dispose()
+                            compose_net_image = Nothing
+                        End If
+                        compose_net_image = bmp2
+                End Select
+            End If
+        End If
+    End Sub
+
+    'DirectShowのデバイスを接続する
+    Private Sub CheckBox10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
+
+        frmMon.mGrp = mGrp
+        frmMon.mSmp = mSmp
+
+        If Not base_capture_bmp Is Nothing Then
+            base_capture_bmp.Dispose()
+            base_capture_bmp = Nothing
+        End If
+        ' A non-empty fname is taken to mean bmp holds a bitmap; a Nothing or empty fname means
+        ' the frame was never filled and is skipped.
+        If Not raw_previous_frame.fname Is Nothing Then
+            If raw_previous_frame.fname <> "" Then
+                raw_previous_frame.bmp.Dispose()
+                raw_previous_frame.bmp = Nothing
+                raw_previous_frame.fname = ""
+                raw_previous_frame.arr = Nothing
+            End If
+        End If
+        If Not raw_current_frame.fname Is Nothing Then
+            If raw_current_frame.fname <> "" Then
+                raw_current_frame.bmp.Dispose()
+                raw_current_frame.bmp = Nothing
+                raw_current_frame.fname = ""
+                raw_current_frame.arr = Nothing
+            End If
+        End If
+
+        clear_capture_frame()
+
+        ' Taken from the control on both connect and disconnect, so it matches the control even if
+        ' the value was changed while the panel was not tracking changes.
+        CompareSameTimes = CType(NumericUpDown33.Value, Integer)
+
+        Dim flag_result As Boolean
+        Dim bool As Boolean = False
+
+        If CheckBox10.Checked Then
+            Dim camera_name As String = ""
+            Dim size_str As String = "320x240"
+            camera_name = TextBox5.Text
+            size_str = TextBox7.Text
+
+            ' Index 1 makes TextBoxChanged scale NumericUpDown6, 9, 10 and 11 by 100 when copying
+            ' them to their track bars.
+            ComboBox3.SelectedIndex = 1
+
+            set_capture_resolution(size_str)
+
+            'マスクチェックボックスの初期化(起動時に有効にすると、物体が認識されない。）
+            Dim bakup_change_panel As Boolean
+            ' While flag_change_panel is False, TextBoxChanged exits at once, so control changes
+            ' this call triggers neither run their side effects nor enable saving. The previous
+            ' value is restored afterwards.
+            bakup_change_panel = flag_change_panel
+            flag_change_panel = False
+            DetectMovingCondition_ValueChanged(sender, e)
+            flag_change_panel = bakup_change_panel
+
+            If (camera_name <> "") And (size_str <> "") Then
+                Dim device_name As String
+                device_name = ""
+                bool = connect_device(camera_name, size_str, device_name)
+                If bool = False Then
+
+                    frmMon.mGrp = Nothing
+                    frmMon.mSmp = Nothing
+
+                    ' Setting Checked to False inside this handler raises CheckedChanged again, so
+                    ' the Else branch below runs ReleaseGraph and clears the monitor's references
+                    ' before Exit Sub returns here.
+                    CheckBox10.Checked = False
+                    CameraRunning = False
+                    Exit Sub
+                End If
+            Else
+                ' This re-enters the handler as well; the outer call then goes on with flag_result
+                ' False and writes the off state a second time.
+                CheckBox10.Checked = False
+            End If
+        Else
+            ReleaseGraph()
+
+            frmMon.mGrp = Nothing
+            frmMon.mSmp = Nothing
+
+            If Timer1.Enabled Then
+                Timer1.Enabled = False
+            End If
+
+            frmStat.is_interval = False
+
+        End If
+
+        flag_result = False
+        init_camera_power_led()
+
+        If CheckBox10.Checked Then
+            flag_result = True
+        End If
+        Button12.Enabled = flag_result
+        CheckBox12.Enabled = flag_result
+        CheckBox46.Enabled = flag_result
+        Label19.Enabled = flag_result
+
+        frmMon.Button12.Enabled = flag_result
+
+
+        If flag_result = True Then
+            ' Blocks the UI thread for 3 seconds after a connect, before CameraRunning turns True
+            ' and the interval and motion snaps start.
+            Thread.Sleep(3000)
+        End If
+
+
+        CameraRunning = flag_result
+
+        If CameraRunning Then
+            write_log("カメラはONです")
+            ' The buffer size stays fixed while the camera runs; TextBoxChanged resizes the buffer
+            ' only when CameraRunning is False.
+            NumericUpDown35.Enabled = False
+
+            IntervalSnap(sender, e)
+            MotionSnap(sender, e)
+        Else
+            write_log("カメラはOFFです")
+            NumericUpDown35.Enabled = True
+            set_motion_detect_led(get_moving_color(False))
+            set_user_interval_led(get_interval_color("off", True))
+        End If
+
+
+        ' mGrp and mSmp are handed to the monitor again at the end because connect_device or
+        ' ReleaseGraph may have replaced them after the copy at the top.
+        frmMon.mGrp = mGrp
+        frmMon.mSmp = mSmp
+
+    End Sub
+
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        Dim str As String = "詳細設定"
+        Dim flag As Boolean = False
+        ' The button text holds the mode: when it reads 詳細設定, flag becomes True and the detailed
+        ' controls appear.
+        If Button13.Text = str Then
+            str = "簡易設定"
+            flag = True
+        End If
+
+        CheckBox15.Visible = flag
+        Button13.Text = str
+        Label15.Visible = flag
+        TextBox6.Visible = flag
+        Label17.Visible = flag
+        TextBox8.Visible = flag
+        ' ComboBox2 stays visible in simple mode but cannot be changed.
+        ComboBox2.Enabled = flag
+        Button1.Visible = flag
+        Button5.Visible = flag
+        Button55.Visible = flag
+        Button59.Visible = flag
+        Label178.Visible = flag
+        TextBox30.Visible = flag
+        Label146.Visible = flag
+        TextBox31.Visible = flag
+        Button63.Visible = flag
+        Button64.Visible = flag
+
+        TextBox40.Visible = flag
+        Label173.Visible = flag
+        Label174.Visible = flag
+        NumericUpDown1.Visible = flag
+        CheckBox90.Visible = flag
+        NumericUpDown33.Visible = flag
+        Label128.Visible = flag
+
+        Label180.Visible = flag
+        NumericUpDown35.Visible = flag
+
+        Label181.Visible = flag
+        Label182.Visible = flag
+
+        Label191.Visible = flag
+
+        TextBox46.Visible = flag
+
+    End Sub
+
+    '設定ファイル保存ボタンを上書き・セーブ可にする
+    Sub enable_save()
+        Button6.Enabled = True
+    End Sub
+
+    '設定ファイル保存ボタンを無効にする
+    Sub disable_save()
+        Button6.Enabled = False
+    End Sub
+
+    '設定値が変わった場合
+    Private Sub TextBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+    TextBox1.TextChanged, _
+    NumericUpDown2.ValueChanged, _
+    TrackBar1.ValueChanged, _
+    Label10.TextChanged, _
+    TextBox4.TextChanged, _
+    CheckBox7.CheckedChanged, _
+    CheckBox8.CheckedChanged, _
+    CheckBox9.CheckedChanged, _
+    CheckBox14.CheckedChanged, _
+    TextBox7.TextChanged, _
+    TextBox5.TextChanged, _
+    CheckBox17.CheckedChanged, _
+    CheckBox26.CheckedChanged, _
+    NumericUpDown9.ValueChanged, _
+    NumericUpDown10.ValueChanged, _
+    NumericUpDown13.ValueChanged, _
+    CheckBox20.CheckedChanged, _
+    NumericUpDown12.ValueChanged, _
+    NumericUpDown6.ValueChanged, _
+    NumericUpDown11.ValueChanged, _
+    CheckBox34.CheckedChanged, _
+    CheckBox35.CheckedChanged, _
+    CheckBox36.CheckedChanged, _
+    CheckBox29.CheckedChanged, _
+    TextBox11.TextChanged, _
+    CheckBox28.CheckedChanged, _
+    TextBox10.TextChanged, _
+    CheckBox27.CheckedChanged, _
+    TextBox9.TextChanged, _
+    NumericUpDown14.ValueChanged, _
+    RadioButton21.CheckedChanged, _
+    RadioButton20.CheckedChanged, _
+    NumericUpDown15.ValueChanged, _
+    CheckBox25.CheckedChanged, _
+    NumericUpDown16.ValueChanged, _
+    CheckBox33.CheckedChanged, _
+    TextBox15.TextChanged, _
+    CheckBox38.CheckedChanged, _
+    TextBox18.TextChanged, _
+    TextBox17.TextChanged, _
+    TextBox16.TextChanged, _
+    NumericUpDown17.ValueChanged, _
+    CheckBox39.CheckedChanged, _
+    CheckBox41.CheckedChanged, _
+    TextBox20.TextChanged, _
+    TextBox21.TextChanged, _
+    TextBox22.TextChanged, _
+    TextBox23.TextChanged, _
+    TextBox24.TextChanged, _
+    TextBox25.TextChanged, _
+    DateTimePicker7.ValueChanged, _
+    DateTimePicker8.ValueChanged, _
+    DateTimePicker5.ValueChanged, _
+    DateTimePicker6.ValueChanged, _
+    DateTimePicker4.ValueChanged, _
+    DateTimePicker3.ValueChanged, _
+    CheckBox30.CheckedChanged, _
+    TextBox12.TextChanged, _
+    CheckBox31.CheckedChanged, _
+    TextBox13.TextChanged, _
+    CheckBox32.CheckedChanged, _
+    TextBox14.TextChanged, _
+    TextBox26.TextChanged, _
+    TextBox27.TextChanged, _
+    TextBox28.TextChanged, _
+    CheckBox42.CheckedChanged, _
+    CheckBox43.CheckedChanged, _
+    NumericUpDown19.ValueChanged, _
+    NumericUpDown18.ValueChanged, _
+    TrackBar2.ValueChanged, _
+    TextBox32.TextChanged, _
+    CheckBox47.CheckedChanged, _
+    CheckBox49.CheckedChanged, _
+    CheckBox48.CheckedChanged, _
+    TextBox33.TextChanged, _
+    TextBox35.TextChanged, _
+    RadioButton24.CheckedChanged, _
+    TextBox3.TextChanged, _
+    TextBox38.TextChanged, _
+    CheckBox50.CheckedChanged, _
+    TextBox39.TextChanged, _
+    NumericUpDown20.ValueChanged, _
+    CheckBox37.CheckedChanged, _
+    CheckBox53.CheckedChanged, _
+    CheckBox54.CheckedChanged, _
+    DateTimePicker11.ValueChanged, _
+    DateTimePicker12.ValueChanged, _
+    CheckBox51.CheckedChanged, _
+    CheckBox52.CheckedChanged, _
+    DateTimePicker9.ValueChanged, _
+    DateTimePicker10.ValueChanged, _
+    RadioButton25.CheckedChanged, _
+    RadioButton26.CheckedChanged, _
+    NumericUpDown21.ValueChanged, _
+    CheckBox45.CheckedChanged, _
+    CheckBox44.CheckedChanged, _
+    DateTimePicker2.ValueChanged, _
+    DateTimePicker1.ValueChanged, _
+    RadioButton29.CheckedChanged, _
+    RadioButton30.CheckedChanged, _
+    NumericUpDown23.ValueChanged, _
+    RadioButton27.CheckedChanged, _
+    RadioButton28.CheckedChanged, _
+    NumericUpDown22.ValueChanged, _
+    CheckBox1.CheckedChanged, _
+    CheckBox2.CheckedChanged, _
+    CheckBox3.CheckedChanged, _
+    CheckBox60.CheckedChanged, _
+    CheckBox59.CheckedChanged, _
+    CheckBox58.CheckedChanged, _
+    CheckBox63.CheckedChanged, _
+    CheckBox62.CheckedChanged, _
+    CheckBox61.CheckedChanged, _
+    NumericUpDown24.ValueChanged, _
+    CheckBox64.CheckedChanged, _
+    CheckBox65.CheckedChanged, _
+    CheckBox66.CheckedChanged, _
+    CheckBox67.CheckedChanged, _
+    NumericUpDown25.ValueChanged, _
+    CheckBox68.CheckedChanged, _
+    CheckBox69.CheckedChanged, _
+    DateTimePicker13.ValueChanged, _
+    NumericUpDown26.ValueChanged, _
+    DateTimePicker14.ValueChanged, _
+    NumericUpDown27.ValueChanged, _
+    TextBox29.TextChanged, _
+    CheckBox72.CheckedChanged, _
+    CheckBox71.CheckedChanged, _
+    NumericUpDown28.ValueChanged, _
+    NumericUpDown30.ValueChanged, _
+    DateTimePicker15.ValueChanged, _
+    CheckBox74.CheckedChanged, _
+    TextBox40.TextChanged, _
+    CheckBox70.CheckedChanged, _
+    CheckBox78.CheckedChanged, _
+    CheckBox80.CheckedChanged, _
+    CheckBox79.CheckedChanged, _
+    NumericUpDown31.ValueChanged, _
+    TextBox41.TextChanged, _
+    CheckBox75.CheckedChanged, _
+    CheckBox86.CheckedChanged, _
+    CheckBox83.CheckedChanged, _
+    CheckBox84.CheckedChanged, _
+    CheckBox85.CheckedChanged, _
+    CheckBox81.CheckedChanged, _
+    CheckBox82.CheckedChanged, _
+    CheckBox18.CheckedChanged, _
+    CheckBox89.CheckedChanged, _
+    NumericUpDown32.ValueChanged, _
+    NumericUpDown33.ValueChanged, _
+    CheckBox90.CheckedChanged, _
+    NumericUpDown1.ValueChanged, _
+    NumericUpDown34.ValueChanged, _
+    NumericUpDown35.ValueChanged, _
+    NumericUpDown36.ValueChanged, _
+    NumericUpDown7.ValueChanged, _
+    CheckBox93.CheckedChanged, _
+    CheckBox96.CheckedChanged, _
+    NumericUpDown38.ValueChanged, _
+    RadioButton32.CheckedChanged, _
+    RadioButton31.CheckedChanged, _
+    CheckBox100.CheckedChanged, _
+    RadioButton33.CheckedChanged, _
+    CheckBox101.CheckedChanged, _
+    CheckBox103.CheckedChanged, _
+    NumericUpDown40.ValueChanged, _
+    CheckBox104.CheckedChanged, _
+    CheckBox109.CheckedChanged, _
+    RadioButton38.CheckedChanged, _
+    RadioButton37.CheckedChanged, _
+    RadioButton36.CheckedChanged, _
+    RadioButton35.CheckedChanged, _
+    RadioButton34.CheckedChanged, _
+    CheckBox113.CheckedChanged, _
+    NumericUpDown46.ValueChanged, _
+    CheckBox112.CheckedChanged, _
+    CheckBox111.CheckedChanged, _
+    CheckBox114.CheckedChanged, _
+    CheckBox115.CheckedChanged, _
+    CheckBox117.CheckedChanged, _
+    CheckBox118.CheckedChanged, _
+    CheckBox119.CheckedChanged
+        ' With the flag off nothing happens, not even enable_save, so programmatic loading of
+        ' settings does not mark them as changed.
+        If Not flag_change_panel Then
+            Exit Sub
+        End If
+
+        ' Matches the exact type name, so a control of a derived type skips these branches and
+        ' only marks the profile and enables saving.
+        If sender.GetType().Name = "CheckBox" Then
+            Dim chk As CheckBox
+            chk = CType(sender, CheckBox)
+            If chk.Name = "CheckBox8" Or _
+               chk.Name = "CheckBox14" Or _
+               chk.Name = "CheckBox37" Then
+                If chk.Checked Then
+                    ' One-way rule: checking any of these three turns CheckBox9 on, but unchecking
+                    ' them leaves CheckBox9 as it is.
+                    CheckBox9.Checked = True
+                End If
+            End If
+
+            If chk.Name = "CheckBox26" Then
+                If chk.Checked Then
+                    ' Fires at the next whole minute: at 45 seconds past, the interval is 15000
+                    ' ms; at 0 seconds past, it is a full 60000 ms.
+                    Timer3.Interval = (60 - Now.Second) * 1000 '秒数 * 1000ミリ秒
+                    Label33.Text = "待機中(" & CInt(Timer3.Interval / 1000) & "秒後に起動)"
+                    Label33.ForeColor = Color.Yellow
+                Else
+                    Label33.Text = "停止中"
+                    Label33.ForeColor = SystemColors.ControlText
+                End If
+                Timer3.Enabled = chk.Checked
+            End If
+
+            If chk.Name = "CheckBox17" Then
+                frmServer.isRunning = CheckBox17.Checked
+            End If
+
+            If chk.Name = "CheckBox71" Or _
+               chk.Name = "CheckBox64" Or _
+               chk.Name = "CheckBox68" Then
+                set_report_timer()
+            End If
+
+            If chk.Name = "CheckBox89" Then
+                clear_animation_frame()
+            End If
+
+            If chk.Name = "CheckBox100" Then
+                frmMon.CheckBox100.Checked = chk.Checked
+            End If
+
+            If chk.Name = "CheckBox66" Or _
+               chk.Name = "CheckBox67" Then
+                ' Any change to CheckBox66 or 67, unchecking included, forces CheckBox65 on.
+                CheckBox65.Checked = True
+            End If
+
+
+        End If
+
+        If sender.GetType().Name = "RadioButton" Then
+            Dim chk As RadioButton
+            chk = CType(sender, RadioButton)
+
+            If chk.Name = "RadioButton31" Then
+                frmMon.RadioButton31.Checked = RadioButton31.Checked
+            End If
+
+            If chk.Name = "RadioButton32" Then
+                frmMon.RadioButton32.Checked = RadioButton32.Checked
+            End If
+
+            If chk.Name = "RadioButton33" Then
+                frmMon.RadioButton33.Checked = RadioButton33.Checked
+            End If
+
+            If chk.Name = "RadioButton33" Then
+                If RadioButton33.Checked Then
+                    ' Checking RadioButton33 also refreshes the monitor with no frame; unchecking
+                    ' it only mirrors the state.
+                    frmMon.disp_view(Nothing)
+                End If
+            End If
+        End If
+
+        If sender.GetType().Name = "NumericUpDown" Then
+            Dim num As NumericUpDown
+            num = CType(sender, NumericUpDown)
+
+            If num.Name = "NumericUpDown12" Then
+                TrackBar7.Value = CInt(NumericUpDown12.Value)
+            End If
+            If num.Name = "NumericUpDown7" Then
+                TrackBar10.Value = CInt(NumericUpDown7.Value)
+            End If
+
+            If num.Name = "NumericUpDown13" Then
+                ' The track bar holds the value times 100, e.g. 0.25 becomes 25. A result outside
+                ' the track bar's Minimum to Maximum throws.
+                TrackBar4.Value = CInt(NumericUpDown13.Value * 100)
+
+                If CheckBox104.Checked Then
+                    ' Setting the partner value raises its ValueChanged and re-enters this
+                    ' handler, which writes the same value back. NumericUpDown raises no event
+                    ' when the value is unchanged, so the loop ends after one round.
+                    NumericUpDown30.Value = NumericUpDown13.Value
+                End If
+
+            End If
+            If num.Name = "NumericUpDown30" Then
+                TrackBar3.Value = CInt(NumericUpDown30.Value * 100)
+
+                If CheckBox104.Checked Then
+                    NumericUpDown13.Value = NumericUpDown30.Value
+                End If
+
+            End If
+
+            If num.Name = "NumericUpDown6" Then
+                ' The scale follows ComboBox3: index 0 copies the value as is, any other index
+                ' multiplies it by 100, e.g. 1.5 becomes 150.
+                If ComboBox3.SelectedIndex = 0 Then
+                    TrackBar11.Value = CInt(NumericUpDown6.Value)
+                Else
+                    TrackBar11.Value = CInt(NumericUpDown6.Value * 100)
+                End If
+            End If
+            If num.Name = "NumericUpDown11" Then
+                If ComboBox3.SelectedIndex = 0 Then
+                    TrackBar12.Value = NumericUpDown11.Value
+                Else
+                    TrackBar12.Value = NumericUpDown11.Value * 100
+                End If
+            End If
+            If num.Name = "NumericUpDown10" Then
+                If ComboBox3.SelectedIndex = 0 Then
+                    TrackBar13.Value = NumericUpDown10.Value
+                Else
+                    TrackBar13.Value = NumericUpDown10.Value * 100
+                End If
+            End If
+            If num.Name = "NumericUpDown9" Then
+                If ComboBox3.SelectedIndex = 0 Then
+                    TrackBar14.Value = NumericUpDown9.Value
+                Else
+                    TrackBar14.Value = NumericUpDown9.Value * 100
+                End If
+            End If
+
+            If num.Name = "NumericUpDown31" Then
+                TrackBar5.Value = NumericUpDown31.Value
+            End If
+
+            If num.Name = "NumericUpDown28" Then
+                TrackBar6.Value = NumericUpDown28.Value
+            End If
+
+            If num.Name = "NumericUpDown34" Then
+                TrackBar8.Value = NumericUpDown34.Value
+            End If
+
+            If num.Name = "NumericUpDown46" Then
+                TrackBar17.Value = NumericUpDown46.Value
+            End If
+
+            If num.Name = "NumericUpDown33" Then
+                CompareSameTimes = CType(NumericUpDown33.Value, Integer)
+            End If
+
+            If num.Name = "NumericUpDown35" Then
+                ' While the camera runs, the new size is only kept on the control and applied the
+                ' next time the camera is off.
+                If Not CameraRunning Then
+                    CaptureBufSize = CType(NumericUpDown35.Value, Integer)
+                    redim_capture_frame()
+                End If
+            End If
+
+            If num.Name = "NumericUpDown36" Then
+                TrackBar9.Value = NumericUpDown36.Value
+            End If
+
+
+            If num.Name = "NumericUpDown38" Then
+                TrackBar15.Value = NumericUpDown38.Value
+                If CheckBox103.Checked Then
+                    ' The same two-way link as NumericUpDown13 and 30, here gated by CheckBox103;
+                    ' it ends because an equal value raises no event.
+                    NumericUpDown40.Value = NumericUpDown38.Value
+                End If
+            End If
+            If num.Name = "NumericUpDown40" Then
+                TrackBar16.Value = NumericUpDown40.Value
+                If CheckBox103.Checked Then
+                    NumericUpDown38.Value = NumericUpDown40.Value
+                End If
+            End If
+
+        End If
+
+        If sender.GetType().Name = "TextBox" Then
+            Dim txt As TextBox
+            txt = CType(sender, TextBox)
+
+            If txt.Name = "TextBox40" Then
+                ApplicationSnapViewer = TextBox40.Text
+                ' The viewer buttons are enabled only while the path names an existing file.
+                Dim flag As Boolean = File.Exists(ApplicationSnapViewer)
+                Button60.Enabled = flag
+                Button61.Enabled = flag
+            End If
+
+            If txt.Name = "TextBox41" Then
+                set_compose_image("capture")
+            End If
+
+            If txt.Name = "TextBox29" Then
+                set_compose_image("net")
+            End If
+
+        End If
+
+        Dim ht As Hashtable
+        ht = CType(InitValue(ApplicationCurrentProfile), Hashtable)
+        If Not ht Is Nothing Then
+            ' Every accepted change sets _init_flag on the current profile's table; a profile with
+            ' no table is skipped.
+            ht("_init_flag") = True
+            InitValue(ApplicationCurrentProfile) = ht
+        End If
+
+        enable_save()
+
+    End Sub
+
+    Sub set_report_timer()
+        If CheckBox71.Checked Or _
+           CheckBox64.Checked Or _
+           CheckBox68.Checked Then
+
+            ' Ticks once a second while any of the three report options is checked.
+            Timer4.Interval = 1000
+            Timer4.Enabled = True
+        Else
+            Timer4.Enabled = False
+        End If
+    End Sub
+
+    Function font2str(ByVal font As Font, ByVal color As Color) As String
+        Dim ret As String = ""
+        ' Default Arial 12 in white gives
+        ' "name:Arial,size:1.200000E+001,bold:0,italic:0,strikeout:0,underline:0,color:-1";
+        ' str2font reads this format back.
+        ret &= String.Format("name:{0:S}", font.Name)
+        ret &= String.Format(",size:{0:E}", font.Size)
+        ret &= String.Format(",bold:{0:D}", bool2int(font.Bold))
+        ret &= String.Format(",italic:{0:D}", bool2int(font.Italic))
+        ret &= String.Format(",strikeout:{0:D}", bool2int(font.Strikeout))
+        ret &= String.Format(",underline:{0:D}", bool2int(font.Underline))
+        ret &= String.Format(",color:{0:G}", color.ToArgb)
+        Return ret
+    End Function
+
+    Sub str2font(ByVal str As String, ByRef font As Font, ByRef color As Color)
+        Dim hash As New Hashtable
+        Dim lists() As String
+        lists = Split(str, ",")
+        If lists Is Nothing Then
+            Exit Sub
+        End If
+        Dim i As Integer
+        For i = 0 To lists.GetUpperBound(0)
+            Dim values() As String
+            values = Split(lists(i), ":")
+
+            ' Pieces that do not split into exactly one name and one value are dropped.
+            If values.Length = 2 Then
+                hash(values(0)) = values(1)
+            End If
+        Next
+
+        Dim fstyle As Integer = 0
+        ' A missing key converts from Nothing to 0 and counts as off.
+        If int2bool(CType(hash("bold"), Integer)) Then
+            ' These sums match the FontStyle values: Bold 1, Italic 2, Underline 4, Strikeout 8.
+            ' Bold plus italic gives 3.
+            fstyle += 1
+        End If
+        If int2bool(CType(hash("italic"), Integer)) Then
+            fstyle += 2
+        End If
+        If int2bool(CType(hash("strikeout"), Integer)) Then
+            fstyle += 8
+        End If
+        If int2bool(CType(hash("underline"), Integer)) Then
+            fstyle += 4
+        End If
+
+        ' A missing size converts to 0, which the Font constructor rejects with an exception.
+        font = New Font(CType(hash("name"), String), _
+                        CType(hash("size"), Single), _
+                        CType(fstyle, Drawing.FontStyle), _
+                        Drawing.GraphicsUnit.Point)
+        ' A missing color converts to 0, which is fully transparent black.
+        color = Drawing.Color.FromArgb(CType(hash("color"), Integer))
+    End Sub
+
+    Function str2ComposeStringStruct(ByVal str As String) As ComposeStringStruct
+        Dim ret As ComposeStringStruct
+        Dim fnt_color As Color
+        Dim fnt As Font
+        ret = New ComposeStringStruct
+        fnt = Nothing
+        str2font(str, fnt, fnt_color)
+        ret.font = fnt
+        ret.color = fnt_color
+        Return ret
+    End Function
+
+    Function ComposeStringStruct2str(ByVal compose As ComposeStringStruct) As String
+        Dim ret As String = font2str(compose.font, compose.color)
+        Return ret
+    End Function
+
+    Sub init_compose_string(ByRef ht As Hashtable)
+        Dim com As ComposeStringStruct
+
+        ' ByRef, so a table created here is returned to the caller.
+        If ht Is Nothing Then
+            ht = New Hashtable
+        End If
+
+        com.font = New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Point)
+        com.color = Color.White
+        ' Each assignment stores a copy of the structure, so reusing com for the next key leaves
+        ' earlier entries unchanged. Existing entries under these keys are overwritten.
+        ht("timestamp") = com
+
+        com.font = New Font("MS UI Gothic", 12, FontStyle.Regular, GraphicsUnit.Point)
+        com.color = Color.White
+        ht("camera") = com
+
+        com.font = New Font("MS UI Gothic", 12, FontStyle.Regular, GraphicsUnit.Point)
+        com.color = Color.White
+        ht("place") = com
+    End Sub
+
+End Class

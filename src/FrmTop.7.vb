@@ -1,0 +1,902 @@
+Imports System.IO
+Imports System.Text
+Imports System.Runtime.InteropServices
+Imports System.Net.Sockets
+Partial Public Class FrmTop
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Deletes the current profile after confirmation. Profile 0 can never be deleted. The profile
+    ''' file is removed only when the profile has the _file_flag key; if that removal fails, the
+    ''' profile stays in memory and in the list.
+    ''' </summary>
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        If ApplicationCurrentProfile <= 0 Then
+            Dim s As String
+            s = "プロファイル番号0は削除できません"
+            MessageBox.Show(s, ApplicationName)
+            Exit Sub
+        End If
+        Dim h As Hashtable
+        Dim sel_idx As Integer
+        Dim result As DialogResult
+        result = MessageBox.Show("プロファイル番号(" & ApplicationCurrentProfile & ")の設定情報を削除してもよろしいですか？" & vbCrLf & "本操作はやり直しできませんのでご注意ください", ApplicationName, MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk)
+        If result <> DialogResult.Yes Then
+            Exit Sub
+        End If
+        h = InitValue(ApplicationCurrentProfile)
+        If h.ContainsKey("_file_flag") Then
+            If delete_profile(ApplicationCurrentProfile) = False Then
+                Dim s As String
+                s = "プロファイルファイルを削除できません(存在しないか、削除する権限がありません)"
+                MessageBox.Show(s, ApplicationName)
+                Exit Sub
+            End If
+        End If
+        InitValue.Remove(ApplicationCurrentProfile)
+        sel_idx = ComboBox2.SelectedIndex
+        ComboBox2.Items.RemoveAt(sel_idx)
+        ' When the first entry is removed, no new selection is made.
+        If sel_idx > 0 Then
+            ComboBox2.SelectedIndex = sel_idx - 1
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds a profile numbered one above the highest in ComboBox2, so with 0, 1 and 3 listed the
+    ''' new one is 4. Numbers are not reused unless the highest one was deleted. Nothing is added
+    ''' when the list is empty.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim max_prof_num As Integer
+        Dim i As Integer
+        Dim v As Integer
+        Dim h As Hashtable
+        Dim new_prof_num As Integer
+        Dim idx As Integer
+        max_prof_num = -1
+        For i = 0 To ComboBox2.Items.Count - 1
+            v = ComboBox2.Items.Item(i)
+            If v > max_prof_num Then
+                max_prof_num = v
+            End If
+        Next
+        If max_prof_num < 0 Then
+            Exit Sub
+        End If
+        new_prof_num = max_prof_num + 1
+        h = init_profile()
+        InitValue.Item(new_prof_num) = h
+        idx = ComboBox2.Items.Add(new_prof_num)
+        If idx >= 0 Then
+            ComboBox2.SelectedIndex = idx
+        End If
+    End Sub
+
+    Private Sub disp_version()
+        Dim s As String
+        s = ""
+        s = ApplicationName & " Version" & ApplicationVersion
+        s = s & vbCrLf
+        s = s & vbCrLf & ApplicationCopyright
+        MessageBox.Show(s, ApplicationName)
+    End Sub
+
+    ''' <summary>
+    ''' A name of the form "device#n" picks one of several devices with the same name. The part
+    ''' before '#' is the device name and n is the skip count, with 2 and above reduced by one. For
+    ''' example, "Cam#3" gives "Cam" and 2, while "Cam#1" and "Cam#2" both give 1. A name without
+    ''' exactly one '#' is used whole with skip 0.
+    ''' </summary>
+    Public Function check_camera_name(ByVal camera_name As String, ByRef skp As Integer) As String
+        Dim r As String
+        Dim v() As String
+        r = camera_name
+        skp = 0
+        v = Split(camera_name, "#")
+        If v.Length = 2 Then
+            r = v(0)
+            skp = v(1)
+            If skp >= 2 Then
+                skp = skp - 1
+            End If
+        End If
+        check_camera_name = r
+    End Function
+
+    Public Function connect_device(ByVal camera_name As String, ByVal resolution As String, ByRef mes As String) As Boolean
+        Dim pGraph As DirectShowDefine.IGraphBuilder = Nothing
+        Dim pVCap As DirectShowDefine.IBaseFilter = Nothing
+        Dim pVCapPin As DirectShowDefine.IPin = Nothing
+        Dim vih As DirectShowDefine.AMMediaType
+        Dim format_idx As Integer
+        Dim temp_format As String
+        Dim cnt As Integer
+        Dim hr As Integer
+        Dim hr_run As Integer
+        Dim pMediaEvent As DirectShowDefine.IMediaEventEx
+        Dim pMediaCtrl As DirectShowDefine.IMediaControl
+        pGraph = DirectShowUtility.CreateNewGraph
+        If pGraph Is Nothing Then
+            Return False
+        End If
+        Try
+            Dim skp_pos As Integer
+            Dim c_name As String
+            skp_pos = 0
+            c_name = check_camera_name(camera_name, skp_pos)
+            pVCap = DirectShowUtility.AddFilter(pGraph, _
+                                                DirectShowDefine.GUIDString.FilterCategory.CLSID_VideoInputDeviceCategory, _
+                                                c_name, _
+                                                skp_pos, _
+                                                "")
+            If pVCap Is Nothing Then
+                Throw New System.Exception("選択したデバイスは使用できません。")
+            End If
+        Catch ex As Exception
+        End Try
+        ' Any failure while adding the device is swallowed; the caller then gets False with mes
+        ' left unchanged.
+        If pVCap Is Nothing Then
+            Return False
+        End If
+        pVCapPin = DirectShowUtility.FindPin(pVCap, "キャプチャ")
+        If pVCapPin Is Nothing Then
+            mes = "出力ピンが見つかりません"
+            Return False
+        End If
+        vih = Nothing
+        format_idx = -1
+        cnt = 0
+        Try
+            Dim format_list As Collection
+            format_list = DirectShowUtility.EnumFormat(pVCapPin)
+            For Each fi As DirectShowUtility.FORMATINFORMATION In format_list
+                ' Resolutions are matched as the text "WIDTHxHEIGHT", e.g. "640x480", and
+                ' format_idx is the position in the enumeration.
+                temp_format = String.Format("{0}x{1}", fi.Size.Width, fi.Size.Height)
+                If temp_format = resolution Then
+                    format_idx = cnt
+                    Exit For
+                End If
+                cnt = cnt + 1
+            Next
+            vih = DirectShowUtility.GetFormat(pVCapPin, format_idx)
+            DirectShowUtility.SetFormat(pVCapPin, vih)
+        Catch ex As Exception
+            MsgBox("フォーマットの列挙中に問題が発生しました。" & vbCrLf & "理由：" & ex.Message)
+        Finally
+            ' The media type from GetFormat is freed here whether or not SetFormat succeeded.
+            If vih Is Nothing = False Then
+                DirectShowUtility.DeleteMediaType(vih)
+            End If
+        End Try
+        If format_idx < 0 Then
+            mes = "フォーマットを取得できませんでした"
+            Return False
+        End If
+        CreateGraph(pGraph, pVCapPin)
+        If pGraph Is Nothing Then
+        Else
+            pMediaEvent = pGraph
+            ' Graph events are posted to this form's window as message &H8001, so the form's
+            ' message handler must test for the same number.
+            hr = pMediaEvent.SetNotifyWindow(Me.Handle, &H8001, IntPtr.Zero)
+            If hr < 0 Then
+                Marshal.ThrowExceptionForHR(hr)
+            End If
+
+            pMediaCtrl = pGraph
+            hr_run = pMediaCtrl.Run
+            pMediaCtrl = Nothing
+            ' Only a return value of 1 counts as a started camera; any other value, including 0,
+            ' releases the graph and reports failure.
+            If hr_run <> 1 Then
+                MessageBox.Show("カメラのONに失敗しました", ApplicationName)
+                ReleaseGraph()
+                Return False
+            Else
+                Return True
+            End If
+        End If
+        Return False
+    End Function
+
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        Dim f As New FormBorderTest
+        f.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Colors are kept in the labels as the decimal ARGB integer; text that does not parse starts
+    ''' the dialog at black.
+    ''' </summary>
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim btn As Button
+        btn = sender
+        Dim ccl As Color = Drawing.Color.Black
+        Dim tmp_label As Label = Nothing
+        Dim idx As Integer
+        Select Case btn.Name
+            Case "Button14"
+                tmp_label = Label22
+            Case "Button15"
+                tmp_label = Label23
+            Case "Button16"
+                tmp_label = Label24
+        End Select
+        If tmp_label Is Nothing Then
+        Else
+            If Integer.TryParse(tmp_label.Text, idx) Then
+                ccl = Color.FromArgb(idx)
+            End If
+        End If
+        ColorDialog1.Color = ccl
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ccl = ColorDialog1.Color
+            tmp_label.Text = ccl.ToArgb()
+            enable_save()
+        End If
+    End Sub
+
+    Private Sub Label28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label28.Click
+        disp_version()
+    End Sub
+
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        frmServer.Show()
+    End Sub
+
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
+        frmMovingResult.Show()
+    End Sub
+    Private Sub DetectMovingCondition_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            NumericUpDown6.ValueChanged, _
+            NumericUpDown7.ValueChanged, _
+            NumericUpDown9.ValueChanged, _
+            NumericUpDown10.ValueChanged, _
+            NumericUpDown11.ValueChanged, _
+            NumericUpDown12.ValueChanged, _
+            NumericUpDown13.ValueChanged, _
+            NumericUpDown30.ValueChanged, _
+            TextBox42.TextChanged, _
+            CheckBox20.CheckedChanged, _
+            CheckBox97.CheckedChanged
+        Dim cur_idx As Integer
+        Dim c As DetectCondition
+        If ComboBox6.Items.Count = 0 Then
+            Exit Sub
+        End If
+        cur_idx = ComboBox6.SelectedIndex
+        c = move_condition(cur_idx)
+        If ComboBox3.SelectedIndex = 0 Then
+            ' Areas are stored in units of 1/10000 of the frame. With ComboBox3 at index 0 the
+            ' spinners hold pixels: a width of 320 on a 640-pixel frame gives 5000. x is divided
+            ' by width - 1, so the last column, 639, maps to 10000. Otherwise the spinners hold
+            ' percent, multiplied by 100.
+            c.width = NumericUpDown10.Value / compose_capture_width * 10000
+            c.height = NumericUpDown9.Value / compose_capture_height * 10000
+            c.x = NumericUpDown6.Value / (compose_capture_width - 1) * 10000
+            c.y = NumericUpDown11.Value / (compose_capture_height - 1) * 10000
+        Else
+            c.width = NumericUpDown10.Value * 100
+            c.height = NumericUpDown9.Value * 100
+            c.x = NumericUpDown6.Value * 100
+            c.y = NumericUpDown11.Value * 100
+        End If
+        ' Width and height are kept in 1..10000 and x, y in 0..10000, whatever the spinners or the
+        ' frame size give.
+        If c.width < 1 Then
+            c.width = 1
+        End If
+        If c.width > 10000 Then
+            c.width = 10000
+        End If
+        If c.height < 1 Then
+            c.height = 1
+        End If
+        If c.height > 10000 Then
+            c.height = 10000
+        End If
+        If c.x < 0 Then
+            c.x = 0
+        End If
+        If c.x > 10000 Then
+            c.x = 10000
+        End If
+        If c.y < 0 Then
+            c.y = 0
+        End If
+        If c.y > 10000 Then
+            c.y = 10000
+        End If
+        c.enabled_flag = CheckBox97.Checked
+        c.name = TextBox42.Text
+        c.intensity_flag = CheckBox20.Checked
+        c.level = NumericUpDown12.Value
+        c.precision = NumericUpDown7.Value
+        c.point_sum = NumericUpDown13.Value * 100
+        c.point_sum_detect = NumericUpDown30.Value * 100
+        If CheckBox93.Checked Then
+            ' With CheckBox93 on, detection settings edited on any other area are also copied to
+            ' area 0. Position, size, name and enabled state are not copied.
+            If cur_idx <> 0 Then
+                move_condition(0).intensity_flag = c.intensity_flag
+                move_condition(0).level = c.level
+                move_condition(0).precision = c.precision
+                move_condition(0).point_sum = c.point_sum
+                move_condition(0).point_sum_detect = c.point_sum_detect
+            End If
+        End If
+        move_condition(cur_idx) = c
+        ' The condition is always stored; only enabling save depends on flag_change_panel.
+        If flag_change_panel = True Then
+            enable_save()
+        End If
+    End Sub
+    Private Sub MotionSnap(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox46.CheckedChanged
+        If CheckBox46.Checked Then
+            detect_flag = RadioButton20.Checked
+            detect_frame = NumericUpDown14.Value
+            If CameraRunning Then
+                MovingXX.Clear()
+                Dim k As String = ""
+                Dim h As String = ""
+                alert_detect_result(False, "", Nothing, k, h, True)
+                Dim il As Integer
+                ' CheckBox77 sets the start delay to zero; otherwise the delay comes from
+                ' get_detect_moving_delay, in seconds.
+                il = get_detect_moving_delay()
+                If CheckBox77.Checked Then
+                    il = 0
+                End If
+                detect_start_date = Now.AddSeconds(il)
+                detect_start_flag = False
+                If il > 0 Then
+                    write_log(il & "秒後に動き検出を開始します")
+                Else
+                    write_log("動き検出を開始します")
+                End If
+            End If
+        Else
+            Dim k As String = ""
+            Dim h As String = ""
+            alert_detect_result(False, "", Nothing, k, h, True)
+            set_motion_detect_led(get_moving_color(False))
+            If CameraRunning Then
+                Dim c As CheckBox
+                c = sender
+                ' A sender other than CheckBox46 gets the second log wording; the sender must be a
+                ' CheckBox here.
+                If c.Name = "CheckBox46" Then
+                    write_log("動き検出を停止します")
+                Else
+                    write_log("動き検出を停止しています")
+                End If
+            End If
+        End If
+        manage_base_capture()
+    End Sub
+
+    Public Sub write_log_file(ByVal msg As String)
+        Dim lfp As String
+        lfp = Path.Combine(ApplicationPath, ApplicationLogCurrent)
+        ' If the file cannot be created, the error is ignored and the message below is dropped
+        ' without notice.
+        If File.Exists(lfp) = False Then
+            Try
+                Dim l1 As FileStream = File.Create(lfp)
+                l1.Close()
+            Catch ex As Exception
+            End Try
+        End If
+        If File.Exists(lfp) Then
+            Try
+                Dim l2 As StreamWriter = New StreamWriter(lfp, True, Encoding.Default)
+                l2.BaseStream.Seek(0, SeekOrigin.End)
+                l2.Write("{0}", msg)
+                l2.Flush()
+                l2.Close()
+                l2 = Nothing
+                ' The log rotates when the file passes NumericUpDown47 megabytes; for example, 5
+                ' gives 5,242,880 bytes. The backup is deleted first because File.Move throws when
+                ' the target exists, so only one backup generation is kept.
+                If My.Computer.FileSystem.GetFileInfo(lfp).Length > NumericUpDown47.Value * 1024 * 1024 Then
+                    Dim bfp As String
+                    bfp = Path.Combine(ApplicationPath, ApplicationLogBackup)
+                    If File.Exists(bfp) Then
+                        File.Delete(bfp)
+                    End If
+                    File.Move(lfp, bfp)
+                    Dim l3 As FileStream = File.Create(lfp)
+                    l3.Close()
+                    ' This entry goes through write_log into the freshly created, near-empty file,
+                    ' so it cannot set off another rotation.
+                    write_log("ログファイルを新規作成しました")
+                End If
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, ApplicationName)
+            End Try
+        End If
+    End Sub
+
+    Public Sub write_log(ByVal msg As String)
+        ' Nothing is formatted when both the file and the screen output are off.
+        If CheckBox127.Checked = False And CheckBox128.Checked = False Then
+            Exit Sub
+        End If
+        Dim cd As Date
+        cd = Now
+        Dim dts As String
+        Dim log_msg As String
+        ' Each line is "yyyy/MM/dd HH:mm:ss,message" with zero padding, ending in CRLF.
+        dts = String.Format("{0:D4}/{1:D2}/{2:D2} {3:D2}:{4:D2}:{5:D2}", cd.Year, cd.Month, cd.Day, cd.Hour, cd.Minute, cd.Second)
+        log_msg = dts & "," & msg & vbCrLf
+        If CheckBox127.Checked Then
+            write_log_file(log_msg)
+        End If
+        If CheckBox128.Checked Then
+            ' With CheckBox124 on, lines go to TextBox49 instead; only TextBox19 is scrolled to
+            ' the newest line.
+            If CheckBox124.Checked Then
+                TextBox49.Text = TextBox49.Text & log_msg
+            Else
+                TextBox19.Text = TextBox19.Text & log_msg
+                TextBox19.SelectionStart = TextBox19.TextLength
+                TextBox19.ScrollToCaret()
+                TextBox19.Refresh()
+            End If
+        End If
+    End Sub
+
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click, Button19.Click, Button20.Click
+        Dim emails() As String = Nothing
+        Dim t_email As String
+        Dim btn As Button
+        t_email = ""
+        btn = sender
+        Dim flg As Boolean = False
+
+        Dim btns() As String = {"Button18", "Button19", "Button20"}
+        Dim tbox() As TextBox = {TextBox9, TextBox10, TextBox11}
+        Dim chk() As CheckBox = {CheckBox27, CheckBox28, CheckBox29}
+        Dim k As Integer
+
+        For k = 0 To btns.GetUpperBound(0)
+            If btns(k) = btn.Name Then
+                t_email = tbox(k).Text
+                If chk(k).Checked = False Then
+                    Exit For
+                End If
+                flg = True
+                Exit For
+            End If
+        Next k
+
+        Dim dir_name As String = "C:\tmp\webcamerasnaptest"
+        emails = {dir_name & "\20080804111730530_thumb.jpg"}
+        flg = False
+        Dim message As String
+        message = ""
+        Dim subject As String
+
+        Dim email_to As String
+        email_to = TextBox15.Text
+
+        subject = "テストメール"
+
+        Dim r As Boolean
+
+        If t_email <> "" Then
+            If flg = False Then
+                emails = Nothing
+            End If
+            r = send_attach_email(emails, email_to, subject, t_email, message)
+        Else
+            message = "電子メールアドレスを指定してください"
+        End If
+        ' message holds the result from send_attach_email, or the prompt when no address was
+        ' entered; it is shown in both cases.
+        MessageBox.Show(message, ApplicationName)
+    End Sub
+
+    Public Sub send_interval_picture(ByVal fname As String)
+        Dim ppos As Integer
+        ' 現在のプロファイルで送信すればよし
+        Dim do_enable() As Boolean
+        Dim do_enable_attach() As Boolean
+        Dim do_attach() As Boolean
+        Dim to_mail_address() As String
+        Dim body As String
+        Dim base_subject As String
+        Dim tmp_do_attach() As String
+        ReDim do_enable(2)
+        ReDim do_enable_attach(2)
+        ReDim do_attach(2)
+        ReDim to_mail_address(2)
+        do_enable(0) = CheckBox36.Checked
+        do_enable(1) = CheckBox35.Checked
+        do_enable(2) = CheckBox34.Checked
+        do_enable_attach(0) = CheckBox19.Checked
+        do_enable_attach(1) = CheckBox129.Checked
+        do_enable_attach(2) = CheckBox130.Checked
+        do_attach(0) = CheckBox27.Checked
+        do_attach(1) = CheckBox28.Checked
+        do_attach(2) = CheckBox29.Checked
+        to_mail_address(0) = TextBox9.Text
+        to_mail_address(1) = TextBox10.Text
+        to_mail_address(2) = TextBox11.Text
+        body = ""
+        base_subject = TextBox15.Text
+        body = body & "メール生成時刻:" & Now & vbCrLf
+        base_subject = base_subject & String.Format("({0})", "インターバル")
+        ' The three slots pair TextBox9 to TextBox11 with their check boxes by index. A slot sends
+        ' only when it is enabled, enabled for this kind of mail and has an address. A failure is
+        ' logged and the remaining slots are still tried.
+        For ppos = 0 To do_enable.GetUpperBound(0)
+            If do_enable(ppos) Then
+                If do_enable_attach(ppos) Then
+                    If to_mail_address(ppos) <> "" Then
+                        Dim r As Boolean
+                        Dim m As String
+                        m = ""
+                        tmp_do_attach = Nothing
+                        If do_attach(ppos) Then
+                            ReDim tmp_do_attach(0)
+                            tmp_do_attach(0) = fname
+                        End If
+                        r = send_attach_email(tmp_do_attach, base_subject, body, to_mail_address(ppos), m)
+                        If r = False Then
+                            write_log(m)
+                        End If
+                    End If
+                End If
+            End If
+        Next
+    End Sub
+
+    Public Sub send_detect_picture(ByVal fname() As String, ByVal detect_mode As Integer)
+        Dim ppos As Integer
+        ' 現在のプロファイルで送信すればよし
+
+        Dim do_enable() As Boolean
+        Dim do_enable_attach() As Boolean
+        Dim do_attach() As Boolean
+        Dim to_mail_address() As String
+        Dim body As String
+        Dim base_subject As String
+        Dim moving_str As String
+        Dim tmp_do_attach() As String
+        ReDim do_enable(2)
+        ReDim do_enable_attach(2)
+        ReDim do_attach(2)
+        ReDim to_mail_address(2)
+
+        do_enable(0) = CheckBox36.Checked
+        do_enable(1) = CheckBox35.Checked
+        do_enable(2) = CheckBox34.Checked
+        do_enable_attach(0) = CheckBox81.Checked
+        do_enable_attach(1) = CheckBox82.Checked
+        do_enable_attach(2) = CheckBox83.Checked
+        do_attach(0) = CheckBox27.Checked
+        do_attach(1) = CheckBox28.Checked
+        do_attach(2) = CheckBox29.Checked
+        to_mail_address(0) = TextBox9.Text
+        to_mail_address(1) = TextBox10.Text
+        to_mail_address(2) = TextBox11.Text
+        body = ""
+        moving_str = ""
+        base_subject = TextBox15.Text
+        ' RadioButton20 decides whether the mail reports movement or no movement.
+        If RadioButton20.Checked Then
+            moving_str = "動きあり："
+        Else
+            moving_str = "動き無し："
+        End If
+        body = body & "メール生成時刻:" & Now & vbCrLf
+        body = body & "動き検出時刻　:" & detect_time_start.Replace("-", "/") & vbCrLf
+
+        ' Modes 1, 2 and 3 mean start, continuing and end; any other value leaves the state out of
+        ' both body and subject.
+        Select Case detect_mode
+            Case 1
+                body = body & moving_str & "開始"
+                base_subject = base_subject & String.Format("({0})", "開始")
+            Case 2
+                body = body & moving_str & "継続中"
+                base_subject = base_subject & String.Format("({0})", "継続中")
+            Case 3
+                body = body & moving_str & "終了"
+                base_subject = base_subject & String.Format("({0})", "終了")
+        End Select
+        For ppos = 0 To do_enable.GetUpperBound(0)
+            If do_enable(ppos) Then
+                If do_enable_attach(ppos) Then
+                    If to_mail_address(ppos) <> "" Then
+                        Dim r As Boolean
+                        Dim m As String
+                        m = ""
+                        tmp_do_attach = Nothing
+                        If do_attach(ppos) Then
+                            tmp_do_attach = fname
+                        End If
+                        r = send_attach_email(tmp_do_attach, base_subject, body, to_mail_address(ppos), m)
+                        If r = False Then
+                            write_log(m)
+                        End If
+                    End If
+                End If
+            End If
+        Next
+    End Sub
+
+    Public Sub send_timer_stop_end(ByVal status As String, Optional ByVal no As Integer = -1)
+        ' Timer mails go out only with CheckBox125 on, to every enabled slot with an address,
+        ' without attachments.
+        If CheckBox125.Checked = False Then
+            Exit Sub
+        End If
+        Dim ppos As Integer
+        ' 現在のプロファイルで送信すればよし
+
+        Dim do_enable() As Boolean
+        Dim to_mail_address() As String
+        Dim body As String
+        Dim base_subject As String
+        Dim ns As String
+
+        ReDim do_enable(2)
+        ReDim to_mail_address(2)
+
+        do_enable(0) = CheckBox36.Checked
+        do_enable(1) = CheckBox35.Checked
+        do_enable(2) = CheckBox34.Checked
+
+        to_mail_address(0) = TextBox9.Text
+        to_mail_address(1) = TextBox10.Text
+        to_mail_address(2) = TextBox11.Text
+        body = ""
+        base_subject = TextBox15.Text
+        ns = ""
+        ' A negative no leaves the number out; no = 2 with status "開始" gives the subject suffix
+        ' "(タイマー#2開始)".
+        If no >= 0 Then
+            ns = "#" & no.ToString()
+        End If
+        body = body & "タイマー" & ns & "を" & status & "しました" & vbCrLf
+        body = body & "時刻:" & Now & vbCrLf
+        base_subject = base_subject & "(タイマー" & ns & status & ")"
+        For ppos = 0 To do_enable.GetUpperBound(0)
+            If do_enable(ppos) Then
+                If to_mail_address(ppos) <> "" Then
+                    Dim r As Boolean
+                    Dim m As String
+                    m = ""
+                    Dim tmp_do_attach() As String = Nothing
+                    r = send_attach_email(tmp_do_attach, base_subject, body, to_mail_address(ppos), m)
+                    If r = False Then
+                        write_log(m)
+                    End If
+                End If
+            End If
+        Next
+    End Sub
+
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
+        connect_test2()
+    End Sub
+
+    Public Sub connect_test1()
+        Dim tcp As TcpClient
+        tcp = New TcpClient()
+        Dim sTmpSERVER As String
+        Dim nTmpPORT As Integer
+        sTmpSERVER = TextBox18.Text
+        Try
+            nTmpPORT = TextBox21.Text
+        Catch ex As Exception
+            nTmpPORT = 0
+        End Try
+        ' Text that does not convert makes the port 0, which fails this 1..65535 check.
+        If 0 < nTmpPORT And nTmpPORT < 65536 Then
+            Try
+                tcp.Connect(sTmpSERVER, nTmpPORT)
+                MessageBox.Show("(o)ok", ApplicationName)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, ApplicationName)
+            End Try
+        Else
+            MessageBox.Show("SMTPサーバ名またはポート番号が不正です", ApplicationName)
+        End If
+    End Sub
+
+    Public Sub connect_test2()
+        Dim msg As Valritia.Mail.SmtpMailMessage
+        msg = New Valritia.Mail.SmtpMailMessage
+        msg.From = "xxx@xxx.xxx"
+        msg.To = "xxx@xxx.xxx"
+        msg.Subject = "テスト"
+        msg.Body = "これはテストです。"
+
+        Dim smtp As Valritia.Mail.Smtp
+        smtp = New Valritia.Mail.Smtp
+        smtp.SmtpServer = TextBox18.Text
+        smtp.SmtpPort = TextBox21.Text
+
+        ' This test accepts ports 1 to 65534.
+        If smtp.SmtpPort <= 0 Or smtp.SmtpPort >= 65535 Then
+            MessageBox.Show("(x)ポート番号が不正です", ApplicationName)
+            Exit Sub
+        End If
+
+        smtp.AuthUserName = TextBox16.Text
+        smtp.AuthPassword = TextBox17.Text
+        If RadioButton22.Checked Then
+            smtp.AuthMethod = Valritia.Mail.Smtp.SmtpAuthMethod.Md5
+        ElseIf RadioButton23.Checked Then
+            smtp.AuthMethod = Valritia.Mail.Smtp.SmtpAuthMethod.Login
+        ElseIf RadioButton24.Checked Then
+            smtp.AuthMethod = Valritia.Mail.Smtp.SmtpAuthMethod.Plain
+        Else
+            smtp.AuthMethod = Valritia.Mail.Smtp.SmtpAuthMethod.Plain
+        End If
+        Dim res As Boolean
+        Dim err As String
+        res = False
+        err = ""
+        If smtp.connect Then
+            ' With CheckBox38 on, a test message is sent with AuthCheck set and the result is the
+            ' authentication result; otherwise a successful connect is enough.
+            If CheckBox38.Checked Then
+                smtp.AuthCheck = True
+                smtp.Send(msg)
+                res = smtp.AuthResult
+            Else
+                res = True
+            End If
+            smtp.disconnect()
+            err = smtp.message
+        End If
+        If res = True Then
+            MessageBox.Show("正常に接続できました", ApplicationName)
+        Else
+            MessageBox.Show("(x)接続できませんでした" & vbCrLf & err, ApplicationName)
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Sends one mail to e_to with the given files attached and returns True on success; message is
+    ''' set in either case. fname may be Nothing or empty for a mail without attachments.
+    ''' </summary>
+    Public Function send_attach_email(ByVal fname() As String, ByVal subject As String, ByVal body As String, ByVal e_to As String, ByRef message As String) As Boolean
+        message = ""
+        Dim attachment() As System.Net.Mail.Attachment
+        Dim no_attach As Boolean
+        Dim pos_s, pos_e As Integer
+        Dim pos_w_s As Integer
+        Dim to_email As String = ""
+        to_email = TextBox20.Text
+        ' TextBox20 is the sender address; when it is empty, the recipient address is also used as
+        ' the sender.
+        If to_email = "" Then
+            to_email = e_to
+        End If
+        ' Code page 50220 is ISO-2022-JP; it encodes the header words and the body.
+        Dim encoding_sjis As System.Text.Encoding = System.Text.Encoding.GetEncoding(50220)
+        Dim err_flg As Boolean
+        err_flg = False
+        Dim err_mes As String
+        err_mes = ""
+        Dim msg As System.Net.Mail.MailMessage
+        msg = New System.Net.Mail.MailMessage
+
+        Dim org_display_name As String
+        org_display_name = TextBox35.Text
+        err_flg = False
+        err_mes = ""
+        org_display_name = org_display_name.Replace("""", "")
+
+        Try
+            msg.From = New System.Net.Mail.MailAddress(to_email, lib_common.EncodeMailHeader(org_display_name, encoding_sjis))
+            msg.To.Add(New System.Net.Mail.MailAddress(e_to, lib_common.EncodeMailHeader("", encoding_sjis)))
+            msg.Subject = lib_common.EncodeMailHeader(subject, encoding_sjis)
+        Catch ex As Exception
+            err_flg = True
+            err_mes = ex.Message()
+        End Try
+        If err_flg Then
+            message = "(x)" & err_mes
+            Return False
+        End If
+
+        msg.BodyEncoding = encoding_sjis
+        msg.Body = body
+        Dim do_attach As Boolean
+        do_attach = False
+        pos_e = 0
+        pos_s = 0
+        If fname Is Nothing = False Then
+            If fname.Length > 0 Then
+                pos_e = fname.GetUpperBound(0)
+                do_attach = True
+            End If
+        End If
+        ' pos_s counts only names that are non-empty and exist on disk, so the array is trimmed to
+        ' the files actually attached: three names with the middle file missing give two
+        ' attachments. With nothing attached, the array becomes Nothing.
+        ReDim attachment(pos_e)
+        If do_attach Then
+            For pos_w_s = 0 To attachment.GetUpperBound(0)
+                If fname(pos_w_s) <> "" And IO.File.Exists(fname(pos_w_s)) Then
+                    attachment(pos_s) = New System.Net.Mail.Attachment(fname(pos_w_s))
+                    msg.Attachments.Add(attachment(pos_s))
+                    pos_s = pos_s + 1
+                End If
+            Next
+        End If
+
+        If pos_s > 0 Then
+            ReDim Preserve attachment(pos_s - 1)
+        Else
+            attachment = Nothing
+        End If
+
+        '接続先およびポートの設定
+        Dim sc As System.Net.Mail.SmtpClient
+        sc = New System.Net.Mail.SmtpClient()
+        Dim pp As Integer
+        Try
+            ' Val turns non-numeric text into 0, which leaves the port at SmtpClient's default;
+            ' only a conversion that throws sets 25.
+            pp = CInt(Val(TextBox21.Text))
+            If 0 < pp And pp < 65536 Then
+                sc.Port = pp
+            End If
+        Catch ex As Exception
+            sc.Port = 25
+        End Try
+
+        Try
+            sc.Host = TextBox18.Text
+            If CheckBox38.Checked Then
+                sc.Credentials = New System.Net.NetworkCredential(TextBox16.Text, TextBox17.Text)
+            End If
+            sc.EnableSsl = False
+            Try
+                ' Timeout is in milliseconds. Values from 0 to 1,000,000 are used as given, and
+                ' anything else, including text that is not a number, becomes 1000.
+                Dim iTime As Integer = CType(TextBox39.Text, Integer)
+                If iTime >= 0 And iTime <= 1000000 Then
+                    sc.Timeout = iTime
+                Else
+                    sc.Timeout = 1000
+                End If
+            Catch ex As Exception
+                sc.Timeout = 1000
+            End Try
+
+            sc.Send(msg)
+        Catch ex As Exception
+            err_flg = True
+            err_mes = ex.Message
+        Finally
+            msg.Dispose()
+            If do_attach Then
+                If attachment Is Nothing = False Then
+                    For pos_w_s = 0 To attachment.GetUpperBound(0)
+                        attachment(pos_w_s).Dispose()
+                    Next
+                End If
+            End If
+        End Try
+        If err_flg Then
+            message = "(x)" & err_mes
+        Else
+            ' On success the message names the port used, e.g. "(o)completed,port:25"; on failure
+            ' it starts with "(x)".
+            message = "(o)completed,port:" & sc.Port
+        End If
+        Return Not err_flg
+    End Function
+End Class

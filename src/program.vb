@@ -1,0 +1,10 @@
+Module program
+    Public Sub Main()
+        ' Records the working directory at start-up, which may differ from the executable's
+        ' folder.
+        ApplicationPath = System.IO.Directory.GetCurrentDirectory
+        ' Blocks until the FrmTop window closes.
+        System.Windows.Forms.Application.Run(New FrmTop)
+    End Sub
+
+End Module
