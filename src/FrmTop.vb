@@ -10,6 +10,14 @@ Partial Public Class FrmTop
     'Windows フォーム デザイナで必要です。
     Private components As System.ComponentModel.IContainer
 
+    Public Sub New()
+        ' Designer-time value changes must not run the handlers (flag_change_panel is False
+        ' until the form is built).
+        flag_change_panel = False
+        InitializeComponent()
+        flag_change_panel = True
+    End Sub
+
     ''' <summary>
     ''' WithEvents lets Handles clauses attach handlers to these fields. Assigning a different
     ''' control to one of them detaches the handlers from the old object and attaches them to the

@@ -1,6 +1,8 @@
 Public Class StartTests
     <Fact>
-    Public Sub Profile_position_round_trip()
-        Assert.True(True)
+    Public Sub Main_window_starts()
+        Dim f As FrmTop = StartProgram()
+        Assert.True(f.Visible)
+        f.Close()
     End Sub
 End Class
