@@ -559,6 +559,16 @@ Public Class FrmSnapServer
         Dim strdest As String = ""
         p_form.Snap(fullpath, strdest, False)
     End Sub
+    'CAPTURE/REPORT/STATUSをtaskid(TextBox3)、email(TextBox10)でこの場で実行する(Timer1が処理)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button4.Click, Button5.Click
+        If (sender Is Button3) Then
+            CheckBox2.Checked = True
+        ElseIf (sender Is Button4) Then
+            CheckBox3.Checked = True
+        Else
+            CheckBox4.Checked = True
+        End If
+    End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If (CheckBox1.Checked = True) Then
             CheckBox1.Checked = False

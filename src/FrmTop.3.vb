@@ -595,6 +595,7 @@ Partial Public Class FrmTop
             End If
 
             If chk.Name = "CheckBox71" Or _
+               chk.Name = "CheckBox78" Or _
                chk.Name = "CheckBox64" Or _
                chk.Name = "CheckBox68" Then
                 set_report_timer()
@@ -794,14 +795,271 @@ Partial Public Class FrmTop
 
     Sub set_report_timer()
         If CheckBox71.Checked Or _
+           CheckBox78.Checked Or _
            CheckBox64.Checked Or _
            CheckBox68.Checked Then
 
-            ' Ticks once a second while any of the three report options is checked.
+            ' Ticks once a second while the report, the pic_mail times or an auto-delete is checked.
             Timer4.Interval = 1000
             Timer4.Enabled = True
         Else
             Timer4.Enabled = False
+        End If
+    End Sub
+
+    Private timer3_last As DateTime '前回のタイマー判定時刻
+    Private timer3_no As Integer = 0 '実行中のタイマー番号(0:なし)
+    Private timer4_last As DateTime '前回のレポート判定時刻
+
+    ''' <summary>
+    ''' True when the time of day of t lies after last and no later than cur, so each set time is
+    ''' acted on once even when a tick comes late: 12:00:00 with last 11:59:59.9 and cur
+    ''' 12:00:00.9 gives True, and the next tick gives False.
+    ''' </summary>
+    Private Function is_timer_time(ByVal t As DateTime, ByVal last As DateTime, ByVal cur As DateTime) As Boolean
+        Dim target As DateTime = cur.Date.Add(t.TimeOfDay)
+        If target > cur Then
+            target = target.AddDays(-1)
+        End If
+        Return target > last
+    End Function
+
+    ''' <summary>
+    ''' Ticks at each whole minute while CheckBox26 is on. Timers 1-3 turn the camera on at their
+    ''' start time, with interval and motion detection when asked (motion with the timer's own
+    ''' detect settings), and off at their end time; ends are handled before starts.
+    ''' </summary>
+    Friend Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        Dim cur As DateTime = Now
+        ' At the first tick, or after a pause, only the last minute counts.
+        If timer3_last < cur.AddMinutes(-2) Then
+            timer3_last = cur.AddMinutes(-1)
+        End If
+        Timer3.Interval = (60 - cur.Second) * 1000
+        Dim start_flag() As CheckBox = {CheckBox44, CheckBox52, CheckBox54}
+        Dim end_flag() As CheckBox = {CheckBox45, CheckBox51, CheckBox53}
+        Dim start_time() As DateTimePicker = {DateTimePicker1, DateTimePicker10, DateTimePicker12}
+        Dim end_time() As DateTimePicker = {DateTimePicker2, DateTimePicker9, DateTimePicker11}
+        Dim interval_flag() As CheckBox = {CheckBox98, CheckBox121, CheckBox123}
+        Dim motion_flag() As CheckBox = {CheckBox99, CheckBox120, CheckBox122}
+        Dim timer_detect_flag() As RadioButton = {RadioButton26, RadioButton28, RadioButton30}
+        Dim timer_detect_frame() As NumericUpDown = {NumericUpDown21, NumericUpDown22, NumericUpDown23}
+        Dim k As Integer
+        For k = 0 To 2
+            If end_flag(k).Checked And is_timer_time(end_time(k).Value, timer3_last, cur) Then
+                write_log("タイマー#" & (k + 1) & "を終了します")
+                If interval_flag(k).Checked Then
+                    CheckBox12.Checked = False
+                End If
+                If motion_flag(k).Checked Then
+                    CheckBox46.Checked = False
+                End If
+                CheckBox10.Checked = False
+                timer3_no = 0
+                send_timer_stop_end("終了", k + 1)
+            End If
+        Next
+        For k = 0 To 2
+            If start_flag(k).Checked And is_timer_time(start_time(k).Value, timer3_last, cur) Then
+                write_log("タイマー#" & (k + 1) & "を開始します")
+                If motion_flag(k).Checked Then
+                    RadioButton20.Checked = timer_detect_flag(k).Checked
+                    RadioButton21.Checked = Not timer_detect_flag(k).Checked
+                    NumericUpDown14.Value = timer_detect_frame(k).Value
+                End If
+                CheckBox10.Checked = True
+                If CheckBox10.Checked Then
+                    If interval_flag(k).Checked Then
+                        CheckBox12.Checked = True
+                    End If
+                    If motion_flag(k).Checked Then
+                        CheckBox46.Checked = True
+                    End If
+                End If
+                timer3_no = k + 1
+                send_timer_stop_end("開始", k + 1)
+            End If
+        Next
+        timer3_last = cur
+        If timer3_no > 0 Then
+            Label33.Text = "タイマー#" & timer3_no & "実行中"
+            Label33.ForeColor = Color.Green
+        Else
+            Label33.Text = "起動中"
+            Label33.ForeColor = Color.Blue
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Ticks each second (set_report_timer): report pictures at ListBox1's times and the report
+    ''' mail at DateTimePicker15 (CheckBox71), pic_mail uploads at ListBox2's times (CheckBox78),
+    ''' and the auto-deletes of TextBox1 (CheckBox64) and TextBox38 (CheckBox68).
+    ''' </summary>
+    Friend Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
+        Dim cur As DateTime = Now
+        Dim last As DateTime = timer4_last
+        If last < cur.AddMinutes(-1) Then
+            last = cur.AddSeconds(-1)
+        End If
+        ' Set before the work, so a slow picture or mail does not make the next tick miss a time.
+        timer4_last = cur
+        Dim s As String
+        If CheckBox71.Checked Then
+            For Each s In ListBox1.Items
+                If is_timer_time(CDate(s), last, cur) Then
+                    report_snap()
+                End If
+            Next
+            If is_timer_time(DateTimePicker15.Value, last, cur) Then
+                do_send_report(True)
+            End If
+        End If
+        If CheckBox78.Checked Then
+            For Each s In ListBox2.Items
+                If is_timer_time(CDate(s), last, cur) Then
+                    Dim folder As String = ""
+                    Dim file As String = ""
+                    Snap(folder, file, False)
+                    upload_pic_mail(folder, file)
+                End If
+            Next
+        End If
+        If CheckBox64.Checked And is_timer_time(DateTimePicker13.Value, last, cur) Then
+            delete_old_files(TextBox1.Text, NumericUpDown24.Value, True)
+        End If
+        If CheckBox68.Checked And is_timer_time(DateTimePicker14.Value, last, cur) Then
+            delete_old_files(TextBox38.Text, NumericUpDown25.Value, True)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Takes a report picture (saved like the others in TextBox1's folder), lists it in TextBox31
+    ''' for the report mail and, with CheckBox18, uploads it to pic_mail.
+    ''' </summary>
+    Private Sub report_snap()
+        Dim folder As String = ""
+        Dim file As String = ""
+        Snap(folder, file, False)
+        If file = "" Then
+            Exit Sub
+        End If
+        TextBox31.Text = TextBox31.Text & Path.Combine(folder, file) & vbCrLf
+        write_log("レポート用の画像を撮影しました(" & file & ")")
+        If CheckBox18.Checked Then
+            upload_pic_mail(folder, file)
+        End If
+    End Sub
+
+    Private Sub upload_pic_mail(ByVal folder As String, ByVal file As String)
+        If frmServer.upload_pic_mail(folder, file) Then
+            write_log("pic_mailに画像を送信しました(" & file & ")")
+        Else
+            write_log("pic_mailへの画像送信に失敗しました(" & file & ")")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Mails the report of TextBox31's pictures, with the log when CheckBox102. After the
+    ''' scheduled send the log is emptied with CheckBox116, the pictures are deleted with
+    ''' CheckBox74 and the list starts again; Button62's test send leaves them.
+    ''' </summary>
+    Private Sub do_send_report(ByVal scheduled As Boolean)
+        Dim errmes As String = ""
+        Dim log_file As String = Path.Combine(ApplicationPath, ApplicationLogCurrent)
+        Dim attach As String = ""
+        If CheckBox102.Checked Then
+            attach = log_file
+        End If
+        If send_report(errmes, TextBox31.Text, attach, "") = False Then
+            write_log("レポートを送信できませんでした" & vbCrLf & errmes)
+            Exit Sub
+        End If
+        If scheduled Then
+            Try
+                If CheckBox116.Checked Then
+                    File.Create(log_file).Close()
+                End If
+                If CheckBox74.Checked Then
+                    For Each f As String In TextBox31.Lines
+                        If f <> "" And File.Exists(f) Then
+                            File.Delete(f)
+                        End If
+                    Next
+                End If
+            Catch ex As Exception
+                write_log(ex.Message)
+            End Try
+            TextBox31.Text = ""
+        End If
+        write_log("レポートを送信しました")
+    End Sub
+
+    Private Sub Button62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button62.Click
+        do_send_report(False)
+    End Sub
+
+    ''' <summary>
+    ''' Opens FrmDeleteFiles on folder for the files older than days. In auto mode it deletes what
+    ''' it finds and closes itself; otherwise it waits for its 削除する button.
+    ''' </summary>
+    Private Sub delete_old_files(ByVal folder As String, ByVal days As Integer, ByVal auto As Boolean)
+        Dim f As New FrmDeleteFiles
+        f.p_form = Me
+        f.global_auto_delete = auto
+        f.Text = "過去画像の削除(" & folder & ")"
+        f.TextBox1.Text = folder
+        f.TextBox2.Text = Path.GetFileName(folder)
+        f.NumericUpDown1.Value = days
+        f.Show()
+        f.CheckBox1.Checked = True
+    End Sub
+
+    '今すぐ削除
+    Private Sub Button42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42.Click, Button43.Click
+        If sender Is Button42 Then
+            delete_old_files(TextBox1.Text, NumericUpDown24.Value, False)
+        Else
+            delete_old_files(TextBox38.Text, NumericUpDown25.Value, False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Button57 adds DateTimePicker16's time to ListBox1 (report pictures), Button66 adds
+    ''' DateTimePicker17's to ListBox2 (pic_mail), as "HH:mm:00" like the profile's other times.
+    ''' </summary>
+    Private Sub Button57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button57.Click, Button66.Click
+        Dim lb As ListBox = ListBox1
+        Dim t As DateTime = DateTimePicker16.Value
+        If sender Is Button66 Then
+            lb = ListBox2
+            t = DateTimePicker17.Value
+        End If
+        Dim s As String = t.ToString("HH:mm") & ":00"
+        If lb.Items.Contains(s) = False Then
+            lb.Items.Add(s)
+            enable_save()
+        End If
+    End Sub
+
+    '選択した時刻を削除(Button56:ListBox1、Button67:ListBox2)
+    Private Sub Button56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button56.Click, Button67.Click
+        Dim lb As ListBox = ListBox1
+        If sender Is Button67 Then
+            lb = ListBox2
+        End If
+        If lb.SelectedIndex >= 0 Then
+            lb.Items.RemoveAt(lb.SelectedIndex)
+            enable_save()
+        End If
+    End Sub
+
+    Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
+        Dim folder As String = TextBox1.Text
+        If Directory.Exists(folder) Then
+            Try
+                System.Diagnostics.Process.Start(folder)
+            Catch ex As Exception
+            End Try
         End If
     End Sub
 

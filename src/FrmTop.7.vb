@@ -243,7 +243,8 @@ Partial Public Class FrmTop
         disp_version()
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click, _
+            Button70.Click, Button71.Click, Button72.Click, Button73.Click, Button74.Click
         frmServer.Show()
     End Sub
 
@@ -682,8 +683,91 @@ Partial Public Class FrmTop
         Next
     End Sub
 
+    ''' <summary>
+    ''' Mails the report: the pictures listed one per line in repstr, attached with CheckBox72 for
+    ''' the addresses whose attach box is on, plus the file attach ("" for none; the log). With
+    ''' email given it goes to that address only, otherwise to every enabled address with its
+    ''' report box (CheckBox84-86) on. False, with errmes, when a send fails or nobody gets it.
+    ''' </summary>
+    Public Function send_report(ByRef errmes As String, ByVal repstr As String, ByVal attach As String, ByVal email As String) As Boolean
+        Dim do_enable() As Boolean = {CheckBox36.Checked, CheckBox35.Checked, CheckBox34.Checked}
+        Dim do_enable_report() As Boolean = {CheckBox84.Checked, CheckBox85.Checked, CheckBox86.Checked}
+        Dim do_attach() As Boolean = {CheckBox27.Checked, CheckBox28.Checked, CheckBox29.Checked}
+        Dim to_mail_address() As String = {TextBox9.Text, TextBox10.Text, TextBox11.Text}
+        If email <> "" Then
+            do_enable = {True}
+            do_enable_report = {True}
+            do_attach = {True}
+            to_mail_address = {email}
+        End If
+        Dim pictures As New List(Of String)
+        Dim body As String = "メール生成時刻:" & Now & vbCrLf
+        For Each f As String In Split(repstr, vbCrLf)
+            If f <> "" Then
+                pictures.Add(f)
+                body = body & "画像:" & Path.GetFileName(f) & vbCrLf
+            End If
+        Next
+        Dim base_subject As String = TextBox15.Text & String.Format("({0})", "レポート")
+        Dim sent As Boolean = False
+        Dim ppos As Integer
+        errmes = ""
+        For ppos = 0 To do_enable.GetUpperBound(0)
+            If do_enable(ppos) And do_enable_report(ppos) And to_mail_address(ppos) <> "" Then
+                Dim files As New List(Of String)
+                If CheckBox72.Checked And do_attach(ppos) Then
+                    files.AddRange(pictures)
+                End If
+                If attach <> "" Then
+                    files.Add(attach)
+                End If
+                Dim m As String = ""
+                If send_attach_email(files.ToArray(), base_subject, body, to_mail_address(ppos), m) = False Then
+                    errmes = errmes & to_mail_address(ppos) & ":" & m & vbCrLf
+                End If
+                sent = True
+            End If
+        Next
+        If sent = False Then
+            errmes = "レポートの送信先がありません"
+        End If
+        Return errmes = ""
+    End Function
+
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         connect_test2()
+    End Sub
+
+    ''' <summary>
+    ''' TextBox36 takes a server's CRAM-MD5 challenge (base64); TextBox37 gets the answer for the
+    ''' mail tab's user and password.
+    ''' </summary>
+    Private Sub Button52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button52.Click
+        TextBox37.Text = lib_common.AuthenticateCRAM_MD5(TextBox36.Text, TextBox16.Text, TextBox17.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Takes a picture now and mails it to every enabled address; the results go to the log.
+    ''' </summary>
+    Private Sub Button77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button77.Click
+        Dim folder As String = ""
+        Dim file As String = ""
+        Snap(folder, file, False)
+        If file = "" Then
+            write_log("画像を撮影できませんでした")
+            Exit Sub
+        End If
+        Dim do_enable() As Boolean = {CheckBox36.Checked, CheckBox35.Checked, CheckBox34.Checked}
+        Dim to_mail_address() As String = {TextBox9.Text, TextBox10.Text, TextBox11.Text}
+        Dim fname() As String = {Path.Combine(folder, file)}
+        Dim ppos As Integer
+        For ppos = 0 To do_enable.GetUpperBound(0)
+            If do_enable(ppos) And to_mail_address(ppos) <> "" Then
+                Dim m As String = ""
+                send_attach_email(fname, TextBox15.Text & "(テストメール)", "メール生成時刻:" & Now & vbCrLf, to_mail_address(ppos), m)
+                write_log(to_mail_address(ppos) & ":" & m)
+            End If
+        Next
     End Sub
 
     Public Sub connect_test1()

@@ -110,11 +110,6 @@ Partial Public Class FrmTop
     Private Sub clear_animation_frame()
         Throw New NotImplementedException("issue 5")
     End Sub
-
-    ' ---- issue 6 ----
-    Public Function send_report(ByRef errmes As String, ByVal repstr As String, ByVal attach As String, ByVal email As String) As Boolean
-        Throw New NotImplementedException("issue 6")
-    End Function
 End Class
 
 Partial Public Class FrmMonitor

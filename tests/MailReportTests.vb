@@ -1,0 +1,152 @@
+''' <summary>
+''' A small SMTP listener on loopback for the mail tests; it keeps the DATA text of each message.
+''' </summary>
+Public Class SmtpListener
+    Private ReadOnly listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Public ReadOnly Messages As New Collections.Generic.List(Of String)
+    Public ReadOnly Port As Integer
+
+    Public Sub New()
+        listener.Start()
+        Port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        Dim t As New Threading.Thread(AddressOf Serve)
+        t.IsBackground = True
+        t.Start()
+    End Sub
+
+    Private Sub Serve()
+        Try
+            Do
+                Using c As Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                    Dim r As New StreamReader(c.GetStream(), Text.Encoding.ASCII)
+                    Dim w As New StreamWriter(c.GetStream(), Text.Encoding.ASCII)
+                    w.NewLine = vbCrLf
+                    w.AutoFlush = True
+                    w.WriteLine("220 test")
+                    Dim line As String = r.ReadLine()
+                    While line IsNot Nothing AndAlso Not line.ToUpper().StartsWith("QUIT")
+                        If line.ToUpper().StartsWith("DATA") Then
+                            w.WriteLine("354 go")
+                            Dim sb As New Text.StringBuilder
+                            line = r.ReadLine()
+                            While line IsNot Nothing AndAlso line <> "."
+                                sb.AppendLine(line)
+                                line = r.ReadLine()
+                            End While
+                            SyncLock Messages
+                                Messages.Add(sb.ToString())
+                            End SyncLock
+                        End If
+                        w.WriteLine("250 ok")
+                        line = r.ReadLine()
+                    End While
+                    w.WriteLine("221 bye")
+                End Using
+            Loop
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub [Stop]()
+        listener.Stop()
+    End Sub
+
+    ''' <summary>Points the mail tab at this listener, address slot 1 (a@b.c) enabled.</summary>
+    Public Sub Use(ByVal f As FrmTop)
+        f.TextBox18.Text = "127.0.0.1"
+        f.TextBox21.Text = Port.ToString()
+        f.CheckBox38.Checked = False
+        f.TextBox20.Text = "cam@test.local"
+        f.TextBox9.Text = "a@b.c"
+        f.CheckBox36.Checked = True
+    End Sub
+End Class
+
+Public Class MailReportTests
+    Private Shared Function Picture(ByVal folder As String, ByVal name As String) As String
+        Dim p As String = Path.Combine(folder, name)
+        Using b As New Bitmap(8, 8)
+            b.Save(p, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return p
+    End Function
+
+    ''' <summary>Brings the button's tab pages and panels to the front, enables it and clicks it.</summary>
+    Friend Shared Sub Click(ByVal b As Button)
+        Dim c As Control = b
+        While c IsNot Nothing
+            c.Visible = True
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        End While
+        b.Enabled = True
+        b.PerformClick()
+    End Sub
+
+    Friend Shared Sub WaitFor(ByVal cond As Func(Of Boolean))
+        Dim t As DateTime = Now.AddSeconds(15)
+        While Not cond() And Now < t
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub Md5_button_answers_the_challenge()
+        Dim f As FrmTop = StartProgram()
+        ' RFC 2195's example: challenge, user tim, password tanstaaftanstaaf.
+        f.TextBox36.Text = Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("<1896.697170952@postoffice.reston.mci.net>"))
+        f.TextBox16.Text = "tim"
+        f.TextBox17.Text = "tanstaaftanstaaf"
+        Click(f.Button52)
+        Assert.Equal("dGltIGI5MTNhNjAyYzdlZGE3YTQ5NWI0ZTZlNzMzNGQzODkw", f.TextBox37.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Report_mail_and_auto_delete_at_their_times()
+        Dim smtp As New SmtpListener
+        Dim f As FrmTop = StartProgram()
+        smtp.Use(f)
+        Dim pics As String = NewFolder()
+        Dim p1 As String = Picture(pics, "r1.jpg")
+        Dim p2 As String = Picture(pics, "r2.jpg")
+        f.TextBox31.Text = p1 & vbCrLf & p2 & vbCrLf
+        f.CheckBox84.Checked = True
+        f.CheckBox27.Checked = True
+        f.CheckBox72.Checked = True
+        f.CheckBox74.Checked = True
+        f.CheckBox71.Checked = True
+        f.DateTimePicker15.Value = Now
+        Dim images As String = NewFolder()
+        Dim old_file As String = Picture(images, "old.jpg")
+        File.SetLastWriteTime(old_file, Now.AddDays(-10))
+        Dim new_file As String = Picture(images, "new.jpg")
+        f.TextBox1.Text = images
+        f.NumericUpDown24.Value = 3
+        f.CheckBox64.Checked = True
+        f.DateTimePicker13.Value = Now
+        f.Timer4_Tick(Nothing, EventArgs.Empty)
+
+        Assert.Equal(1, smtp.Messages.Count)
+        Assert.Contains("r1.jpg", smtp.Messages(0))
+        Assert.Contains("r2.jpg", smtp.Messages(0))
+        Assert.Equal("", f.TextBox31.Text)
+        Assert.False(File.Exists(p1))
+        WaitFor(Function() Not File.Exists(old_file))
+        Assert.False(File.Exists(old_file))
+        Assert.True(File.Exists(new_file))
+        smtp.Stop()
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Report_without_addresses_fails_and_keeps_pictures()
+        Dim f As FrmTop = StartProgram()
+        Dim errmes As String = ""
+        f.CheckBox36.Checked = False
+        Assert.False(f.send_report(errmes, "x.jpg" & vbCrLf, "", ""))
+        Assert.Equal("レポートの送信先がありません", errmes)
+        f.Close()
+    End Sub
+End Class
