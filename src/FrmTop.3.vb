@@ -312,6 +312,366 @@ Partial Public Class FrmTop
 
     End Sub
 
+    'ベースキャプチャー(Timer1)を必要な時だけ動かす
+    Private Sub manage_base_capture()
+        ' Frames are needed by the interval, by motion detection and by the monitor's right view;
+        ' without the camera nothing is grabbed.
+        Dim flag As Boolean = False
+        If CameraRunning Then
+            If CheckBox12.Checked Or CheckBox46.Checked Or Not RadioButton33.Checked Then
+                flag = True
+            End If
+        End If
+        If flag Then
+            Timer1.Interval = CInt(NumericUpDown1.Value)
+        End If
+        Timer1.Enabled = flag
+    End Sub
+
+    'キャプチャーバッファを解放する(枚数はそのまま)
+    Private Sub clear_capture_frame()
+        If capture_struct Is Nothing Then
+            Exit Sub
+        End If
+        Dim i As Integer
+        For i = 0 To capture_struct.GetUpperBound(0)
+            If Not capture_struct(i).bmp Is Nothing Then
+                capture_struct(i).bmp.Dispose()
+            End If
+            capture_struct(i) = New CaptureStruct
+        Next
+        compare_same_times = 0
+    End Sub
+
+    'キャプチャーバッファをCaptureBufSize枚で作り直す
+    Private Sub redim_capture_frame()
+        clear_capture_frame()
+        ReDim capture_struct(CaptureBufSize - 1)
+    End Sub
+
+    'サンプルグラバーから現在のフレームを取り出す(カメラOFFの時はNothing)
+    Private Function get_capture_frame(ByRef arr() As Int32) As Bitmap
+        If mSmp Is Nothing Then
+            Return Nothing
+        End If
+        Dim size As Integer = 0
+        If mSmp.GetCurrentBuffer(size, IntPtr.Zero) <> 0 Or size <= 0 Then
+            Return Nothing
+        End If
+        Dim mt As New DirectShowDefine.AMMediaType
+        mSmp.GetConnectedMediaType(mt)
+        Dim width As Integer = mt.width
+        Dim height As Integer = mt.height
+        Dim raw(size - 1) As Byte
+        Dim ptr As IntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(size)
+        Try
+            mSmp.GetCurrentBuffer(size, ptr)
+            System.Runtime.InteropServices.Marshal.Copy(ptr, raw, 0, size)
+        Finally
+            System.Runtime.InteropServices.Marshal.FreeHGlobal(ptr)
+        End Try
+
+        ' 24ビット、下から上への行並び(stride = width * 3)を上から下のARGB配列にする
+        ReDim arr(width * height - 1)
+        Dim x As Integer
+        Dim y As Integer
+        Dim src_row As Integer
+        For y = 0 To height - 1
+            src_row = (height - 1 - y) * width * 3
+            For x = 0 To width - 1
+                arr(y * width + x) = rgb2argb(raw, src_row + x * 3)
+            Next
+        Next
+        Dim bmp As New Bitmap(width, height, Imaging.PixelFormat.Format32bppArgb)
+        copy_arr2bmp(bmp, arr)
+        Return bmp
+    End Function
+
+    Private Function same_frame(ByVal arr1() As Int32, ByVal arr2() As Int32) As Boolean
+        If arr1.Length <> arr2.Length Then
+            Return False
+        End If
+        Dim i As Integer
+        For i = 0 To arr1.GetUpperBound(0)
+            If arr1(i) <> arr2(i) Then
+                Return False
+            End If
+        Next
+        Return True
+    End Function
+
+    'ベースキャプチャー
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If Not CameraRunning Then
+            manage_base_capture()
+            Exit Sub
+        End If
+        Dim arr() As Int32 = Nothing
+        Dim bmp As Bitmap = get_capture_frame(arr)
+        If bmp Is Nothing Then
+            Exit Sub
+        End If
+
+        ' 更新の検証: an unchanged frame is dropped until CompareSameTimes frames in a row were
+        ' unchanged; then frames are taken as they come until the picture changes again.
+        If CheckBox90.Checked And Not raw_current_frame.arr Is Nothing Then
+            If same_frame(arr, raw_current_frame.arr) Then
+                If compare_same_times < CompareSameTimes Then
+                    compare_same_times = compare_same_times + 1
+                    DropFrameCounter = DropFrameCounter + 1
+                    bmp.Dispose()
+                    Exit Sub
+                End If
+            Else
+                compare_same_times = 0
+            End If
+        End If
+
+        Dim dt As Date = Now
+        Dim frame As New CaptureStruct
+        frame.bmp = bmp
+        frame.arr = arr
+        frame.dt = dt
+        frame.fname = dt.ToString("yyyyMMddHHmmssfff")
+        frame.timestamp = dt.ToString("yyyy/MM/dd HH:mm:ss")
+        frame.save_fname = ""
+
+        ' リングバッファ: the oldest frame drops out at index 0, the newest goes to the end.
+        Dim last As Integer = capture_struct.GetUpperBound(0)
+        If Not capture_struct(0).bmp Is Nothing Then
+            capture_struct(0).bmp.Dispose()
+        End If
+        Dim i As Integer
+        For i = 0 To last - 1
+            capture_struct(i) = capture_struct(i + 1)
+        Next
+        capture_struct(last) = frame
+
+        ' 直前・現在のフレーム(each holds its own bitmap, apart from the ring)
+        If Not raw_previous_frame.bmp Is Nothing Then
+            raw_previous_frame.bmp.Dispose()
+        End If
+        raw_previous_frame = raw_current_frame
+        raw_current_frame = frame
+        raw_current_frame.bmp = New Bitmap(bmp)
+
+        'モニターの右側の表示
+        If RadioButton31.Checked Then
+            frmMon.disp_view(New Bitmap(bmp))
+        ElseIf RadioButton32.Checked Then
+            frmMon.disp_view(get_processing_image(bmp))
+        End If
+
+        If CheckBox12.Checked Then
+            If dt >= interval_snap_date Then
+                interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                interval_picture(bmp, dt)
+            End If
+        End If
+    End Sub
+
+    '撮影[ボタン]
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+        Snap("", "", True)
+    End Sub
+
+    ''' <summary>
+    ''' Takes one picture from the camera: rotated, flipped, overlaid and stamped, saved under
+    ''' TextBox1's dated folders. folder and file return where it went ("" when the camera is off).
+    ''' </summary>
+    Public Sub Snap(ByRef folder As String, ByRef file As String, ByVal preview As Boolean)
+        folder = ""
+        file = ""
+        Dim arr() As Int32 = Nothing
+        Dim frame As Bitmap = get_capture_frame(arr)
+        If frame Is Nothing Then
+            write_log("カメラがOFFのため撮影できません")
+            Exit Sub
+        End If
+        Dim dt As Date = Now
+        Dim bmp As Bitmap = make_snap_image(frame, dt)
+        frame.Dispose()
+
+        save_snap_image(bmp, dt, True, folder, file)
+        TextBox30.Text = Path.Combine(folder, file)
+        write_log("撮影しました(" & TextBox30.Text & ")")
+
+        If CheckBox80.Checked Then
+            If Not frmServer.upload_pic_mail(folder, file) Then
+                write_log("画像を送信できませんでした(" & file & ")")
+            End If
+        End If
+
+        If preview Then
+            Dim f As New FrmPreview
+            f.show_picture(bmp, file, CInt(NumericUpDown2.Value))
+        Else
+            bmp.Dispose()
+        End If
+    End Sub
+
+    '回転・反転、画像ファイルの合成、文字の合成をした新しい画像を返す
+    Private Function make_snap_image(ByVal frame As Bitmap, ByVal dt As Date) As Bitmap
+        Dim bmp As New Bitmap(frame)
+        Dim rfip As RotateFlipType = RotateFlipType.RotateNoneFlipNone
+        If RadioButton17.Checked Then
+            rfip = RotateFlipType.Rotate90FlipNone
+        ElseIf RadioButton18.Checked Then
+            rfip = RotateFlipType.Rotate180FlipNone
+        ElseIf RadioButton19.Checked Then
+            rfip = RotateFlipType.Rotate270FlipNone
+        End If
+        bmp.RotateFlip(rfip)
+        If CheckBox23.Checked Then
+            bmp.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        End If
+        If CheckBox24.Checked Then
+            bmp.RotateFlip(RotateFlipType.RotateNoneFlipY)
+        End If
+
+        If CheckBox75.Checked Then
+            compose_picture(bmp, compose_capture_image, CSng(NumericUpDown31.Value) / 100)
+        End If
+
+        compose_string(bmp, _
+                       dt.ToString("yyyy/MM/dd HH:mm:ss"), _
+                       TextBox2.Text, _
+                       TextBox3.Text, _
+                       string_position(CheckBox4.Checked, RadioButton5.Checked, RadioButton6.Checked, RadioButton7.Checked, RadioButton8.Checked, RadioButton13.Checked), _
+                       string_position(CheckBox5.Checked, RadioButton1.Checked, RadioButton2.Checked, RadioButton3.Checked, RadioButton4.Checked, RadioButton14.Checked), _
+                       string_position(CheckBox6.Checked, RadioButton9.Checked, RadioButton10.Checked, RadioButton11.Checked, RadioButton12.Checked, RadioButton15.Checked), _
+                       get_border(CheckBox16, Label22, NumericUpDown3), _
+                       get_border(CheckBox21, Label23, NumericUpDown4), _
+                       get_border(CheckBox22, Label24, NumericUpDown5))
+        Return bmp
+    End Function
+
+    Private Function get_border(ByVal chk As CheckBox, ByVal color_label As Label, ByVal width As NumericUpDown) As BorderStruct
+        Dim b As BorderStruct
+        Dim argb As Integer
+        b.flag = chk.Checked
+        b.color = Color.Black
+        If Integer.TryParse(color_label.Text, argb) Then
+            b.color = Color.FromArgb(argb)
+        End If
+        b.width = CInt(width.Value)
+        Return b
+    End Function
+
+    '保存先: TextBox1\yyyyMMdd(\時(\分(\秒))) (dated=Falseの時はTextBox1の直下) に
+    'TextBox4 + yyyyMMddHHmmssfff . ComboBox1の形式
+    Private Sub save_snap_image(ByVal bmp As Bitmap, ByVal dt As Date, ByVal dated As Boolean, ByRef folder As String, ByRef file As String)
+        folder = TextBox1.Text
+        If dated Then
+            folder = Path.Combine(folder, dt.ToString("yyyyMMdd"))
+        End If
+        If dated And CheckBox1.Checked Then
+            folder = Path.Combine(folder, dt.ToString("HH"))
+        End If
+        If dated And CheckBox2.Checked Then
+            folder = Path.Combine(folder, dt.ToString("mm"))
+        End If
+        If dated And CheckBox3.Checked Then
+            folder = Path.Combine(folder, dt.ToString("ss"))
+        End If
+        Directory.CreateDirectory(folder)
+        Dim format As String = CStr(ComboBox1.SelectedItem)
+        If format Is Nothing Then
+            format = DF_IMAGE_DEFAULT_FORMAT
+        End If
+        file = TextBox4.Text & dt.ToString("yyyyMMddHHmmssfff") & "." & format.ToLower
+        save_image(bmp, Path.Combine(folder, file), format, TrackBar1.Value)
+    End Sub
+
+    ''' <summary>
+    ''' Saves bmp as format (JPG/JPEG with quality 0-100, BMP, PNG, GIF, TIF/TIFF; anything else as
+    ''' JPEG).
+    ''' </summary>
+    Public Sub save_image(ByVal bmp As Bitmap, ByVal fname As String, ByVal format As String, ByVal quality As Integer)
+        Select Case format.ToUpper
+            Case "BMP"
+                bmp.Save(fname, Imaging.ImageFormat.Bmp)
+            Case "PNG"
+                bmp.Save(fname, Imaging.ImageFormat.Png)
+            Case "GIF"
+                bmp.Save(fname, Imaging.ImageFormat.Gif)
+            Case "TIF", "TIFF"
+                bmp.Save(fname, Imaging.ImageFormat.Tiff)
+            Case Else
+                Dim codec As Imaging.ImageCodecInfo = Nothing
+                For Each c As Imaging.ImageCodecInfo In Imaging.ImageCodecInfo.GetImageEncoders()
+                    If c.FormatID = Imaging.ImageFormat.Jpeg.Guid Then
+                        codec = c
+                    End If
+                Next
+                Dim eps As New Imaging.EncoderParameters(1)
+                eps.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(quality))
+                bmp.Save(fname, codec, eps)
+                eps.Dispose()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' 画像処理: a new bitmap with the 画像処理 tab's net overlay, then grayscale, mosaic, sharp,
+    ''' soft, edge, two-value and negative, each when checked.
+    ''' </summary>
+    Public Function get_processing_image(ByVal src As Bitmap) As Bitmap
+        Dim bmp As New Bitmap(src)
+        If CheckBox70.Checked Then
+            compose_picture(bmp, compose_net_image, CSng(NumericUpDown28.Value) / 100)
+        End If
+        Dim w As Integer = bmp.Width
+        Dim h As Integer = bmp.Height
+        Dim arr() As Int32 = get_bmp2int32(bmp)
+        If CheckBox109.Checked Then
+            func_grayscale_arr32(arr, w, h, get_grayscale_mode())
+        End If
+        If CheckBox96.Checked Then
+            func_mozaic_arr32(arr, w, h, CInt(NumericUpDown38.Value), CInt(NumericUpDown40.Value))
+        End If
+        If CheckBox117.Checked Then
+            func_filter_arr32(arr, w, h, MASK_PATTERN.sharp)
+        End If
+        If CheckBox118.Checked Then
+            func_soft_arr32(arr, w, h)
+        End If
+        If CheckBox119.Checked Then
+            func_edge_arr32(arr, w, h)
+        End If
+        If CheckBox112.Checked Then
+            ' A picture already made gray is thresholded as it is.
+            func_2value_arr32(arr, w, h, 0, CInt(NumericUpDown46.Value), CheckBox109.Checked)
+        End If
+        If CheckBox114.Checked Then
+            func_nega_arr32(arr, w, h)
+        End If
+        copy_arr2bmp(bmp, arr)
+        Return bmp
+    End Function
+
+    ''' <summary>
+    ''' Writes file with overlay drawn over it at alpha beside it as compose_&lt;name&gt; and returns
+    ''' that name in temp_file for the caller to send and delete; temp_file stays "" when there is
+    ''' no overlay or the file cannot be read.
+    ''' </summary>
+    Public Sub compose_image(ByRef temp_file As String, ByVal file As String, ByVal overlay As Bitmap, ByVal alpha As Single)
+        temp_file = ""
+        If overlay Is Nothing Then
+            Exit Sub
+        End If
+        Dim org As Bitmap = draw_picture(file)
+        If org Is Nothing Then
+            Exit Sub
+        End If
+        Dim bmp As New Bitmap(org)
+        org.Dispose()
+        compose_picture(bmp, overlay, alpha)
+        Dim fname As String = Path.Combine(Path.GetDirectoryName(file), "compose_" & Path.GetFileName(file))
+        save_image(bmp, fname, Path.GetExtension(file).TrimStart("."c), TrackBar1.Value)
+        bmp.Dispose()
+        temp_file = fname
+    End Sub
+
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         Dim str As String = "詳細設定"
         Dim flag As Boolean = False
@@ -640,6 +1000,9 @@ Partial Public Class FrmTop
                     frmMon.disp_view(Nothing)
                 End If
             End If
+
+            ' The right view needs frames unless it is hidden.
+            manage_base_capture()
         End If
 
         If sender.GetType().Name = "NumericUpDown" Then

@@ -378,6 +378,79 @@ Partial Public Class FrmTop
         manage_base_capture()
     End Sub
 
+    'インターバル撮影の開始・停止
+    Private Sub IntervalSnap(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
+        If CheckBox12.Checked And CameraRunning Then
+            ' The first picture is taken at the next base capture, then one every NumericUpDown29 s.
+            interval_snap_date = Now
+            frmStat.is_interval = True
+            set_user_interval_led(get_interval_color("on", True))
+            write_log(NumericUpDown29.Value & "秒間隔でインターバル撮影を開始します")
+        Else
+            frmStat.is_interval = False
+            set_user_interval_led(get_interval_color("off", True))
+            If CameraRunning Then
+                write_log("インターバル撮影を停止します")
+            End If
+        End If
+        manage_base_capture()
+    End Sub
+
+    'インターバル撮影1回分: 保存(CheckBox132、画像処理はCheckBox134)、メール(CheckBox131)、送信(CheckBox79)
+    Private Sub interval_picture(ByVal frame As Bitmap, ByVal dt As Date)
+        user_interval_led = Not user_interval_led
+        set_user_interval_led(get_interval_color("on", user_interval_led))
+        If Not (CheckBox132.Checked Or CheckBox131.Checked Or CheckBox79.Checked) Then
+            Exit Sub
+        End If
+
+        Dim bmp As Bitmap = make_snap_image(frame, dt)
+        If CheckBox134.Checked Then
+            Dim processed As Bitmap = get_processing_image(bmp)
+            bmp.Dispose()
+            bmp = processed
+        End If
+        ' Not kept: written straight under TextBox1 for the mail and the upload, then deleted.
+        Dim folder As String = ""
+        Dim fname As String = ""
+        save_snap_image(bmp, dt, CheckBox132.Checked, folder, fname)
+        bmp.Dispose()
+        Dim fullpath As String = Path.Combine(folder, fname)
+        If CheckBox132.Checked Then
+            write_log("インターバル撮影しました(" & fullpath & ")")
+        End If
+
+        If CheckBox131.Checked Then
+            send_interval_picture(fullpath)
+        End If
+        If CheckBox79.Checked Then
+            If Not frmServer.upload_pic_mail(folder, fname) Then
+                write_log("画像を送信できませんでした(" & fname & ")")
+            End If
+        End If
+        If Not CheckBox132.Checked Then
+            File.Delete(fullpath)
+        End If
+    End Sub
+
+    Private Sub set_user_interval_led(ByVal c As Color)
+        Label19.BackColor = c
+    End Sub
+
+    ''' <summary>
+    ''' "on": Lime, or Green when flag is False (the LED blinks at each interval picture); any
+    ''' other state: LightGray.
+    ''' </summary>
+    Private Function get_interval_color(ByVal state As String, ByVal flag As Boolean) As Color
+        If state = "on" Then
+            If flag Then
+                Return Color.Lime
+            End If
+            Return Color.Green
+        End If
+        Return Color.LightGray
+    End Function
+
     Public Sub write_log_file(ByVal msg As String)
         Dim lfp As String
         lfp = Path.Combine(ApplicationPath, ApplicationLogCurrent)

@@ -283,6 +283,7 @@ Partial Public Class FrmTop
     Private init_flag As Boolean
     Private base_interval_led As Boolean  '基本タイマー
     Private user_interval_led As Boolean  'ユーザー指定タイマー
+    Private interval_snap_date As DateTime 'インターバル撮影の次の時刻
     ''' <summary>
     ''' This holds a reference to a label. Writing to it changes that label wherever it is shown.
     ''' </summary>

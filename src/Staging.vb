@@ -68,32 +68,6 @@ Partial Public Class FrmTop
         Throw New NotImplementedException("issue 3")
     End Sub
 
-    ' ---- issue 4 ----
-    Public Sub Snap(ByRef folder As String, ByRef file As String, ByVal preview As Boolean)
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Public Sub compose_image(ByRef temp_file As String, ByVal file As String, ByVal overlay As Bitmap, ByVal alpha As Single)
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Private Sub IntervalSnap(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Private Sub manage_base_capture()
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Private Sub clear_capture_frame()
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Private Sub redim_capture_frame()
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Private Sub set_user_interval_led(ByVal c As Color)
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Private Function get_interval_color(ByVal state As String, ByVal flag As Boolean) As Color
-        Throw New NotImplementedException("issue 4")
-    End Function
-
     ' ---- issue 5 ----
     Private Sub alert_detect_result(ByVal flag As Boolean, ByVal fname As String, ByVal bmp As Bitmap, ByRef k As String, ByRef h As String, ByVal reset As Boolean)
         Throw New NotImplementedException("issue 5")
