@@ -1,0 +1,52 @@
+''' <summary>
+''' Issue 4: snapshot, base capture and interval, image processing.
+''' </summary>
+Public Class CaptureTests
+
+    Private Shared Function Plain(ByVal c As Color) As Bitmap
+        Dim bmp As New Bitmap(16, 12)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(c)
+        End Using
+        Return bmp
+    End Function
+
+    <Fact>
+    Public Sub Processing_option_changes_the_processed_image()
+        Dim f As FrmTop = StartProgram()
+        Dim src As Bitmap = Plain(Color.FromArgb(255, 10, 20, 30))
+        f.CheckBox114.Checked = True
+        Dim nega As Bitmap = f.get_processing_image(src)
+        Assert.Equal(Color.FromArgb(255, 245, 235, 225).ToArgb, nega.GetPixel(3, 3).ToArgb)
+        f.CheckBox114.Checked = False
+        f.CheckBox112.Checked = True
+        f.NumericUpDown46.Value = 100
+        Dim two As Bitmap = f.get_processing_image(src)
+        Assert.Equal(Color.Black.ToArgb, two.GetPixel(3, 3).ToArgb)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Compose_image_writes_an_overlaid_copy_beside_the_file()
+        Dim f As FrmTop = StartProgram()
+        Dim pic As String = Path.Combine(NewFolder(), "a.png")
+        Plain(Color.Blue).Save(pic, Imaging.ImageFormat.Png)
+        Dim temp As String = ""
+        f.compose_image(temp, pic, Plain(Color.Red), 1.0F)
+        Assert.Equal(Path.Combine(Path.GetDirectoryName(pic), "compose_a.png"), temp)
+        Using b As New Bitmap(temp)
+            Assert.Equal(Color.Red.ToArgb, b.GetPixel(5, 5).ToArgb)
+        End Using
+        f.compose_image(temp, pic, Nothing, 1.0F)
+        Assert.Equal("", temp)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Buffer_size_resizes_the_capture_ring_while_the_camera_is_off()
+        Dim f As FrmTop = StartProgram()
+        f.NumericUpDown35.Value = 7
+        Assert.Equal(7, f.capture_struct.Length)
+        f.Close()
+    End Sub
+End Class
