@@ -34,6 +34,11 @@ Partial Public Class FrmTop
         frmMon.Form.Left = _form.Left
     End Sub
 
+    ' モニター画面のタイトル(カメラ名と出力サイズ)
+    Public Function get_camera_text() As String
+        Return String.Format("{0} {1} {2}", TextBox2.Text, TextBox5.Text, TextBox7.Text).Trim()
+    End Function
+
     'フォント設定[ボタン]
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'フォントダイアローグの設定

@@ -295,4 +295,78 @@ Partial Public Class FrmTop
         Return width
     End Function
 
+    ''' <summary>
+    ''' 文字列の表示位置(compose_stringの位置番号)を得る。flagがFalseなら0(表示しない)、
+    ''' それ以外はチェックされたラジオボタンr1～r5(左上,左下,右上,右下,中央)の順に1～5。
+    ''' </summary>
+    Private Function string_position(ByVal flag As Boolean, ByVal r1 As Boolean, ByVal r2 As Boolean, ByVal r3 As Boolean, ByVal r4 As Boolean, ByVal r5 As Boolean) As Integer
+        If Not flag Then Return 0
+        Dim list() As Boolean = {r1, r2, r3, r4, r5}
+        For i As Integer = 0 To list.Length - 1
+            If list(i) Then Return i + 1
+        Next
+        Return 0
+    End Function
+
+    ' 文字列の表示位置(1～5)をラジオボタンに反映する
+    Private Sub set_radio_position(ByVal pos As Integer, ByVal r1 As RadioButton, ByVal r2 As RadioButton, ByVal r3 As RadioButton, ByVal r4 As RadioButton, ByVal r5 As RadioButton)
+        Dim list() As RadioButton = {r1, r2, r3, r4, r5}
+        If pos >= 1 And pos <= list.Length Then
+            list(pos - 1).Checked = True
+        End If
+    End Sub
+
+    ' 回転角度(0,90,180,270)
+    Private Function get_rotate_value() As Integer
+        If RadioButton17.Checked Then Return 90
+        If RadioButton18.Checked Then Return 180
+        If RadioButton19.Checked Then Return 270
+        Return 0
+    End Function
+
+    Private Sub set_rotate_value(ByVal v As Integer)
+        Select Case v
+            Case 90
+                RadioButton17.Checked = True
+            Case 180
+                RadioButton18.Checked = True
+            Case 270
+                RadioButton19.Checked = True
+            Case Else
+                RadioButton16.Checked = True
+        End Select
+    End Sub
+
+    ' グレイスケール合成方法(0:高品位 1:通常 2:赤 3:緑 4:青)
+    Private Function get_grayscale_mode() As Integer
+        Dim list() As RadioButton = {RadioButton34, RadioButton35, RadioButton36, RadioButton37, RadioButton38}
+        For i As Integer = 0 To list.Length - 1
+            If list(i).Checked Then Return i
+        Next
+        Return 0
+    End Function
+
+    Private Sub set_grayscale_mode(ByVal v As Integer)
+        Dim list() As RadioButton = {RadioButton34, RadioButton35, RadioButton36, RadioButton37, RadioButton38}
+        If v < 0 Or v >= list.Length Then v = 0
+        list(v).Checked = True
+    End Sub
+
+    ' リストボックスの時刻をカンマ区切りの文字列にする
+    Private Function get_listbox_time_str(ByVal lb As ListBox) As String
+        Dim list As New List(Of String)
+        For Each item As Object In lb.Items
+            list.Add(CStr(item))
+        Next
+        Return String.Join(",", list.ToArray())
+    End Function
+
+    ' カンマ区切りの時刻をリストボックスに設定する
+    Private Sub set_listbox_time_str(ByVal lb As ListBox, ByVal str As String)
+        lb.Items.Clear()
+        For Each item As String In Split(str, ",")
+            If item.Trim() <> "" Then lb.Items.Add(item.Trim())
+        Next
+    End Sub
+
 End Class

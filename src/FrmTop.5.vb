@@ -5,6 +5,36 @@ Partial Public Class FrmTop
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' 設定ファイルを読み込んで設定キャッシュに反映する。init_profileのキーと、motion.sum.intの数だけの
+    ''' 検知領域のキーを読む。ファイルがなければFalse。
+    ''' </summary>
+    Public Function read_profile(ByVal no As Integer) As Boolean
+        Dim profile_filename As String = Path.Combine(ApplicationPath, String.Format("{0:S}_{1:D}.ini", ApplicationName, no))
+        Dim table As Hashtable = init_profile()
+        Dim keys(table.Count - 1) As String
+        table.Keys.CopyTo(keys, 0)
+        If Not lib_common.read_ini_file(profile_filename, keys, table) Then Return False
+
+        ' 検知領域別の設定
+        Dim names() As String = {"x.int", "y.int", "width.int", "height.int", "name.str", "enabled_flag.bool", _
+                                 "intensity_flag.bool", "precision.int", "level.int", "point_sum.int", _
+                                 "point_sum_detect.int", "layer_index.int"}
+        Dim area_keys As New List(Of String)
+        For i As Integer = 0 To CInt(table("motion.sum.int")) - 1
+            For Each name As String In names
+                area_keys.Add("motion" & CStr(i) & "." & name)
+            Next
+        Next
+        If area_keys.Count > 0 Then
+            lib_common.read_ini_file(profile_filename, area_keys.ToArray(), table)
+        End If
+
+        table.Item("_file_flag") = True
+        InitValue.Item(no) = table
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Fills the main window's controls from the stored profile numbered no. Returns False for an
     ''' unknown profile number and True once every section has been applied.
     ''' </summary>

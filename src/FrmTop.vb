@@ -388,4 +388,102 @@ Partial Public Class FrmTop
     ''' This entry is bound from the same DLL, so the same loading and bitness rules apply.
     ''' </summary>
     Public Declare Function add Lib "median32.dll" (ByVal a As Integer, ByVal b As Integer) As Integer
+
+    ''' <summary>
+    ''' 起動時の処理。子ウィンドウを作成し、設定ファイルを読み込んでプロファイル0を選択した後、
+    ''' 起動タブの指定に従ってカメラ・モニター・撮影・インターバル・動き検出を開始する。
+    ''' </summary>
+    Private Sub FrmTop_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        _form = Me
+
+        ' 子ウィンドウ
+        frmMon = New FrmMonitor
+        frmMon.p_form = Me
+        frmServer = New FrmSnapServer
+        frmServer.p_form = Me
+        globalServer = frmServer
+        frmServer.Timer1.Enabled = True
+        frmStat = New FrmStatistics
+        frmMovingResult = New FrmMotionDetect
+        detect_mciplayclass = New MciPlayClass
+
+        ' 画像の保存形式
+        ComboBox1.Items.AddRange(New Object() {"JPG", "PNG", "BMP", "GIF"})
+        ComboBox1.SelectedItem = DF_IMAGE_DEFAULT_FORMAT
+
+        ' ライセンス
+        If ApplicationLicenseMode Then
+            Label143.Text = "製品版"
+        Else
+            Label143.Text = "評価版"
+        End If
+
+        ' モニター画面の時刻表示
+        label_time = frmMon.Label35
+        Timer2.Interval = 1000
+        Timer2.Enabled = True
+
+        ' 設定ファイル(ApplicationName_番号.ini)をすべて読み込む
+        InitValue.Clear()
+        Dim numbers As New List(Of Integer)
+        numbers.Add(0)
+        For Each fname As String In IO.Directory.GetFiles(ApplicationPath, ApplicationName & "_*.ini")
+            Dim no As Integer
+            Dim s As String = IO.Path.GetFileNameWithoutExtension(fname).Substring(ApplicationName.Length + 1)
+            If Integer.TryParse(s, no) AndAlso no >= 0 AndAlso read_profile(no) Then
+                If Not numbers.Contains(no) Then numbers.Add(no)
+            End If
+        Next
+        numbers.Sort()
+        ComboBox2.Items.Clear()
+        For Each no As Integer In numbers
+            ComboBox2.Items.Add(no)
+        Next
+
+        ' プロファイル0を選択する(ファイルがなければ初期値で作成して保存する)
+        flag_profile_combo = True
+        ComboBox2.SelectedItem = 0
+
+        ' 設定パネルを表示する
+        Button4_Click(Button4, EventArgs.Empty)
+
+        write_log("起動しました")
+
+        ' 起動時の動作
+        If CheckBox9.Checked Then CheckBox10.Checked = True
+        If CheckBox7.Checked Then set_monitor_flag(True)
+        If CheckBox8.Checked Then Snap("", "", False)
+        If CheckBox14.Checked Then CheckBox12.Checked = True
+        If CheckBox37.Checked Then CheckBox46.Checked = True
+    End Sub
+
+    ' 終了時にカメラとサーバーを止め、子ウィンドウを閉じる
+    Private Sub FrmTop_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Timer2.Enabled = False
+        If CheckBox10.Checked Then CheckBox10.Checked = False
+        If frmServer Is Nothing Then Exit Sub
+        frmServer.Timer1.Enabled = False
+        If frmServer.isRunning Then frmServer.isRunning = False
+        frmMon.Dispose()
+        frmServer.Dispose()
+        frmStat.Dispose()
+        frmMovingResult.Dispose()
+    End Sub
+
+    ' 設定表示[ボタン]
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Panel_config.Visible = Not Panel_config.Visible
+        If Panel_config.Visible Then
+            Button4.Text = "設定非表示"
+            Me.ClientSize = New Size(Me.ClientSize.Width, Panel2.Height + Panel_config.Height)
+        Else
+            Button4.Text = "設定表示"
+            Me.ClientSize = New Size(Me.ClientSize.Width, Panel2.Height)
+        End If
+    End Sub
+
+    ' モニター画面の時刻を更新する
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        label_time.Text = Now.ToString("yyyy/MM/dd HH:mm:ss")
+    End Sub
 End Class

@@ -23,7 +23,6 @@ Public Class SplashForm
 
     Private Shared Sub Application_Idle(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not _form Is Nothing Then
-            MessageBox.Show("called Application idle")
             If Not _form.IsDisposed Then
                 _form.Close()
             End If

@@ -1,56 +1,7 @@
 ' Staging only: members that open issues still owe. Each throws NotImplementedException naming
 ' its issue until that issue writes it where it belongs; this file goes when it is empty.
 
-' ---- issue 2 ----
-Public Class FrmStatistics
-    Inherits System.Windows.Forms.Form
-    Public _form As FrmStatistics
-    Public Property is_interval() As Boolean
-        Get
-            Throw New NotImplementedException("issue 2")
-        End Get
-        Set(ByVal value As Boolean)
-            Throw New NotImplementedException("issue 2")
-        End Set
-    End Property
-    Public Sub show_change(ByVal btn As Button)
-        Throw New NotImplementedException("issue 2")
-    End Sub
-    Public Function is_visible() As Boolean
-        Throw New NotImplementedException("issue 2")
-    End Function
-End Class
-
 Partial Public Class FrmTop
-    ' ---- issue 2 ----
-    Public Function get_camera_text() As String
-        Throw New NotImplementedException("issue 2")
-    End Function
-    Private Function string_position(ByVal a As Boolean, ByVal b As Boolean, ByVal c As Boolean, ByVal d As Boolean, ByVal e As Boolean, ByVal f As Boolean) As Integer
-        Throw New NotImplementedException("issue 2")
-    End Function
-    Private Sub set_radio_position(ByVal v As Integer, ByVal r1 As RadioButton, ByVal r2 As RadioButton, ByVal r3 As RadioButton, ByVal r4 As RadioButton, ByVal r5 As RadioButton)
-        Throw New NotImplementedException("issue 2")
-    End Sub
-    Private Sub set_rotate_value(ByVal v As Integer)
-        Throw New NotImplementedException("issue 2")
-    End Sub
-    Private Function get_rotate_value() As Integer
-        Throw New NotImplementedException("issue 2")
-    End Function
-    Private Sub set_grayscale_mode(ByVal v As Integer)
-        Throw New NotImplementedException("issue 2")
-    End Sub
-    Private Function get_grayscale_mode() As Integer
-        Throw New NotImplementedException("issue 2")
-    End Function
-    Private Sub set_listbox_time_str(ByVal lb As ListBox, ByVal s As String)
-        Throw New NotImplementedException("issue 2")
-    End Sub
-    Private Function get_listbox_time_str(ByVal lb As ListBox) As String
-        Throw New NotImplementedException("issue 2")
-    End Function
-
     ' ---- issue 3 ----
     Private Sub CreateGraph(ByRef pGraph As DirectShowDefine.IGraphBuilder, ByVal pin As DirectShowDefine.IPin)
         Throw New NotImplementedException("issue 3")

@@ -816,6 +816,63 @@ Partial Public Class FrmTop
         do_save_button()
     End Sub
 
+    ''' <summary>
+    ''' 読込ボタン: 現在のプロファイルの設定ファイルを読み直して画面に反映する
+    ''' </summary>
+    Private Sub Button59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button59.Click
+        If Not read_profile(ApplicationCurrentProfile) Then
+            MessageBox.Show("プロファイル番号(" & ApplicationCurrentProfile & ")の設定ファイルを読み込めませんでした", ApplicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        flag_change_panel = False
+        load_profile(ApplicationCurrentProfile)
+        flag_change_panel = True
+        frmMon.Text = get_camera_text()
+        disable_save()
+    End Sub
 
+    ''' <summary>
+    ''' 書込ボタン: 設定キャッシュのすべてのプロファイルをそれぞれの設定ファイルに書き込む
+    ''' </summary>
+    Private Sub Button55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button55.Click
+        ' 現在のプロファイルは画面の内容をキャッシュに反映してから書き込む
+        save_profile2InitValue(ApplicationCurrentProfile)
+        Dim failed As String = ""
+        For Each no As Integer In New ArrayList(InitValue.Keys)
+            Dim table As Hashtable = CType(InitValue.Item(no), Hashtable)
+            Dim profile_filename As String = Path.Combine(ApplicationPath, String.Format("{0:S}_{1:D}.ini", ApplicationName, no))
+            If lib_common.write_ini_file(profile_filename, table) Then
+                table.Item("_file_flag") = True
+                table.Remove("_init_flag")
+            Else
+                failed = failed & " " & no
+            End If
+        Next
+        If failed <> "" Then
+            MessageBox.Show("プロファイル番号(" & failed.Trim() & ")の設定情報を書き込めませんでした", ApplicationName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            disable_save()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' タイマー情報ボタン: 各タイマーの状態を表示する
+    ''' </summary>
+    Private Sub Button63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button63.Click
+        MessageBox.Show(get_timer_info(), ApplicationName)
+    End Sub
+
+    Function get_timer_info() As String
+        Dim timers() As System.Windows.Forms.Timer = {Timer1, Timer2, Timer3, Timer4, Timer5, frmServer.Timer1}
+        Dim names() As String = {"基本キャプチャ(Timer1)", "時刻表示(Timer2)", "スケジュール(Timer3)", _
+                                 "レポート・自動削除(Timer4)", "検知領域表示(Timer5)", "静止画サーバー(Timer1)"}
+        Dim ret As String = ""
+        For i As Integer = 0 To timers.Length - 1
+            Dim state As String = "停止中"
+            If timers(i).Enabled Then state = "動作中"
+            ret &= String.Format("{0}:{1}({2}ミリ秒)", names(i), state, timers(i).Interval) & vbCrLf
+        Next
+        Return ret
+    End Function
 
 End Class
