@@ -447,8 +447,6 @@ Partial Public Class FrmTop
         ' 設定パネルを表示する
         Button4_Click(Button4, EventArgs.Empty)
 
-        write_log("起動しました")
-
         ' 起動時の動作
         If CheckBox9.Checked Then CheckBox10.Checked = True
         If CheckBox7.Checked Then set_monitor_flag(True)
