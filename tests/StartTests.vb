@@ -84,6 +84,27 @@ Public Class StartTests
         mon.Button2.PerformClick()
         Assert.False(f.frmStat.is_visible())
         Assert.Equal("統計情報ON", mon.Button2.Text)
+        ' Timer2 keeps the monitor's clock current.
+        Dim until As Date = Now.AddSeconds(3)
+        While Not mon.Label35.Text.StartsWith(Now.ToString("yyyy/MM/dd")) And Now < until
+            Application.DoEvents()
+        End While
+        Assert.StartsWith(Now.ToString("yyyy/MM/dd"), mon.Label35.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Reload_button_rereads_the_profile_file()
+        Dim folder As String = NewFolder()
+        Dim f As FrmTop = StartProgram(folder)
+        f.Button13.PerformClick() ' 詳細設定: shows 読込
+        f.TextBox4.Text = "zero_"
+        f.Button6.PerformClick()
+        Dim fname As String = ProfileFile(folder, 0)
+        File.WriteAllText(fname, File.ReadAllText(fname).Replace("header=zero_", "header=one_"))
+        f.Button59.PerformClick()
+        Assert.Equal("one_", f.TextBox4.Text)
+        Assert.False(f.Button6.Enabled)
         f.Close()
     End Sub
 End Class
