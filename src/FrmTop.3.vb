@@ -1275,7 +1275,7 @@ Partial Public Class FrmTop
         If CheckBox71.Checked Then
             For Each s In ListBox1.Items
                 If is_timer_time(CDate(s), last, cur) Then
-                    report_snap()
+                    timer_picture(True)
                 End If
             Next
             If is_timer_time(DateTimePicker15.Value, last, cur) Then
@@ -1285,10 +1285,7 @@ Partial Public Class FrmTop
         If CheckBox78.Checked Then
             For Each s In ListBox2.Items
                 If is_timer_time(CDate(s), last, cur) Then
-                    Dim folder As String = ""
-                    Dim file As String = ""
-                    Snap(folder, file, False)
-                    upload_pic_mail(folder, file)
+                    timer_picture(False)
                 End If
             Next
         End If
@@ -1301,28 +1298,41 @@ Partial Public Class FrmTop
     End Sub
 
     ''' <summary>
-    ''' Takes a report picture (saved like the others in TextBox1's folder), lists it in TextBox31
-    ''' for the report mail and, with CheckBox18, uploads it to pic_mail.
+    ''' Takes a picture as Snap does. A report picture (report True) is processed with CheckBox136,
+    ''' kept in TextBox1's dated folders, listed in TextBox31 for the report mail and uploaded to
+    ''' pic_mail with CheckBox18; a pic_mail time's picture is written under TextBox1, uploaded and
+    ''' deleted.
     ''' </summary>
-    Private Sub report_snap()
-        Dim folder As String = ""
-        Dim file As String = ""
-        Snap(folder, file, False)
-        If file = "" Then
+    Private Sub timer_picture(ByVal report As Boolean)
+        Dim arr() As Int32 = Nothing
+        Dim frame As Bitmap = get_capture_frame(arr)
+        If frame Is Nothing Then
+            write_log("カメラがOFFのため撮影できません")
             Exit Sub
         End If
-        TextBox31.Text = TextBox31.Text & Path.Combine(folder, file) & vbCrLf
-        write_log("レポート用の画像を撮影しました(" & file & ")")
-        If CheckBox18.Checked Then
-            upload_pic_mail(folder, file)
+        Dim dt As Date = Now
+        Dim bmp As Bitmap = make_snap_image(frame, dt)
+        frame.Dispose()
+        If report And CheckBox136.Checked Then
+            Dim processed As Bitmap = get_processing_image(bmp)
+            bmp.Dispose()
+            bmp = processed
         End If
-    End Sub
-
-    Private Sub upload_pic_mail(ByVal folder As String, ByVal file As String)
-        If frmServer.upload_pic_mail(folder, file) Then
-            write_log("pic_mailに画像を送信しました(" & file & ")")
-        Else
-            write_log("pic_mailへの画像送信に失敗しました(" & file & ")")
+        Dim folder As String = ""
+        Dim file As String = ""
+        save_snap_image(bmp, dt, report, folder, file)
+        bmp.Dispose()
+        If report Then
+            TextBox31.Text = TextBox31.Text & Path.Combine(folder, file) & vbCrLf
+            write_log("レポート用の画像を撮影しました(" & file & ")")
+        End If
+        If report = False Or CheckBox18.Checked Then
+            If Not frmServer.upload_pic_mail(folder, file) Then
+                write_log("画像を送信できませんでした(" & file & ")")
+            End If
+        End If
+        If report = False Then
+            System.IO.File.Delete(Path.Combine(folder, file))
         End If
     End Sub
 
