@@ -1353,23 +1353,34 @@ Partial Public Class FrmTop
             Exit Sub
         End If
         If scheduled Then
-            Try
-                If CheckBox116.Checked Then
+            If CheckBox116.Checked Then
+                Try
                     File.Create(log_file).Close()
-                End If
-                If CheckBox74.Checked Then
-                    For Each f As String In TextBox31.Lines
-                        If f <> "" And File.Exists(f) Then
-                            File.Delete(f)
-                        End If
-                    Next
+                Catch ex As Exception
+                End Try
+            End If
+            If CheckBox74.Checked Then
+                delete_report_pictures()
+            End If
+            TextBox31.Text = ""
+        End If
+        write_log("レポートを送信しました")
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the report pictures listed in TextBox31: after the scheduled report and, with
+    ''' CheckBox74, when the program ends (Label162).
+    ''' </summary>
+    Private Sub delete_report_pictures()
+        For Each f As String In TextBox31.Lines
+            Try
+                If f <> "" And File.Exists(f) Then
+                    File.Delete(f)
                 End If
             Catch ex As Exception
                 write_log(ex.Message)
             End Try
-            TextBox31.Text = ""
-        End If
-        write_log("レポートを送信しました")
+        Next
     End Sub
 
     Private Sub Button62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button62.Click

@@ -541,6 +541,10 @@ Partial Public Class FrmTop
             ' Fallback used when the stored port is missing or outside NumericUpDown27's range.
             NumericUpDown27.Value = CInt(48918)
         End Try
+        ' TextBoxChanged does not run while a profile loads, so the server follows the flag here.
+        If frmServer.isRunning <> CheckBox17.Checked Then
+            frmServer.isRunning = CheckBox17.Checked
+        End If
         TextBox22.Text = TmpConf("server.snap_email.str")
         CheckBox78.Checked = TmpConf("server.pic_time_flag.bool")
         ' Both time lists, ListBox2 and ListBox1, are filled from a single stored string each

@@ -458,6 +458,7 @@ Partial Public Class FrmTop
     ' 終了時にカメラとサーバーを止め、子ウィンドウを閉じる
     Private Sub FrmTop_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Timer2.Enabled = False
+        If CheckBox74.Checked Then delete_report_pictures()
         If CheckBox10.Checked Then CheckBox10.Checked = False
         If frmServer Is Nothing Then Exit Sub
         frmServer.Timer1.Enabled = False
