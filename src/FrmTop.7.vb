@@ -827,7 +827,6 @@ Partial Public Class FrmTop
         Dim file As String = ""
         Snap(folder, file, False)
         If file = "" Then
-            write_log("画像を撮影できませんでした")
             Exit Sub
         End If
         Dim do_enable() As Boolean = {CheckBox36.Checked, CheckBox35.Checked, CheckBox34.Checked}
