@@ -1392,6 +1392,11 @@ Partial Public Class FrmTop
     ''' it finds and closes itself; otherwise it waits for its 削除する button.
     ''' </summary>
     Private Sub delete_old_files(ByVal folder As String, ByVal days As Integer, ByVal auto As Boolean)
+        ' FrmDeleteFiles' search leaves its window open without a word when the folder is missing.
+        If Not Directory.Exists(folder) Then
+            write_log("フォルダーがありません(" & folder & ")")
+            Exit Sub
+        End If
         Dim f As New FrmDeleteFiles
         f.p_form = Me
         f.global_auto_delete = auto
