@@ -62,6 +62,68 @@ Public Class FrmMotionDetect
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Hide()
     End Sub
+
+    Private _p_form As FrmTop = Nothing
+    Public Property p_form() As FrmTop
+        Get
+            Return _p_form
+        End Get
+        Set(ByVal value As FrmTop)
+            _p_form = value
+        End Set
+    End Property
+
+    'フォルダを開く: the folder motion pictures are saved to (the main window's TextBox38)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If _p_form Is Nothing Then Exit Sub
+        Dim folder As String = _p_form.TextBox38.Text
+        If IO.Directory.Exists(folder) Then
+            Try
+                System.Diagnostics.Process.Start(folder)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    '名前を付けて保存
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim s As New SaveFileDialog()
+        s.Filter = "PNG(*.png)|*.png|JPEG(*.jpg)|*.jpg|BMP(*.bmp)|*.bmp"
+        s.FileName = "motion_" & Now.ToString("yyyyMMdd") & ".png"
+        If s.ShowDialog() = DialogResult.OK Then
+            save_grid(s.FileName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves the grid (Panel1: hour titles, the 96 cells and the legend in their colours) as a
+    ''' picture, in the format the file's extension names (JPEG, BMP), PNG otherwise. The labels
+    ''' are drawn one by one, as the panel shows them.
+    ''' </summary>
+    Public Sub save_grid(ByVal fname As String)
+        Using bmp As New Bitmap(Panel1.Width, Panel1.Height), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Panel1.BackColor)
+            For Each c As Control In Panel1.Controls
+                If c.Visible Then
+                    Using b As New SolidBrush(c.BackColor)
+                        g.FillRectangle(b, c.Bounds)
+                    End Using
+                    g.DrawString(c.Text, c.Font, Brushes.Black, c.Left, c.Top)
+                    If TypeOf c Is Label AndAlso CType(c, Label).BorderStyle <> BorderStyle.None Then
+                        g.DrawRectangle(Pens.Black, c.Left, c.Top, c.Width - 1, c.Height - 1)
+                    End If
+                End If
+            Next
+            Select Case IO.Path.GetExtension(fname).ToLower()
+                Case ".jpg", ".jpeg"
+                    bmp.Save(fname, Imaging.ImageFormat.Jpeg)
+                Case ".bmp"
+                    bmp.Save(fname, Imaging.ImageFormat.Bmp)
+                Case Else
+                    bmp.Save(fname, Imaging.ImageFormat.Png)
+            End Select
+        End Using
+    End Sub
     Private Sub Label_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim targetLabel As Label
         targetLabel = CType(sender, Label)

@@ -35,7 +35,7 @@ Partial Public Class FrmTop
     End Sub
 
     'フォント設定[ボタン]
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click, Button8.Click, Button9.Click
         'フォントダイアローグの設定
         FontDialog1.ShowColor = True
         FontDialog1.ShowEffects = True

@@ -190,7 +190,7 @@ Partial Public Class FrmTop
         profile_hash.Item("motion.compose_time.bool") = False
         profile_hash.Item("motion.copy_image.bool") = False
         profile_hash.Item("motion.copy_image_path.str") = ""
-        profile_hash.Item("motion.format.str") = "JPG"
+        profile_hash.Item("motion.format.str") = "JPEG"
         profile_hash.Item("motion.quality.int") = DF_JPEG_DEFAULT_QUALITY
         profile_hash.Item("motion.rotate_flag.bool") = False
         ' 240 by 180 gives a 4:3 thumbnail, because 240 / 180 = 4 / 3.

@@ -211,7 +211,7 @@ Partial Public Class FrmTop
     ''' Colors are kept in the labels as the decimal ARGB integer; text that does not parse starts
     ''' the dialog at black.
     ''' </summary>
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click, Button15.Click, Button16.Click
         Dim btn As Button
         btn = sender
         Dim ccl As Color = Drawing.Color.Black

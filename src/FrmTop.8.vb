@@ -159,6 +159,30 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         CheckBox46.Checked = CheckBox46.Checked = False
     End Sub
 
+    Private Sub Label106_Click(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles Label106.Click, Label107.Click
+        ' 高画質 (Label106) moves the mail-image quality to its maximum, 低画質 (Label107) to its
+        ' minimum, and only while the bar is enabled (JPEG).
+        If TrackBar2.Enabled = False Then
+            Exit Sub
+        End If
+        If sender Is Label106 Then
+            TrackBar2.Value = TrackBar2.Maximum
+        Else
+            TrackBar2.Value = TrackBar2.Minimum
+        End If
+        Label100.Text = CStr(TrackBar2.Value)
+    End Sub
+
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
+        ' The quality applies to JPEG only.
+        TrackBar2.Enabled = (CStr(ComboBox4.SelectedItem) = "JPEG")
+        If flag_change_panel Then
+            enable_save()
+        End If
+    End Sub
+
     Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As Object,
  ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
         Dim detect_cond_tmp As DetectCondition
@@ -279,6 +303,58 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
 
         ' Written back so that the array entry holds any thresholds copied above.
         move_condition(layer_no_tmp) = detect_cond_tmp
+    End Sub
+
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
+        Dim detect_cond_tmp As DetectCondition
+        Dim layer_no_tmp As Integer = ComboBox6.SelectedIndex
+        If ComboBox3.SelectedIndex = 0 Then
+            set_capture_resolution(TextBox7.Text)
+            ' Pixels need the capture size; without one (no camera size chosen yet) the areas
+            ' stay in percent.
+            If compose_capture_width < 1 Or compose_capture_height < 1 Then
+                ComboBox3.SelectedIndex = 1
+                Exit Sub
+            End If
+        End If
+        If layer_no_tmp >= 0 Then
+            detect_cond_tmp = move_condition(layer_no_tmp)
+        End If
+        ' A box clamped by its new range stores the area read in the new unit, so the area is put
+        ' back before it is shown again in that unit.
+        Dim bakup_change_panel As Boolean = flag_change_panel
+        flag_change_panel = False
+        If ComboBox3.SelectedIndex = 0 Then
+            set_area_range(NumericUpDown6, TrackBar11, 0, compose_capture_width - 1, 1)
+            set_area_range(NumericUpDown11, TrackBar12, 0, compose_capture_height - 1, 1)
+            set_area_range(NumericUpDown10, TrackBar13, 1, compose_capture_width, 1)
+            set_area_range(NumericUpDown9, TrackBar14, 1, compose_capture_height, 1)
+        Else
+            set_area_range(NumericUpDown6, TrackBar11, 0, 10000, 100)
+            set_area_range(NumericUpDown11, TrackBar12, 0, 10000, 100)
+            set_area_range(NumericUpDown10, TrackBar13, 1, 10000, 100)
+            set_area_range(NumericUpDown9, TrackBar14, 1, 10000, 100)
+        End If
+        If layer_no_tmp >= 0 Then
+            move_condition(layer_no_tmp) = detect_cond_tmp
+        End If
+        flag_change_panel = bakup_change_panel
+        ComboBox6_SelectedIndexChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Gives an area box and its track bar the range min..max in the track bar's unit: scale 1
+    ''' for pixels (no decimals), 100 for percent (the box shows two decimals, 2500 as 25.00).
+    ''' </summary>
+    Private Sub set_area_range(ByVal num As NumericUpDown, ByVal bar As TrackBar, ByVal min As Integer, ByVal max As Integer, ByVal scale As Integer)
+        num.DecimalPlaces = If(scale = 1, 0, 2)
+        num.Increment = CDec(1 / scale)
+        num.Minimum = CDec(min / scale)
+        num.Maximum = CDec(max / scale)
+        bar.Minimum = min
+        bar.Maximum = max
+        bar.TickFrequency = Math.Max(1, CInt(max / 10))
     End Sub
 
     Private Sub Button79_Click(ByVal sender As Object,
@@ -406,6 +482,27 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         Else
             NumericUpDown9.Value = CDec(TrackBar14.Value / 100)
         End If
+    End Sub
+
+    Private Sub TrackBar7_Scroll(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles TrackBar7.Scroll
+        NumericUpDown12.Value = CDec(TrackBar7.Value)
+    End Sub
+
+    Private Sub TrackBar10_Scroll(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles TrackBar10.Scroll
+        NumericUpDown7.Value = CDec(TrackBar10.Value)
+    End Sub
+
+    Private Sub TrackBar4_Scroll(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles TrackBar4.Scroll
+        ' The track bar holds the value times 100, so 25 shows as 0.25.
+        NumericUpDown13.Value = CDec(TrackBar4.Value / 100)
+    End Sub
+
+    Private Sub TrackBar3_Scroll(ByVal sender As Object,
+ ByVal e As System.EventArgs) Handles TrackBar3.Scroll
+        NumericUpDown30.Value = CDec(TrackBar3.Value / 100)
     End Sub
 
     Private Sub Button81_Click(ByVal sender As Object,

@@ -409,6 +409,22 @@ Partial Public Class FrmTop
         Me.NumericUpDown46.Value = CDec(Me.TrackBar17.Value)
     End Sub
 
+    Private Sub TrackBar2_Scroll(sender As System.Object, e As System.EventArgs) Handles TrackBar2.Scroll
+        Me.Label100.Text = CStr(Me.TrackBar2.Value)
+    End Sub
+
+    Private Sub TrackBar5_Scroll(sender As System.Object, e As System.EventArgs) Handles TrackBar5.Scroll
+        Me.NumericUpDown31.Value = CDec(Me.TrackBar5.Value)
+    End Sub
+
+    Private Sub TrackBar6_Scroll(sender As System.Object, e As System.EventArgs) Handles TrackBar6.Scroll
+        Me.NumericUpDown28.Value = CDec(Me.TrackBar6.Value)
+    End Sub
+
+    Private Sub TrackBar8_Scroll(sender As System.Object, e As System.EventArgs) Handles TrackBar8.Scroll
+        Me.NumericUpDown34.Value = CDec(Me.TrackBar8.Value)
+    End Sub
+
     Private Sub Button94_Click(sender As Object, e As EventArgs) Handles Button94.Click
         ' An empty TextBox48 makes GetDirectoryName throw before the existence check.
         Dim fn As String = IO.Path.GetDirectoryName(Me.TextBox48.Text)
@@ -448,6 +464,102 @@ Partial Public Class FrmTop
                 "理由：" & ex.Message, ApplicationName)
             End Try
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Button65 chooses the capture overlay image (TextBox41), Button46 the net image (TextBox29).
+    ''' </summary>
+    Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click, Button46.Click
+        Dim box As TextBox = Me.TextBox41
+        If sender Is Me.Button46 Then box = Me.TextBox29
+        Dim s As New OpenFileDialog()
+        If IO.File.Exists(box.Text) Then s.InitialDirectory = IO.Path.GetDirectoryName(box.Text)
+        s.Filter = "すべてのファイル(*.*)|*.*|" & _
+        "PNG(*.png)|*.png|" & _
+        "JPEG(*.jpg)|*.jpg"
+        s.FilterIndex = 2
+        If s.ShowDialog() = DialogResult.OK Then
+            box.Text = s.FileName
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 表示: Button68 opens the file in TextBox41, Button69 the one in TextBox29.
+    ''' </summary>
+    Private Sub Button68_Click(sender As Object, e As EventArgs) Handles Button68.Click, Button69.Click
+        Dim fn As String = Me.TextBox41.Text
+        If sender Is Me.Button69 Then fn = Me.TextBox29.Text
+        If IO.File.Exists(fn) Then
+            Try
+                System.Diagnostics.Process.Start(fn)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 開く: Button75 opens the folder of TextBox41's file, Button76 that of TextBox29's.
+    ''' </summary>
+    Private Sub Button75_Click(sender As Object, e As EventArgs) Handles Button75.Click, Button76.Click
+        Dim fn As String = Me.TextBox41.Text
+        If sender Is Me.Button76 Then fn = Me.TextBox29.Text
+        If IO.File.Exists(fn) Then
+            Try
+                System.Diagnostics.Process.Start(IO.Path.GetDirectoryName(fn))
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 開く: Button2 opens the picture folder (TextBox1), Button53 the detection folder (TextBox38).
+    ''' </summary>
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, Button53.Click
+        Dim folder As String = Me.TextBox1.Text
+        If sender Is Me.Button53 Then folder = Me.TextBox38.Text
+        If IO.Directory.Exists(folder) Then
+            Try
+                System.Diagnostics.Process.Start(folder)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 選択: Button3 chooses the picture folder (TextBox1), Button54 the detection folder (TextBox38).
+    ''' Cancel leaves the text unchanged.
+    ''' </summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click, Button54.Click
+        Dim box As TextBox = Me.TextBox1
+        If sender Is Me.Button54 Then box = Me.TextBox38
+        Dim dlg As New FolderBrowserDialog
+        dlg.SelectedPath = box.Text
+        If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            box.Text = dlg.SelectedPath
+        End If
+    End Sub
+
+    Private Sub Button64_Click(sender As Object, e As EventArgs) Handles Button64.Click
+        Dim s As New OpenFileDialog()
+        If IO.File.Exists(Me.TextBox40.Text) Then s.InitialDirectory = IO.Path.GetDirectoryName(Me.TextBox40.Text)
+        s.Filter = "プログラム(*.exe)|*.exe|すべてのファイル(*.*)|*.*"
+        If s.ShowDialog() = DialogResult.OK Then
+            Me.TextBox40.Text = s.FileName
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Starts the viewer TextBox40 names on the picture folder (Button60) or the detection folder
+    ''' (Button61); TextBox40's TextChanged enables both only while that file exists.
+    ''' </summary>
+    Private Sub Button60_Click(sender As Object, e As EventArgs) Handles Button60.Click, Button61.Click
+        Dim folder As String = Me.TextBox1.Text
+        If sender Is Me.Button61 Then folder = Me.TextBox38.Text
+        Try
+            System.Diagnostics.Process.Start(ApplicationSnapViewer, """" & folder & """")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ApplicationName)
+        End Try
     End Sub
 
     ''' <summary>
@@ -651,7 +763,7 @@ Partial Public Class FrmTop
         MessageBox.Show(value)
     End Sub
 
-    Private Sub Button47_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button47_Click(sender As System.Object, e As System.EventArgs) Handles Button47.Click
         ' Opens the current log with whatever program the shell associates with it, and does
         ' nothing if the file is absent.
         Dim fn As String = IO.Path.Combine(ApplicationPath, ApplicationLogCurrent)
@@ -663,7 +775,7 @@ Partial Public Class FrmTop
         End If
     End Sub
 
-    Private Sub Button78_Click(sender As Object, e As EventArgs)
+    Private Sub Button78_Click(sender As Object, e As EventArgs) Handles Button78.Click
         Dim fn As String = ApplicationPath
         If IO.Directory.Exists(fn) Then
             Try
@@ -676,4 +788,41 @@ Partial Public Class FrmTop
     Private Sub GroupBox10_Enter(sender As Object, e As EventArgs)
 
     End Sub
+
+    Private Sub CheckBox40_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox40.CheckedChanged
+        ApplicationLicenseMode = Me.CheckBox40.Checked
+        If Me.CheckBox40.Checked Then
+            Me.Label143.Text = "製品版"
+        Else
+            Me.Label143.Text = "評価版"
+        End If
+    End Sub
+
+    Private Sub Button45_Click(sender As Object, e As EventArgs) Handles Button45.Click
+        Dim key As String = InputBox("ライセンスキーを入力してください", ApplicationName, ApplicationLicenseKey)
+        ' Cancel gives an empty string and leaves the licence as it was.
+        If key = "" Then Exit Sub
+        If set_license_key(key) Then
+            MessageBox.Show("ライセンスキーを登録しました", ApplicationName)
+        Else
+            MessageBox.Show("ライセンスキーが正しくありません", ApplicationName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Takes the key only when check_key accepts it (a key it cannot read counts as wrong); a
+    ''' refused key leaves the licence state as it was.
+    ''' </summary>
+    Function set_license_key(ByVal key As String) As Boolean
+        Dim flag As Boolean = False
+        Try
+            flag = check_key(key)
+        Catch ex As Exception
+        End Try
+        If flag Then
+            ApplicationLicenseKey = key
+            Me.CheckBox40.Checked = True
+        End If
+        Return flag
+    End Function
 End Class
