@@ -77,12 +77,7 @@ Public Class FrmMotionDetect
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If _p_form Is Nothing Then Exit Sub
         Dim folder As String = _p_form.TextBox38.Text
-        If IO.Directory.Exists(folder) Then
-            Try
-                System.Diagnostics.Process.Start(folder)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.Directory.Exists(folder) Then _p_form.shell_open(folder)
     End Sub
 
     '名前を付けて保存

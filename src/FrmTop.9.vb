@@ -467,17 +467,35 @@ Partial Public Class FrmTop
     End Sub
 
     ''' <summary>
-    ''' Button65 chooses the capture overlay image (TextBox41), Button46 the net image (TextBox29).
+    ''' Opens a file or folder through the shell; a failure is ignored.
     ''' </summary>
-    Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click, Button46.Click
-        Dim box As TextBox = Me.TextBox41
-        If sender Is Me.Button46 Then box = Me.TextBox29
+    Public Sub shell_open(ByVal fn As String)
+        Try
+            System.Diagnostics.Process.Start(fn)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Chooses a file: Button65 the capture overlay image (TextBox41), Button46 the net image
+    ''' (TextBox29), Button64 the SnapViewer program (TextBox40).
+    ''' </summary>
+    Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click, Button46.Click, Button64.Click
         Dim s As New OpenFileDialog()
-        If IO.File.Exists(box.Text) Then s.InitialDirectory = IO.Path.GetDirectoryName(box.Text)
+        Dim box As TextBox = Me.TextBox41
         s.Filter = "すべてのファイル(*.*)|*.*|" & _
         "PNG(*.png)|*.png|" & _
         "JPEG(*.jpg)|*.jpg"
         s.FilterIndex = 2
+        Select Case CType(sender, Button).Name
+            Case "Button46"
+                box = Me.TextBox29
+            Case "Button64"
+                box = Me.TextBox40
+                s.Filter = "プログラム(*.exe)|*.exe|すべてのファイル(*.*)|*.*"
+                s.FilterIndex = 1
+        End Select
+        If IO.File.Exists(box.Text) Then s.InitialDirectory = IO.Path.GetDirectoryName(box.Text)
         If s.ShowDialog() = DialogResult.OK Then
             box.Text = s.FileName
         End If
@@ -489,12 +507,7 @@ Partial Public Class FrmTop
     Private Sub Button68_Click(sender As Object, e As EventArgs) Handles Button68.Click, Button69.Click
         Dim fn As String = Me.TextBox41.Text
         If sender Is Me.Button69 Then fn = Me.TextBox29.Text
-        If IO.File.Exists(fn) Then
-            Try
-                System.Diagnostics.Process.Start(fn)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.File.Exists(fn) Then shell_open(fn)
     End Sub
 
     ''' <summary>
@@ -503,12 +516,7 @@ Partial Public Class FrmTop
     Private Sub Button75_Click(sender As Object, e As EventArgs) Handles Button75.Click, Button76.Click
         Dim fn As String = Me.TextBox41.Text
         If sender Is Me.Button76 Then fn = Me.TextBox29.Text
-        If IO.File.Exists(fn) Then
-            Try
-                System.Diagnostics.Process.Start(IO.Path.GetDirectoryName(fn))
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.File.Exists(fn) Then shell_open(IO.Path.GetDirectoryName(fn))
     End Sub
 
     ''' <summary>
@@ -517,12 +525,7 @@ Partial Public Class FrmTop
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, Button53.Click
         Dim folder As String = Me.TextBox1.Text
         If sender Is Me.Button53 Then folder = Me.TextBox38.Text
-        If IO.Directory.Exists(folder) Then
-            Try
-                System.Diagnostics.Process.Start(folder)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.Directory.Exists(folder) Then shell_open(folder)
     End Sub
 
     ''' <summary>
@@ -536,15 +539,6 @@ Partial Public Class FrmTop
         dlg.SelectedPath = box.Text
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             box.Text = dlg.SelectedPath
-        End If
-    End Sub
-
-    Private Sub Button64_Click(sender As Object, e As EventArgs) Handles Button64.Click
-        Dim s As New OpenFileDialog()
-        If IO.File.Exists(Me.TextBox40.Text) Then s.InitialDirectory = IO.Path.GetDirectoryName(Me.TextBox40.Text)
-        s.Filter = "プログラム(*.exe)|*.exe|すべてのファイル(*.*)|*.*"
-        If s.ShowDialog() = DialogResult.OK Then
-            Me.TextBox40.Text = s.FileName
         End If
     End Sub
 
