@@ -405,6 +405,7 @@ Partial Public Class FrmTop
         frmServer.Timer1.Enabled = True
         frmStat = New FrmStatistics
         frmMovingResult = New FrmMotionDetect
+        frmMovingResult.p_form = Me
         detect_mciplayclass = New MciPlayClass
 
         ' 画像の保存形式

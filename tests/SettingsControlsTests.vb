@@ -37,20 +37,10 @@ Public Class SettingsControlsTests
         c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ' Until FrmTop's Load reads the profiles, area 0 of a 640x480 camera is put in here.
+    ' The program with its default profile (one area over the whole picture), on a 640x480 camera.
     Private Shared Function Start() As FrmTop
         Dim f As FrmTop = StartProgram()
         f.TextBox7.Text = "640x480"
-        ReDim f.move_condition(0)
-        f.move_condition(0).width = 10000
-        f.move_condition(0).height = 10000
-        f.move_condition(0).level = 100
-        f.move_condition(0).precision = 20
-        f.move_condition(0).point_sum = 2
-        f.move_condition(0).point_sum_detect = 2
-        f.ComboBox6.Items.Add(0)
-        f.ComboBox6.SelectedIndex = 0
-        f.ComboBox3.SelectedIndex = 1
         Return f
     End Function
 
@@ -84,6 +74,8 @@ Public Class SettingsControlsTests
     <Fact>
     Public Sub Quality_only_for_JPEG_and_its_labels_move_the_bar()
         Dim f As FrmTop = Start()
+        Assert.Equal("JPEG", f.ComboBox4.SelectedItem)
+        Assert.True(f.TrackBar2.Enabled)
         f.ComboBox4.SelectedItem = "PNG"
         Assert.False(f.TrackBar2.Enabled)
         Fire(f.Label106, "OnClick")
@@ -122,6 +114,17 @@ Public Class SettingsControlsTests
     End Sub
 
     <Fact>
+    Public Sub Font_button_changes_the_camera_stamp_font()
+        Dim f As FrmTop = Start()
+        Dim fnt As New Font(FontFamily.GenericSerif, 20)
+        Using New DialogAnswer(Sub(d) f.FontDialog1.Font = fnt)
+            Fire(f.Button8, "OnClick")
+        End Using
+        Assert.Equal(20.0F, CType(ComposeString("camera"), ComposeStringStruct).font.Size)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Wrong_licence_key_is_refused_and_two_areas_stay_the_limit()
         Dim f As FrmTop = Start()
         Assert.False(f.set_license_key("1234-5678-ABCD"))
@@ -151,15 +154,25 @@ Public Class SettingsControlsTests
     End Sub
 
     <Fact>
+    Public Sub Memory_benchmark_reaches_RtlMoveMemory()
+        Dim f As FrmTop = Start()
+        f.NumericUpDown39.Value = 2
+        Fire(f.Button92, "OnClick")
+        Assert.Contains("APIによるアンマネージメモリの一括コピー", f.TextBox47.Text)
+        Assert.True(f.Button92.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Motion_grid_saves_as_a_picture()
-        Dim m As New FrmMotionDetect
-        m.Show()
-        Application.DoEvents()
+        Dim f As FrmTop = Start()
+        Fire(f.Button27, "OnClick")
+        Dim m As FrmMotionDetect = Application.OpenForms.OfType(Of FrmMotionDetect)().First()
         Dim fn As String = Path.Combine(NewFolder(), "grid.png")
         m.save_grid(fn)
         Using bmp As New Bitmap(fn)
             Assert.Equal(Color.Gray.ToArgb(), bmp.GetPixel(10, 30).ToArgb())
         End Using
-        m.Dispose()
+        f.Close()
     End Sub
 End Class
