@@ -481,21 +481,34 @@ Partial Public Class FrmTop
     End Sub
 
     ''' <summary>
+    ''' The camera's current frame made into a picture (make_snap_image) taken at dt; Nothing, with
+    ''' a log line, while the camera is off.
+    ''' </summary>
+    Private Function get_snap_image(ByRef dt As Date) As Bitmap
+        Dim arr() As Int32 = Nothing
+        Dim frame As Bitmap = get_capture_frame(arr)
+        If frame Is Nothing Then
+            write_log("カメラがOFFのため撮影できません")
+            Return Nothing
+        End If
+        dt = Now
+        Dim bmp As Bitmap = make_snap_image(frame, dt)
+        frame.Dispose()
+        Return bmp
+    End Function
+
+    ''' <summary>
     ''' Takes one picture from the camera: rotated, flipped, overlaid and stamped, saved under
     ''' TextBox1's dated folders. folder and file return where it went ("" when the camera is off).
     ''' </summary>
     Public Sub Snap(ByRef folder As String, ByRef file As String, ByVal preview As Boolean)
         folder = ""
         file = ""
-        Dim arr() As Int32 = Nothing
-        Dim frame As Bitmap = get_capture_frame(arr)
-        If frame Is Nothing Then
-            write_log("カメラがOFFのため撮影できません")
+        Dim dt As Date
+        Dim bmp As Bitmap = get_snap_image(dt)
+        If bmp Is Nothing Then
             Exit Sub
         End If
-        Dim dt As Date = Now
-        Dim bmp As Bitmap = make_snap_image(frame, dt)
-        frame.Dispose()
 
         save_snap_image(bmp, dt, True, folder, file)
         TextBox30.Text = Path.Combine(folder, file)
@@ -1304,15 +1317,11 @@ Partial Public Class FrmTop
     ''' deleted.
     ''' </summary>
     Private Sub timer_picture(ByVal report As Boolean)
-        Dim arr() As Int32 = Nothing
-        Dim frame As Bitmap = get_capture_frame(arr)
-        If frame Is Nothing Then
-            write_log("カメラがOFFのため撮影できません")
+        Dim dt As Date
+        Dim bmp As Bitmap = get_snap_image(dt)
+        If bmp Is Nothing Then
             Exit Sub
         End If
-        Dim dt As Date = Now
-        Dim bmp As Bitmap = make_snap_image(frame, dt)
-        frame.Dispose()
         If report And CheckBox136.Checked Then
             Dim processed As Bitmap = get_processing_image(bmp)
             bmp.Dispose()
@@ -1448,13 +1457,7 @@ Partial Public Class FrmTop
     End Sub
 
     Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
-        Dim folder As String = TextBox1.Text
-        If Directory.Exists(folder) Then
-            Try
-                System.Diagnostics.Process.Start(folder)
-            Catch ex As Exception
-            End Try
-        End If
+        If Directory.Exists(TextBox1.Text) Then shell_open(TextBox1.Text)
     End Sub
 
     Function font2str(ByVal font As Font, ByVal color As Color) As String
