@@ -43,11 +43,11 @@ Public Class FrmMotionDetect
                 'Construct Label
                 X = (offset_X + gridY) * s + 6
                 Dim linerIndex As Integer = i * 24 + s
-                conditions(linerIndex) = 0   '初期状態
                 labels(linerIndex) = New Label
                 Me.Panel1.Controls.Add(labels(linerIndex))
                 Application.DoEvents()
-                labels(linerIndex).BackColor = System.Drawing.Color.Gray
+                ' Results set before the window was first shown are kept.
+                paint_cell(linerIndex)
                 labels(linerIndex).BorderStyle = BorderStyle.None
                 labels(linerIndex).Location = New System.Drawing.Point(X, Y)
                 ' The click handler reads the cell index back from Name, so Name must stay the
@@ -72,11 +72,27 @@ Public Class FrmMotionDetect
         ' motion, red detected.
         If a > 2 Then a = 0
         conditions(i) = a
-        Select Case a
+        paint_cell(i)
+        Me.labels(i).Refresh()
+    End Sub
+    Private Sub paint_cell(ByVal i As Integer)
+        Select Case conditions(i)
             Case 0 : Me.labels(i).BackColor = System.Drawing.Color.Gray
             Case 1 : Me.labels(i).BackColor = System.Drawing.Color.Green
             Case 2 : Me.labels(i).BackColor = System.Drawing.Color.Red
         End Select
-        Me.labels(i).Refresh()
+    End Sub
+    ''' <summary>
+    ''' Marks the 15-minute cell of dt with result (1 no motion, 2 motion); a cell keeps its
+    ''' highest result.
+    ''' </summary>
+    Public Sub set_result(ByVal dt As DateTime, ByVal result As Integer)
+        Dim i As Integer = dt.Hour * 4 + dt.Minute \ 15
+        If result > conditions(i) Then
+            conditions(i) = result
+            If Not labels(i) Is Nothing Then
+                paint_cell(i)
+            End If
+        End If
     End Sub
 End Class

@@ -378,6 +378,419 @@ Partial Public Class FrmTop
         manage_base_capture()
     End Sub
 
+    Private detect_change_date As DateTime '変化(RadioButton21では無変化)が続いている最初の時刻
+    Private detect_moving_date As DateTime '通知を開始(再開)した時刻
+    Private detect_notify_date As DateTime '最後に通知した時刻
+    Private detect_stop_date As DateTime '通知を停止した時刻
+    Private detect_notify_stop As Boolean '通知を停止している間True
+    Private detect_frame_date As DateTime '判定中のフレームの時刻
+    Private detect_animation_rest As Integer 'アニメーション用に残り保存するフレーム数
+
+    ''' <summary>
+    ''' One detection step for the base-capture tick: compares each enabled area of the previous
+    ''' and the current frame. The previous areas are kept in MovingXX from the last step and are
+    ''' read from previous_frame only when MovingXX is empty (MotionSnap clears it). The frame's
+    ''' dt is the time used; a change (RadioButton20), or no change (RadioButton21), that lasts
+    ''' detect_frame seconds is reported to alert_detect_result.
+    ''' </summary>
+    Friend Sub detect_moving_frame(ByVal previous_frame As CaptureStruct, ByVal current_frame As CaptureStruct)
+        If CheckBox46.Checked = False Or current_frame.bmp Is Nothing Then
+            Exit Sub
+        End If
+        Dim t As DateTime = current_frame.dt
+        If t = DateTime.MinValue Then
+            t = Now
+        End If
+        detect_frame_date = t
+        If detect_start_flag = False Then
+            ' get_detect_moving_delay's wait: nothing is compared until detect_start_date.
+            If t < detect_start_date Then
+                Exit Sub
+            End If
+            detect_start_flag = True
+            MovingXX.Clear()
+            write_log("動き検出を開始しました")
+            set_motion_detect_led(get_moving_color(False))
+            If CheckBox48.Checked Then
+                play_sound(TextBox33.Text, False)
+            End If
+        End If
+
+        Dim current_xx As Hashtable = get_moving_xx(current_frame.bmp)
+        If MovingXX.Count = 0 And Not previous_frame.bmp Is Nothing Then
+            MovingXX = get_moving_xx(previous_frame.bmp)
+        End If
+        Dim msg As String = ""
+        Dim ht As New Hashtable
+        Dim moving As Boolean
+        moving = diff_image_xx_bmp(MovingXX, current_xx, move_condition, CheckBox93.Checked, msg, ht)
+        MovingXX = current_xx
+        If msg <> "" Then
+            write_log(msg)
+        End If
+
+        ' The bars show the area selected in ComboBox6 against the thresholds before (1) and
+        ' after (2) detection.
+        If CheckBox91.Checked And ht.ContainsKey(ComboBox6.SelectedIndex) Then
+            Dim ht_area As Hashtable = ht(ComboBox6.SelectedIndex)
+            draw_threshold_bar(1, ht_area("target_sum"), ht_area("check_total"), NumericUpDown13.Value)
+            draw_threshold_bar(2, ht_area("target_sum"), ht_area("check_total"), NumericUpDown30.Value)
+        End If
+
+        Dim flag As Boolean = False
+        If moving = detect_flag Then
+            If detect_change_date = DateTime.MinValue Then
+                detect_change_date = t
+            End If
+            flag = (t - detect_change_date).TotalSeconds >= detect_frame
+        Else
+            detect_change_date = DateTime.MinValue
+        End If
+        If flag Then
+            frmMovingResult.set_result(t, 2)
+        Else
+            frmMovingResult.set_result(t, 1)
+        End If
+        Dim k As String = ""
+        Dim h As String = ""
+        alert_detect_result(flag, t.ToString("yyyyMMddHHmmssfff"), current_frame.bmp, k, h, False)
+    End Sub
+
+    ''' <summary>
+    ''' The pixels of each enabled area of bmp, keyed by the area's index as diff_image_xx_bmp reads
+    ''' them.
+    ''' </summary>
+    Private Function get_moving_xx(ByVal bmp As Bitmap) As Hashtable
+        Dim xx As New Hashtable
+        For i As Integer = 0 To move_condition.GetUpperBound(0)
+            If move_condition(i).enabled_flag Then
+                Dim rect As Rectangle = condition_area(move_condition(i), bmp.Width, bmp.Height)
+                Dim arr(rect.Width * rect.Height - 1) As Integer
+                bitmap2xx(bmp, move_condition(i), arr)
+                xx(i) = arr
+            End If
+        Next
+        Return xx
+    End Function
+
+    ''' <summary>
+    ''' Acts on one judged frame: flag starts a detection, or continues one (a notice every
+    ''' NumericUpDown16 minutes with CheckBox33, else at each frame; with CheckBox25 the notices
+    ''' stop after NumericUpDown15 minutes and with CheckBox39 resume NumericUpDown17 minutes after
+    ''' that); no flag after a detection ends it. A notice sets the LED, logs, saves the picture
+    ''' into the TextBox38 folders (CheckBox50), mails (CheckBox133), uploads (CheckBox41) and
+    ''' plays the slot's sound. k returns 開始, 継続中 or 終了 and h the saved picture. reset clears
+    ''' the state and stops the sounds.
+    ''' </summary>
+    Private Sub alert_detect_result(ByVal flag As Boolean, ByVal fname As String, ByVal bmp As Bitmap, ByRef k As String, ByRef h As String, ByVal reset As Boolean)
+        k = ""
+        h = ""
+        If reset Then
+            detect_moving_flag = False
+            detect_notify_stop = False
+            detect_start_flag = False
+            detect_change_date = DateTime.MinValue
+            detect_animation_rest = 0
+            detect_mciplayclass.StopSoundFile()
+            If CheckBox46.Checked And CameraRunning Then
+                set_motion_detect_led(get_moving_color(False))
+                If CheckBox47.Checked Then
+                    play_sound(TextBox32.Text, False)
+                End If
+            End If
+            Exit Sub
+        End If
+        Dim t As DateTime = detect_frame_date
+        Dim mode As Integer = 0
+        If flag Then
+            If detect_moving_flag = False Then
+                detect_moving_flag = True
+                detect_moving_date = t
+                detect_notify_date = t
+                detect_time_start = t.ToString("yyyy-MM-dd HH:mm:ss")
+                mode = 1
+            ElseIf detect_notify_stop Then
+                If CheckBox39.Checked And (t - detect_stop_date).TotalMinutes >= NumericUpDown17.Value Then
+                    detect_notify_stop = False
+                    detect_moving_date = t
+                    detect_notify_date = t
+                    write_log("動きが継続しているため通知を再開します")
+                    mode = 2
+                End If
+            ElseIf CheckBox25.Checked And (t - detect_moving_date).TotalMinutes >= NumericUpDown15.Value Then
+                detect_notify_stop = True
+                detect_stop_date = t
+                write_log("動きが継続しているため通知を停止します")
+            ElseIf CheckBox33.Checked = False Or (t - detect_notify_date).TotalMinutes >= NumericUpDown16.Value Then
+                detect_notify_date = t
+                mode = 2
+            End If
+        ElseIf detect_moving_flag Then
+            detect_moving_flag = False
+            detect_notify_stop = False
+            mode = 3
+        End If
+
+        If mode = 0 Then
+            ' CheckBox69: the frames after a notice are saved too, NumericUpDown26 in all.
+            If detect_animation_rest > 0 And Not bmp Is Nothing Then
+                detect_animation_rest = detect_animation_rest - 1
+                h = save_detect_picture(bmp, get_detect_folder(t), fname)
+            End If
+            Exit Sub
+        End If
+
+        Dim kinds() As String = {"", "開始", "継続中", "終了"}
+        k = kinds(mode)
+        If RadioButton20.Checked Then
+            write_log("動きあり：" & k)
+        Else
+            write_log("動き無し：" & k)
+        End If
+        set_motion_detect_led(get_moving_color(mode <> 3))
+
+        Dim mail_files() As String = Nothing
+        If mode <> 3 And Not bmp Is Nothing Then
+            If CheckBox50.Checked Then
+                h = save_detect_picture(bmp, get_detect_folder(t), fname)
+                If CheckBox69.Checked Then
+                    detect_animation_rest = NumericUpDown26.Value - 1
+                End If
+            End If
+            If CheckBox41.Checked Then
+                Dim up_file As String = h
+                If up_file = "" Then
+                    up_file = save_image(bmp, Path.GetTempPath(), fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+                End If
+                If frmServer.upload_pic_mail(Path.GetDirectoryName(up_file), Path.GetFileName(up_file)) = False Then
+                    write_log("(x)pic_mailへの転送に失敗しました")
+                End If
+                If h = "" Then
+                    File.Delete(up_file)
+                End If
+            End If
+            If CheckBox133.Checked Then
+                ' The mail carries a NumericUpDown19 x NumericUpDown18 copy in ComboBox4's format,
+                ' turned with CheckBox43.
+                Dim thumb As Bitmap = get_thumbnail_image2(New Bitmap(bmp), NumericUpDown19.Value, NumericUpDown18.Value, CheckBox43.Checked)
+                ReDim mail_files(0)
+                mail_files(0) = save_image(thumb, Path.GetTempPath(), fname & "_thumb", CStr(ComboBox4.SelectedItem), TrackBar2.Value)
+                thumb.Dispose()
+            End If
+        End If
+        If CheckBox133.Checked Then
+            send_detect_picture(mail_files, mode)
+            If Not mail_files Is Nothing Then
+                File.Delete(mail_files(0))
+            End If
+        End If
+        play_detect_sound(mode)
+    End Sub
+
+    ''' <summary>
+    ''' TextBox38 plus the CheckBox65 (yyyyMMdd), CheckBox66 (HH) and CheckBox67 (mm) folders.
+    ''' </summary>
+    Private Function get_detect_folder(ByVal t As DateTime) As String
+        Dim folder As String = TextBox38.Text
+        If CheckBox65.Checked Then
+            folder = Path.Combine(folder, t.ToString("yyyyMMdd"))
+        End If
+        If CheckBox66.Checked Then
+            folder = Path.Combine(folder, t.ToString("HH"))
+        End If
+        If CheckBox67.Checked Then
+            folder = Path.Combine(folder, t.ToString("mm"))
+        End If
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' Saves a detected picture in ComboBox1's format (TrackBar1 quality) and, with CheckBox89,
+    ''' keeps it among the monitor's animation frames.
+    ''' </summary>
+    Private Function save_detect_picture(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String) As String
+        Dim file As String = save_image(bmp, folder, fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+        If CheckBox89.Checked Then
+            add_animation_frame(file)
+        End If
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Writes bmp as folder\fname.ext in the format named (JPG with the quality, PNG, BMP, GIF;
+    ''' anything else as JPG) and returns the file.
+    ''' </summary>
+    Private Function save_image(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String, ByVal format As String, ByVal quality As Integer) As String
+        Dim fmt As Imaging.ImageFormat
+        Select Case UCase(format)
+            Case "PNG"
+                fmt = Imaging.ImageFormat.Png
+            Case "BMP"
+                fmt = Imaging.ImageFormat.Bmp
+            Case "GIF"
+                fmt = Imaging.ImageFormat.Gif
+            Case Else
+                format = "JPG"
+                fmt = Imaging.ImageFormat.Jpeg
+        End Select
+        If folder <> "" Then
+            Directory.CreateDirectory(folder)
+        End If
+        Dim file As String = Path.Combine(folder, fname & "." & LCase(format))
+        If fmt.Equals(Imaging.ImageFormat.Jpeg) Then
+            Dim ep As New Imaging.EncoderParameters(1)
+            ep.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(quality))
+            For Each codec As Imaging.ImageCodecInfo In Imaging.ImageCodecInfo.GetImageEncoders()
+                If codec.FormatID = fmt.Guid Then
+                    bmp.Save(file, codec, ep)
+                End If
+            Next
+        Else
+            bmp.Save(file, fmt)
+        End If
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Keeps the last NumericUpDown32 saved pictures, the oldest replaced first, for
+    ''' compose_animation_frame.
+    ''' </summary>
+    Private Sub add_animation_frame(ByVal file As String)
+        If animation_bmp Is Nothing Then
+            clear_animation_frame()
+        End If
+        If animation_pos >= NumericUpDown32.Value Then
+            animation_pos = 0
+        End If
+        If Not animation_bmp(animation_pos) Is Nothing Then
+            animation_bmp(animation_pos).Dispose()
+        End If
+        animation_frame(animation_pos) = file
+        animation_bmp(animation_pos) = read_bmp(file)
+        animation_pos = animation_pos + 1
+    End Sub
+
+    Private Sub clear_animation_frame()
+        If Not animation_bmp Is Nothing Then
+            For i As Integer = 0 To animation_bmp.GetUpperBound(0)
+                If Not animation_bmp(i) Is Nothing Then
+                    animation_bmp(i).Dispose()
+                End If
+            Next
+        End If
+        animation_frame = init_str(AnimationFrameBufSize)
+        animation_bmp = init_bmp(AnimationFrameBufSize)
+        animation_pos = 0
+    End Sub
+
+    ''' <summary>
+    ''' Draws the kept animation frames over bmp at the NumericUpDown34 opacity, for the monitor's
+    ''' view while CheckBox89 is on.
+    ''' </summary>
+    Public Sub compose_animation_frame(ByVal bmp As Bitmap)
+        If animation_bmp Is Nothing Then
+            Exit Sub
+        End If
+        For i As Integer = 0 To animation_bmp.GetUpperBound(0)
+            compose_picture(bmp, animation_bmp(i), NumericUpDown34.Value / 100)
+        Next
+    End Sub
+
+    Private Function get_detect_moving_delay() As Integer
+        Return NumericUpDown20.Value
+    End Function
+
+    Private Sub set_motion_detect_led(ByVal c As Color)
+        Label92.BackColor = c
+    End Sub
+
+    ''' <summary>
+    ''' Red while motion is reported; otherwise yellow while detection waits to start, lime while
+    ''' it runs, light gray when it is off.
+    ''' </summary>
+    Private Function get_moving_color(ByVal flag As Boolean) As Color
+        If flag Then
+            Return Color.Red
+        End If
+        If CheckBox46.Checked And CameraRunning Then
+            If detect_start_flag Then
+                Return Color.Lime
+            End If
+            Return Color.Yellow
+        End If
+        Return Color.LightGray
+    End Function
+
+    ''' <summary>
+    ''' 音声 tab: 開始/継続/終了/待機中 buttons choose the file of the box beside them.
+    ''' </summary>
+    Private Sub SoundFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            Button21.Click, Button22.Click, Button23.Click, Button35.Click, Button34.Click, Button33.Click, _
+            Button41.Click, Button40.Click, Button39.Click, Button49.Click, Button51.Click
+        Dim btns() As Button = {Button21, Button22, Button23, Button35, Button34, Button33, Button41, Button40, Button39, Button49, Button51}
+        Dim tbox As TextBox = get_sound_boxes()(Array.IndexOf(btns, sender))
+        Dim s As New OpenFileDialog()
+        s.Filter = "サウンドファイル(*.wav;*.mp3;*.mid)|*.wav;*.mp3;*.mid|すべてのファイル(*.*)|*.*"
+        If s.ShowDialog() = DialogResult.OK Then
+            tbox.Text = s.FileName
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 再生 buttons play the file of the box on their row.
+    ''' </summary>
+    Private Sub SoundPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            Button24.Click, Button25.Click, Button26.Click, Button30.Click, Button31.Click, Button32.Click, _
+            Button36.Click, Button37.Click, Button38.Click, Button48.Click, Button50.Click
+        Dim btns() As Button = {Button24, Button25, Button26, Button30, Button31, Button32, Button36, Button37, Button38, Button48, Button50}
+        play_sound(get_sound_boxes()(Array.IndexOf(btns, sender)).Text, False)
+    End Sub
+
+    Private Function get_sound_boxes() As TextBox()
+        Return New TextBox() {TextBox14, TextBox13, TextBox12, TextBox25, TextBox24, TextBox23, TextBox28, TextBox27, TextBox26, TextBox32, TextBox33}
+    End Function
+
+    Private Sub play_sound(ByVal file As String, ByVal repeat As Boolean)
+        detect_mciplayclass.OpenSoundFile(file)
+        detect_mciplayclass.PlaySoundFile(repeat)
+        If detect_mciplayclass.Message <> "" Then
+            write_log(detect_mciplayclass.Message)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Plays the start (1), continuing (2) or end (3) sound of the first enabled slot whose time
+    ''' window holds the frame's time: a random file of its folder with CheckBox55-57, in a loop
+    ''' with CheckBox61-63. With CheckBox58-60 the start sound keeps playing over the continuing
+    ''' and end sounds.
+    ''' </summary>
+    Private Sub play_detect_sound(ByVal mode As Integer)
+        Dim flags() As CheckBox = {CheckBox30, CheckBox31, CheckBox32}
+        Dim starts() As DateTimePicker = {DateTimePicker3, DateTimePicker5, DateTimePicker7}
+        Dim ends() As DateTimePicker = {DateTimePicker4, DateTimePicker6, DateTimePicker8}
+        Dim folders() As CheckBox = {CheckBox55, CheckBox56, CheckBox57}
+        Dim conts() As CheckBox = {CheckBox58, CheckBox59, CheckBox60}
+        Dim loops() As CheckBox = {CheckBox61, CheckBox62, CheckBox63}
+        Dim boxes() As TextBox = get_sound_boxes()
+        Dim tod As TimeSpan = detect_frame_date.TimeOfDay
+        For i As Integer = 0 To 2
+            If flags(i).Checked And starts(i).Value.TimeOfDay <= tod And tod <= ends(i).Value.TimeOfDay Then
+                If conts(i).Checked And mode <> 1 Then
+                    Exit Sub
+                End If
+                Dim f As String = boxes(i * 3 + mode - 1).Text
+                If folders(i).Checked And f <> "" Then
+                    Dim fl() As String = get_fname_from_path(Path.GetDirectoryName(f), "*" & Path.GetExtension(f), False)
+                    If Not fl Is Nothing Then
+                        f = fl(Int(Rnd() * fl.Length))
+                    End If
+                End If
+                play_sound(f, loops(i).Checked)
+                Exit Sub
+            End If
+        Next
+    End Sub
+
     Public Sub write_log_file(ByVal msg As String)
         Dim lfp As String
         lfp = Path.Combine(ApplicationPath, ApplicationLogCurrent)

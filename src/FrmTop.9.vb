@@ -622,6 +622,15 @@ Partial Public Class FrmTop
         End If
     End Sub
 
+    Private Sub Button29_Click(sender As Object, e As EventArgs) Handles Button29.Click
+        ' 背景をリフレッシュ: the shared base frame is taken again from the next frame.
+        If Not base_capture_bmp Is Nothing Then
+            base_capture_bmp.Dispose()
+            base_capture_bmp = Nothing
+        End If
+        base_capture_arr = Nothing
+    End Sub
+
     Private Sub TrackBar9_Scroll(sender As System.Object, e As System.EventArgs) Handles TrackBar9.Scroll
         Me.NumericUpDown36.Value = CDec(Me.TrackBar9.Value)
     End Sub

@@ -303,9 +303,9 @@ Partial Public Class FrmTop
     ''' <summary>
     ''' A String field is Nothing until assigned, not an empty string.
     ''' </summary>
-    Public detect_time_start As String '動体検知の開始を知らせる音声ファイル
-    Public detect_frame As Integer '動体検知枠を描くフラグ
-    Public detect_flag As Boolean '音声を再生中の場合にTrue
+    Public detect_time_start As String '動体検知の開始時刻(yyyy-MM-dd HH:mm:ss)
+    Public detect_frame As Integer '変化(無変化)がこの秒数続いたら動体検知
+    Public detect_flag As Boolean '変化がある時に動体検知する場合True(RadioButton20)
     Public detect_mciplayclass As MciPlayClass
     Public compose_capture_width As Integer
     Public compose_capture_height As Integer

@@ -48,7 +48,9 @@ Public Class MciPlayClass
         Dim strBuffer As String
         Dim uLength As Integer
 
-        ret = mciSendString(Order, Nothing, 0, 0)
+        ' An empty buffer of length 0 asks for no answer, as Nothing does; Mono cannot pass
+        ' Nothing for a Declare's String.
+        ret = mciSendString(Order, "", 0, 0)
         If ret = 0 Then
             _msg = ""
         Else
@@ -88,7 +90,7 @@ Public Class MciPlayClass
         Me.fname = fname
     End Sub
 
-    Public Sub PlaySoundFile()
+    Public Sub PlaySoundFile(Optional ByVal repeat As Boolean = False)
         Dim Order As String
 
         ' Play, Pause and Stop do nothing until a file has been opened, or once that file is no
@@ -102,6 +104,9 @@ Public Class MciPlayClass
         End If
 
         Order = [String].Format("Play {0}", _snd_alias)
+        If repeat Then
+            Order = Order & " repeat"
+        End If
         Execute(Order)
     End Sub
 
