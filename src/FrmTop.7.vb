@@ -551,11 +551,11 @@ Partial Public Class FrmTop
 
         Dim mail_files() As String = Nothing
         If mode <> 3 And Not bmp Is Nothing Then
-            If CheckBox50.Checked Then
+            If CheckBox50.Checked Or CheckBox69.Checked Then
                 h = save_detect_picture(bmp, get_detect_folder(t), fname)
-                If CheckBox69.Checked Then
-                    detect_animation_rest = NumericUpDown26.Value - 1
-                End If
+            End If
+            If CheckBox69.Checked Then
+                detect_animation_rest = NumericUpDown26.Value - 1
             End If
             If CheckBox41.Checked Then
                 Dim up_file As String = h
