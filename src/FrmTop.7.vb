@@ -535,7 +535,9 @@ Partial Public Class FrmTop
             ' CheckBox69: the frames after a notice are saved too, NumericUpDown26 in all.
             If detect_animation_rest > 0 And Not bmp Is Nothing Then
                 detect_animation_rest = detect_animation_rest - 1
-                h = save_detect_picture(bmp, get_detect_folder(t), fname)
+                Dim frame As Bitmap = make_snap_image(bmp, t)
+                h = save_detect_picture(frame, get_detect_folder(t), fname)
+                frame.Dispose()
             End If
             Exit Sub
         End If
@@ -551,6 +553,8 @@ Partial Public Class FrmTop
 
         Dim mail_files() As String = Nothing
         If mode <> 3 And Not bmp Is Nothing Then
+            ' The picture is stamped and turned as snapshots are.
+            bmp = make_snap_image(bmp, t)
             If CheckBox50.Checked Or CheckBox69.Checked Then
                 h = save_detect_picture(bmp, get_detect_folder(t), fname)
             End If
@@ -560,7 +564,7 @@ Partial Public Class FrmTop
             If CheckBox41.Checked Then
                 Dim up_file As String = h
                 If up_file = "" Then
-                    up_file = save_image(bmp, Path.GetTempPath(), fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+                    up_file = save_detect_image(bmp, Path.GetTempPath(), fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
                 End If
                 If frmServer.upload_pic_mail(Path.GetDirectoryName(up_file), Path.GetFileName(up_file)) = False Then
                     write_log("(x)pic_mailへの転送に失敗しました")
@@ -574,9 +578,10 @@ Partial Public Class FrmTop
                 ' turned with CheckBox43.
                 Dim thumb As Bitmap = get_thumbnail_image2(New Bitmap(bmp), NumericUpDown19.Value, NumericUpDown18.Value, CheckBox43.Checked)
                 ReDim mail_files(0)
-                mail_files(0) = save_image(thumb, Path.GetTempPath(), fname & "_thumb", CStr(ComboBox4.SelectedItem), TrackBar2.Value)
+                mail_files(0) = save_detect_image(thumb, Path.GetTempPath(), fname & "_thumb", CStr(ComboBox4.SelectedItem), TrackBar2.Value)
                 thumb.Dispose()
             End If
+            bmp.Dispose()
         End If
         If CheckBox133.Checked Then
             send_detect_picture(mail_files, mode)
@@ -605,11 +610,18 @@ Partial Public Class FrmTop
     End Function
 
     ''' <summary>
-    ''' Saves a detected picture in ComboBox1's format (TrackBar1 quality) and, with CheckBox89,
-    ''' keeps it among the monitor's animation frames.
+    ''' Saves a detected picture in ComboBox1's format (TrackBar1 quality), processed with
+    ''' CheckBox135, and, with CheckBox89, keeps it among the monitor's animation frames.
     ''' </summary>
     Private Function save_detect_picture(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String) As String
-        Dim file As String = save_image(bmp, folder, fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+        Dim pic As Bitmap = bmp
+        If CheckBox135.Checked Then
+            pic = get_processing_image(bmp)
+        End If
+        Dim file As String = save_detect_image(pic, folder, fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+        If CheckBox135.Checked Then
+            pic.Dispose()
+        End If
         If CheckBox89.Checked Then
             add_animation_frame(file)
         End If
@@ -617,37 +629,17 @@ Partial Public Class FrmTop
     End Function
 
     ''' <summary>
-    ''' Writes bmp as folder\fname.ext in the format named (JPG with the quality, PNG, BMP, GIF;
-    ''' anything else as JPG) and returns the file.
+    ''' Writes bmp as folder\fname.<format> with save_image and returns the file.
     ''' </summary>
-    Private Function save_image(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String, ByVal format As String, ByVal quality As Integer) As String
-        Dim fmt As Imaging.ImageFormat
-        Select Case UCase(format)
-            Case "PNG"
-                fmt = Imaging.ImageFormat.Png
-            Case "BMP"
-                fmt = Imaging.ImageFormat.Bmp
-            Case "GIF"
-                fmt = Imaging.ImageFormat.Gif
-            Case Else
-                format = "JPG"
-                fmt = Imaging.ImageFormat.Jpeg
-        End Select
+    Private Function save_detect_image(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String, ByVal format As String, ByVal quality As Integer) As String
+        If format = "" Then
+            format = DF_IMAGE_DEFAULT_FORMAT
+        End If
         If folder <> "" Then
             Directory.CreateDirectory(folder)
         End If
-        Dim file As String = Path.Combine(folder, fname & "." & LCase(format))
-        If fmt.Equals(Imaging.ImageFormat.Jpeg) Then
-            Dim ep As New Imaging.EncoderParameters(1)
-            ep.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(quality))
-            For Each codec As Imaging.ImageCodecInfo In Imaging.ImageCodecInfo.GetImageEncoders()
-                If codec.FormatID = fmt.Guid Then
-                    bmp.Save(file, codec, ep)
-                End If
-            Next
-        Else
-            bmp.Save(file, fmt)
-        End If
+        Dim file As String = Path.Combine(folder, fname & "." & format.ToLower)
+        save_image(bmp, file, format, quality)
         Return file
     End Function
 
@@ -790,6 +782,79 @@ Partial Public Class FrmTop
             End If
         Next
     End Sub
+
+    'インターバル撮影の開始・停止
+    Private Sub IntervalSnap(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
+        If CheckBox12.Checked And CameraRunning Then
+            ' The first picture is taken at the next base capture, then one every NumericUpDown29 s.
+            interval_snap_date = Now
+            frmStat.is_interval = True
+            set_user_interval_led(get_interval_color("on", True))
+            write_log(NumericUpDown29.Value & "秒間隔でインターバル撮影を開始します")
+        Else
+            frmStat.is_interval = False
+            set_user_interval_led(get_interval_color("off", True))
+            If CameraRunning Then
+                write_log("インターバル撮影を停止します")
+            End If
+        End If
+        manage_base_capture()
+    End Sub
+
+    'インターバル撮影1回分: 保存(CheckBox132、画像処理はCheckBox134)、メール(CheckBox131)、送信(CheckBox79)
+    Private Sub interval_picture(ByVal frame As Bitmap, ByVal dt As Date)
+        user_interval_led = Not user_interval_led
+        set_user_interval_led(get_interval_color("on", user_interval_led))
+        If Not (CheckBox132.Checked Or CheckBox131.Checked Or CheckBox79.Checked) Then
+            Exit Sub
+        End If
+
+        Dim bmp As Bitmap = make_snap_image(frame, dt)
+        If CheckBox134.Checked Then
+            Dim processed As Bitmap = get_processing_image(bmp)
+            bmp.Dispose()
+            bmp = processed
+        End If
+        ' Not kept: written straight under TextBox1 for the mail and the upload, then deleted.
+        Dim folder As String = ""
+        Dim fname As String = ""
+        save_snap_image(bmp, dt, CheckBox132.Checked, folder, fname)
+        bmp.Dispose()
+        Dim fullpath As String = Path.Combine(folder, fname)
+        If CheckBox132.Checked Then
+            write_log("インターバル撮影しました(" & fullpath & ")")
+        End If
+
+        If CheckBox131.Checked Then
+            send_interval_picture(fullpath)
+        End If
+        If CheckBox79.Checked Then
+            If Not frmServer.upload_pic_mail(folder, fname) Then
+                write_log("画像を送信できませんでした(" & fname & ")")
+            End If
+        End If
+        If Not CheckBox132.Checked Then
+            File.Delete(fullpath)
+        End If
+    End Sub
+
+    Private Sub set_user_interval_led(ByVal c As Color)
+        Label19.BackColor = c
+    End Sub
+
+    ''' <summary>
+    ''' "on": Lime, or Green when flag is False (the LED blinks at each interval picture); any
+    ''' other state: LightGray.
+    ''' </summary>
+    Private Function get_interval_color(ByVal state As String, ByVal flag As Boolean) As Color
+        If state = "on" Then
+            If flag Then
+                Return Color.Lime
+            End If
+            Return Color.Green
+        End If
+        Return Color.LightGray
+    End Function
 
     Public Sub write_log_file(ByVal msg As String)
         Dim lfp As String

@@ -15,28 +15,9 @@ Public Class MotionTests
         Return fr
     End Function
 
-    ' Until the start (issue 2) joins them, the test sets what Load sets.
-    Private Sub Prepare(ByVal f As FrmTop)
-        If f.detect_mciplayclass Is Nothing Then
-            f.detect_mciplayclass = New MciPlayClass
-            GetType(FrmTop).GetField("frmMovingResult", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, New FrmMotionDetect)
-            ReDim f.move_condition(0)
-            f.move_condition(0).width = 10000
-            f.move_condition(0).height = 10000
-            f.move_condition(0).enabled_flag = True
-            f.move_condition(0).intensity_flag = True
-            f.move_condition(0).precision = 20
-            f.move_condition(0).level = 100
-            f.move_condition(0).point_sum = 2
-            f.move_condition(0).point_sum_detect = 2
-            f.move_condition(0).check_value = New Integer() {0, 5, 10}
-        End If
-    End Sub
-
     ' Detection on with the camera running; the detected pictures go to a folder of their own.
     Private Function StartDetection(ByVal no_change As Boolean, Optional ByVal delay As Integer = 0) As FrmTop
         Dim f As FrmTop = StartProgram()
-        Prepare(f)
         f.TextBox38.Text = NewFolder()
         f.CheckBox50.Checked = True
         f.CheckBox77.Checked = delay = 0
@@ -44,18 +25,10 @@ Public Class MotionTests
         f.NumericUpDown14.Value = 1
         f.RadioButton21.Checked = no_change
         CameraRunning = True
-        SetDetection(f, True)
+        f.CheckBox46.Checked = True
         t0 = Now.AddSeconds(1)
         Return f
     End Function
-
-    Private Sub SetDetection(ByVal f As FrmTop, ByVal value As Boolean)
-        Try
-            f.CheckBox46.Checked = value
-        Catch ex As NotImplementedException
-            ' manage_base_capture is issue 4's
-        End Try
-    End Sub
 
     Private Sub Feed(ByVal f As FrmTop, ByVal ParamArray frames() As CaptureStruct)
         For i As Integer = 1 To frames.Length - 1
@@ -168,7 +141,7 @@ Public Class MotionTests
         f.DateTimePicker4.Value = Today.AddHours(23).AddMinutes(59)
         Feed(f, Frame(Color.Black, 0), Frame(Color.White, 0), Frame(Color.Black, 1))
         Assert.Equal(wav, f.detect_mciplayclass.fname)
-        SetDetection(f, False)
+        f.CheckBox46.Checked = False
         Assert.Equal("", f.detect_mciplayclass.fname)
         Finish(f)
     End Sub
