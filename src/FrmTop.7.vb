@@ -417,7 +417,12 @@ Partial Public Class FrmTop
         End If
 
         Dim current_xx As Hashtable = get_moving_xx(current_frame.bmp)
-        If MovingXX.Count = 0 And Not previous_frame.bmp Is Nothing Then
+        If MovingXX.Count = 0 Then
+            ' The first frame after the start has nothing before it to compare with.
+            If previous_frame.bmp Is Nothing Then
+                MovingXX = current_xx
+                Exit Sub
+            End If
             MovingXX = get_moving_xx(previous_frame.bmp)
         End If
         Dim msg As String = ""
