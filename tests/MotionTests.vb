@@ -146,6 +146,53 @@ Public Class MotionTests
         Finish(f)
     End Sub
 
+    ' A one-mail SMTP listener on loopback; returns the DATA it received.
+    Private Function ReceiveMail(ByVal listener As Net.Sockets.TcpListener) As Threading.Tasks.Task(Of String)
+        Return Threading.Tasks.Task.Run(Function()
+                                            Using c As Net.Sockets.TcpClient = listener.AcceptTcpClient(), st As Net.Sockets.NetworkStream = c.GetStream()
+                                                Dim r As New StreamReader(st)
+                                                Dim w As New StreamWriter(st) With {.NewLine = vbCrLf, .AutoFlush = True}
+                                                Dim data As String = ""
+                                                w.WriteLine("220 test")
+                                                Do
+                                                    Dim l As String = r.ReadLine()
+                                                    If l Is Nothing OrElse l.StartsWith("QUIT") Then Exit Do
+                                                    If l.StartsWith("DATA") Then
+                                                        w.WriteLine("354 go")
+                                                        Do
+                                                            l = r.ReadLine()
+                                                            If l = "." Then Exit Do
+                                                            data &= l & vbCrLf
+                                                        Loop
+                                                    End If
+                                                    w.WriteLine("250 ok")
+                                                Loop
+                                                Return data
+                                            End Using
+                                        End Function)
+    End Function
+
+    <Fact>
+    Public Sub Detection_mails_the_picture()
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim mail As Threading.Tasks.Task(Of String) = ReceiveMail(listener)
+        Dim f As FrmTop = StartDetection(False)
+        f.TextBox18.Text = "127.0.0.1"
+        f.TextBox21.Text = CStr(CType(listener.LocalEndpoint, Net.IPEndPoint).Port)
+        f.CheckBox38.Checked = False
+        f.TextBox9.Text = "watch@example.com"
+        f.CheckBox36.Checked = True
+        f.CheckBox81.Checked = True
+        f.CheckBox27.Checked = True
+        f.CheckBox133.Checked = True
+        Feed(f, Frame(Color.Black, 0), Frame(Color.White, 0), Frame(Color.Black, 1))
+        Assert.True(mail.Wait(10000))
+        Assert.Contains("_thumb.jpg", mail.Result)
+        listener.Stop()
+        Finish(f)
+    End Sub
+
     <Fact>
     Public Sub Button29_drops_the_base_frame()
         Dim f As FrmTop = StartProgram()
