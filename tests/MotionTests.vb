@@ -15,13 +15,14 @@ Public Class MotionTests
         Return fr
     End Function
 
-    ' Detection on with the camera running; the detected pictures go to a folder of their own.
-    Private Function StartDetection(ByVal no_change As Boolean, Optional ByVal delay As Integer = 0) As FrmTop
+    ' Detection on with the camera running, a 60 s start delay that CheckBox77 skips unless wait;
+    ' the detected pictures go to a folder of their own.
+    Private Function StartDetection(ByVal no_change As Boolean, Optional ByVal wait As Boolean = False) As FrmTop
         Dim f As FrmTop = StartProgram()
         f.TextBox38.Text = NewFolder()
         f.CheckBox50.Checked = True
-        f.CheckBox77.Checked = delay = 0
-        f.NumericUpDown20.Value = delay
+        f.CheckBox77.Checked = Not wait
+        f.NumericUpDown20.Value = 60
         f.NumericUpDown14.Value = 1
         f.RadioButton21.Checked = no_change
         CameraRunning = True
@@ -97,7 +98,7 @@ Public Class MotionTests
 
     <Fact>
     Public Sub Start_delay_waits_before_comparing()
-        Dim f As FrmTop = StartDetection(False, 60)
+        Dim f As FrmTop = StartDetection(False, True)
         Assert.Equal(Color.Yellow, f.Label92.BackColor)
         Feed(f, Frame(Color.Black, 0), Frame(Color.White, 1), Frame(Color.Black, 2))
         Assert.DoesNotContain("動きあり", Log(f))
