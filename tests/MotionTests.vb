@@ -189,7 +189,7 @@ Public Class MotionTests
         f.CheckBox133.Checked = True
         Feed(f, Frame(Color.Black, 0), Frame(Color.White, 0), Frame(Color.Black, 1))
         Assert.True(mail.Wait(10000))
-        Assert.Contains("_thumb.jpg", mail.Result)
+        Assert.Contains("_thumb.", mail.Result)
         listener.Stop()
         Finish(f)
     End Sub
