@@ -26,7 +26,7 @@ Public Class FrmMonitor
     Public mGrp As DirectShowDefine.IGraphBuilder
     Public mSmp As DirectShowDefine.ISampleGrabber
 
-    Private Sub FrmPic_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmPic_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Call disp_view()
 
         If mGrp Is Nothing = False Then
@@ -58,7 +58,7 @@ Public Class FrmMonitor
         End If
     End Sub
 
-    Private Sub FrmPic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmPic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Cancelling the close keeps the form and its controls for reuse; it is only hidden, and
         ' the parent's CheckBox11 is flipped to match.
         e.Cancel = True
@@ -320,6 +320,42 @@ Public Class FrmMonitor
     Private _layer_no As Integer
     Private _layer_edit As Integer
     Private previous_real_point As Point
+
+    ''' <summary>
+    ''' Tells where the point (capture pixels) lies in area layer_no: on an edge band 4 view pixels
+    ''' wide, 1 top, 2 right, 3 bottom, 4 left, or a corner, 5 top right, 6 bottom right, 7 bottom
+    ''' left, 8 top left; 0 further inside. The result is also set to layer_edit.
+    ''' </summary>
+    Private Function flag_edit_set(ByVal layer_no As Integer, ByVal x As Integer, ByVal y As Integer) As Integer
+        Dim rect As Rectangle = condition_area(_p_form.move_condition(layer_no), _p_form.compose_capture_width, _p_form.compose_capture_height)
+        ' The view is fitted into PictureBox2, so one view pixel is this many capture pixels.
+        Dim scale As Single = Math.Max(_p_form.compose_capture_width / PictureBox2.ClientSize.Width, _p_form.compose_capture_height / PictureBox2.ClientSize.Height)
+        Dim band As Integer = Math.Max(1, CInt(4 * scale))
+        Dim top As Boolean = (y - rect.Top < band)
+        Dim bottom As Boolean = (rect.Bottom - 1 - y < band)
+        Dim left As Boolean = (x - rect.Left < band)
+        Dim right As Boolean = (rect.Right - 1 - x < band)
+        Dim mode As Integer = 0
+        If top And right Then
+            mode = 5
+        ElseIf bottom And right Then
+            mode = 6
+        ElseIf bottom And left Then
+            mode = 7
+        ElseIf top And left Then
+            mode = 8
+        ElseIf top Then
+            mode = 1
+        ElseIf right Then
+            mode = 2
+        ElseIf bottom Then
+            mode = 3
+        ElseIf left Then
+            mode = 4
+        End If
+        layer_edit = mode
+        Return mode
+    End Function
 
     Public Sub zoom_superviser_area(ByVal real_x As Integer, ByVal real_y As Integer)
         Dim diff_x As Integer

@@ -34,6 +34,10 @@ Partial Public Class FrmTop
         frmMon.Form.Left = _form.Left
     End Sub
 
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        set_monitor_flag(Not CheckBox11.Checked)
+    End Sub
+
     'フォント設定[ボタン]
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'フォントダイアローグの設定
@@ -310,6 +314,17 @@ Partial Public Class FrmTop
         frmMon.mGrp = mGrp
         frmMon.mSmp = mSmp
 
+    End Sub
+
+    ''' <summary>
+    ''' Label18 is the camera's LED: lit while CheckBox10 is on, grey when off.
+    ''' </summary>
+    Private Sub init_camera_power_led()
+        If CheckBox10.Checked Then
+            Label18.BackColor = Color.Lime
+        Else
+            Label18.BackColor = Color.LightGray
+        End If
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click

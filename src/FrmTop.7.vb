@@ -202,6 +202,132 @@ Partial Public Class FrmTop
         Return False
     End Function
 
+    ''' <summary>
+    ''' Completes the graph on the capture pin: a sample grabber taking RGB 24 that keeps the last
+    ''' sample (mSmp, read with GetCurrentBuffer), then the renderer, whose video window is owned by
+    ''' the monitor's PictureBox1. On success mGrp and mSmp hold the graph; on failure pGraph becomes
+    ''' Nothing.
+    ''' </summary>
+    Private Sub CreateGraph(ByRef pGraph As DirectShowDefine.IGraphBuilder, ByVal pin As DirectShowDefine.IPin)
+        Dim pGrabberFilter As DirectShowDefine.IBaseFilter
+        Dim pGrabber As DirectShowDefine.ISampleGrabber
+        Dim pGrabberIn As DirectShowDefine.IPin
+        Dim pGrabberOut As DirectShowDefine.IPin
+        Dim mt As DirectShowDefine.AMMediaType
+        Dim VidWin As DirectShowDefine.IVideoWindow
+        Dim hr As Integer
+
+        pGrabberFilter = DirectShowUtility.CreateFilter(DirectShowDefine.GUIDString.CLSID_SampleGrabber)
+        If pGrabberFilter Is Nothing Then
+            write_log("サンプルグラバーを作成できません")
+            pGraph = Nothing
+            Exit Sub
+        End If
+        pGrabber = pGrabberFilter
+        mt = New DirectShowDefine.AMMediaType
+        mt.majorType = DirectShowDefine.GUIDString.MediaType.MEDIATYPE_Video
+        mt.subType = DirectShowDefine.GUIDString.MediaSubType.MEDIASUBTYPE_RGB24
+        hr = pGrabber.SetMediaType(mt)
+        If hr >= 0 Then
+            hr = pGraph.AddFilter(pGrabberFilter, "Sample Grabber")
+        End If
+        If hr >= 0 Then
+            pGrabberIn = DirectShowUtility.FindPin(pGrabberFilter, "Input")
+            pGrabberOut = DirectShowUtility.FindPin(pGrabberFilter, "Output")
+            hr = pGraph.Connect(pin, pGrabberIn)
+            If hr >= 0 Then
+                hr = pGraph.Render(pGrabberOut)
+            End If
+        End If
+        If hr >= 0 Then
+            hr = pGrabber.SetBufferSamples(True)
+        End If
+        If hr < 0 Then
+            write_log("グラフを作成できません(" & Hex(hr) & ")")
+            pGraph = Nothing
+            Exit Sub
+        End If
+
+        VidWin = pGraph
+        VidWin.put_Owner(frmMon.PictureBox1.Handle)
+        VidWin.put_Visible(DirectShowDefine.OABool.OATRUE)
+
+        mGrp = pGraph
+        mSmp = pGrabber
+        ViewSizeChange()
+    End Sub
+
+    ''' <summary>
+    ''' Stops the graph, takes the video window off the monitor and drops mGrp and mSmp.
+    ''' </summary>
+    Private Sub ReleaseGraph()
+        If mGrp Is Nothing = False Then
+            Dim pMediaCtrl As DirectShowDefine.IMediaControl = mGrp
+            Dim pMediaEvent As DirectShowDefine.IMediaEventEx = mGrp
+            Dim VidWin As DirectShowDefine.IVideoWindow = mGrp
+            pMediaCtrl.Stop()
+            pMediaEvent.SetNotifyWindow(IntPtr.Zero, 0, IntPtr.Zero)
+            VidWin.put_Visible(DirectShowDefine.OABool.OAFALSE)
+            VidWin.put_Owner(IntPtr.Zero)
+        End If
+        If mSmp Is Nothing = False AndAlso Marshal.IsComObject(mSmp) Then
+            Marshal.ReleaseComObject(mSmp)
+        End If
+        If mGrp Is Nothing = False AndAlso Marshal.IsComObject(mGrp) Then
+            Marshal.ReleaseComObject(mGrp)
+        End If
+        mSmp = Nothing
+        mGrp = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Fits the video window into the monitor's PictureBox1 with the frame's aspect, centred.
+    ''' </summary>
+    Public Sub ViewSizeChange()
+        If mGrp Is Nothing Then
+            Exit Sub
+        End If
+        Dim VidWin As DirectShowDefine.IVideoWindow = mGrp
+        Dim box_width As Integer = frmMon.PictureBox1.ClientSize.Width
+        Dim box_height As Integer = frmMon.PictureBox1.ClientSize.Height
+        Dim view_width As Integer = box_width
+        Dim view_height As Integer = box_height
+        If compose_capture_width > 0 And compose_capture_height > 0 Then
+            view_height = box_width * compose_capture_height \ compose_capture_width
+            If view_height > box_height Then
+                view_height = box_height
+                view_width = box_height * compose_capture_width \ compose_capture_height
+            End If
+        End If
+        VidWin.SetWindowPosition((box_width - view_width) \ 2, (box_height - view_height) \ 2, view_width, view_height)
+    End Sub
+
+    ''' <summary>
+    ''' Graph events arrive as message &H8001 (SetNotifyWindow in connect_device). Each event is read
+    ''' and freed; a lost device turns the camera off.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If m.Msg = &H8001 And mGrp Is Nothing = False Then
+            Dim pMediaEvent As DirectShowDefine.IMediaEventEx = mGrp
+            Dim lEventCode As Integer
+            Dim lParam1 As IntPtr
+            Dim lParam2 As IntPtr
+            Dim device_lost As Boolean = False
+            While pMediaEvent.GetEvent(lEventCode, lParam1, lParam2, 0) >= 0
+                ' EC_DEVICE_LOST (&H1F) with lParam2 0: the device was removed.
+                If lEventCode = &H1F And lParam2 = IntPtr.Zero Then
+                    device_lost = True
+                End If
+                pMediaEvent.FreeEventParams(lEventCode, lParam1, lParam2)
+            End While
+            If device_lost Then
+                write_log("カメラが切断されました")
+                CheckBox10.Checked = False
+            End If
+        End If
+        MyBase.WndProc(m)
+    End Sub
+
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Dim f As New FormBorderTest
         f.Show()

@@ -109,6 +109,65 @@ ByVal e As System.EventArgs) Handles Timer5.Tick
         End If
     End Sub
 
+    ''' <summary>
+    ''' While the camera is off, shows the detection areas on the monitor's right view over an empty
+    ''' frame of the capture size, so that they can be placed with the mouse.
+    ''' </summary>
+    Private Sub test_superviser_monitor()
+        If CameraRunning Then
+            Exit Sub
+        End If
+        If move_condition Is Nothing Or compose_capture_width < 2 Or compose_capture_height < 2 Then
+            Exit Sub
+        End If
+        Dim bmp As New Bitmap(compose_capture_width, compose_capture_height)
+        Dim g As Graphics = Graphics.FromImage(bmp)
+        g.Clear(Color.DimGray)
+        g.Dispose()
+        draw_superviser_area(bmp)
+        frmMon.disp_view(bmp)
+    End Sub
+
+    ''' <summary>
+    ''' Draws every detection area on bmp, filled at NumericUpDown36 percent opacity: enabled areas
+    ''' red, disabled ones grey, the area selected in ComboBox6 outlined in yellow. Areas are drawn
+    ''' from the highest layer_index down, so the front area (the one the mouse picks) is on top.
+    ''' </summary>
+    Public Sub draw_superviser_area(ByVal bmp As Bitmap)
+        Dim cond_count As Integer = move_condition.Length
+        Dim order(cond_count - 1) As Integer
+        Dim layer(cond_count - 1) As Integer
+        Dim i As Integer
+        For i = 0 To cond_count - 1
+            order(i) = i
+            layer(i) = move_condition(i).layer_index
+        Next
+        Array.Sort(layer, order)
+        Dim alpha As Integer = CInt(NumericUpDown36.Value * 255 / 100)
+        Dim g As Graphics = Graphics.FromImage(bmp)
+        Dim n As Integer
+        For n = cond_count - 1 To 0 Step -1
+            i = order(n)
+            Dim rect As Rectangle = condition_area(move_condition(i), bmp.Width, bmp.Height)
+            Dim c As Color = Color.Gray
+            If move_condition(i).enabled_flag Then
+                c = Color.Red
+            End If
+            Using br As New SolidBrush(Color.FromArgb(alpha, c))
+                g.FillRectangle(br, rect)
+            End Using
+            Dim pen_color As Color = c
+            If i = ComboBox6.SelectedIndex Then
+                pen_color = Color.Yellow
+            End If
+            Using pn As New Pen(pen_color, 2)
+                g.DrawRectangle(pn, rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
+            End Using
+            g.DrawString(CStr(i) & ":" & move_condition(i).name, Me.Font, Brushes.White, rect.X + 3, rect.Y + 3)
+        Next
+        g.Dispose()
+    End Sub
+
     Private Sub CheckBox88_CheckedChanged(ByVal sender As Object,
 ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         ' The 50 ms test timer runs only while the camera is stopped and this box is checked.

@@ -9,32 +9,35 @@ Namespace Global.DirectShowDefine
     End Enum
 
     Public Enum WindowStateValue As Integer
-        Hide = 0
         Normal = 1
-        Minimize = 6
-        Maximize = 3
     End Enum
 
     Public Class GUIDString
+        Public Const CLSID_SampleGrabber As String = "{C1F400A0-3F08-11D3-9F0B-006008039E37}"
         Public Class FilterCategory
             Public Const CLSID_VideoInputDeviceCategory As String = "{860BB310-5D01-11D0-BD3B-00A0C911CE86}"
         End Class
+        Public Class MediaType
+            Public Const MEDIATYPE_Video As String = "{73646976-0000-0010-8000-00AA00389B71}"
+        End Class
+        Public Class MediaSubType
+            Public Const MEDIASUBTYPE_RGB24 As String = "{E436EB7D-524F-11CE-9F53-0020AF0BA770}"
+        End Class
     End Class
 
-    ''' <summary>A media type: the sub type and the frame size of a video format.</summary>
+    ''' <summary>A media type: major and sub type and the frame size of a video format.</summary>
     Public Class AMMediaType
-        Public formatName As String
+        Public majorType As String
+        Public subType As String
         Public width As Integer
         Public height As Integer
         Public bitCount As Integer
     End Class
 
     Public Interface IBaseFilter
-        ReadOnly Property Name() As String
     End Interface
 
     Public Interface IPin
-        ReadOnly Property Name() As String
     End Interface
 
     Public Interface IGraphBuilder
@@ -56,17 +59,19 @@ Namespace Global.DirectShowDefine
 
     Public Interface IVideoWindow
         Function put_Owner(ByVal owner As IntPtr) As Integer
-        Function put_WindowStyle(ByVal style As Integer) As Integer
         Function SetWindowPosition(ByVal left As Integer, ByVal top As Integer, ByVal width As Integer, ByVal height As Integer) As Integer
         Function put_Visible(ByVal visible As OABool) As Integer
         Function get_WindowState(ByRef state As OABool) As Integer
         Function put_WindowState(ByVal state As WindowStateValue) As Integer
         Function put_FullScreenMode(ByVal mode As OABool) As Integer
-        Function put_MessageDrain(ByVal drain As IntPtr) As Integer
     End Interface
 
+    ''' <summary>
+    ''' GetCurrentBuffer with buffer = IntPtr.Zero sets bufferSize to width*height*3 and returns 0;
+    ''' otherwise it copies the current frame there: 24-bit RGB, bottom-up rows, stride width*3.
+    ''' GetConnectedMediaType fills width, height and bitCount (24) of the connected type.
+    ''' </summary>
     Public Interface ISampleGrabber
-        Function SetOneShot(ByVal oneShot As Boolean) As Integer
         Function SetMediaType(ByVal pmt As AMMediaType) As Integer
         Function GetConnectedMediaType(ByVal pmt As AMMediaType) As Integer
         Function SetBufferSamples(ByVal bufferThem As Boolean) As Integer
