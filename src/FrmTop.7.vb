@@ -82,6 +82,13 @@ Partial Public Class FrmTop
         MessageBox.Show(s, ApplicationName)
     End Sub
 
+    Private Sub Btn_Device_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Device.Click
+        Dim f As New FrmDevice
+        f.p_form = Me
+        f.ShowDialog(Me)
+        f.Dispose()
+    End Sub
+
     ''' <summary>
     ''' A name of the form "device#n" picks one of several devices with the same name. The part
     ''' before '#' is the device name and n is the skip count, with 2 and above reduced by one. For
