@@ -1,7 +1,7 @@
 Imports DirectShowDefine
 Imports WebCameraSnap.Module1
 Public Class FrmMonitor
-    Private monitor_ratio As Single
+    Private monitor_ratio As Single = 100
 
     ''' <summary>
     ''' Set to Me in Load; Nothing before the form has loaded.

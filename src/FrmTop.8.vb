@@ -145,6 +145,7 @@ ByVal e As System.EventArgs) Handles Timer5.Tick
         Array.Sort(layer, order)
         Dim alpha As Integer = CInt(NumericUpDown36.Value * 255 / 100)
         Dim g As Graphics = Graphics.FromImage(bmp)
+        Dim fnt As New Font(Me.Font.FontFamily, CSng(Math.Max(8, bmp.Height \ 30)), GraphicsUnit.Pixel)
         Dim n As Integer
         For n = cond_count - 1 To 0 Step -1
             i = order(n)
@@ -163,8 +164,9 @@ ByVal e As System.EventArgs) Handles Timer5.Tick
             Using pn As New Pen(pen_color, 2)
                 g.DrawRectangle(pn, rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
             End Using
-            g.DrawString(CStr(i) & ":" & move_condition(i).name, Me.Font, Brushes.White, rect.X + 3, rect.Y + 3)
+            g.DrawString(CStr(i) & ":" & move_condition(i).name, fnt, Brushes.White, rect.X + 3, rect.Y + 3)
         Next
+        fnt.Dispose()
         g.Dispose()
     End Sub
 

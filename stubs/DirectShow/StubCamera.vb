@@ -310,7 +310,7 @@ Friend Class StubGraph
     ''' </summary>
     Private Sub render_timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles render_timer.Tick
         If Not running OrElse rendered Is Nothing Then Return
-        If rendered.IdleMilliseconds() > 1000 Then rendered.Deliver()
+        If rendered.IdleMilliseconds() > 500 Then rendered.Deliver()
         If owner IsNot Nothing AndAlso visible Then owner.Invalidate()
     End Sub
 
