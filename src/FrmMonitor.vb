@@ -253,19 +253,11 @@ Public Class FrmMonitor
         Dim rect As Rectangle
         Dim condition() As DetectCondition = _p_form.move_condition
         If condition Is Nothing Then Return result
-        Dim cond_count As Integer = condition.Length
 
-        Dim temp_order(cond_count - 1) As Integer
-        Dim temp_layer_no(cond_count - 1) As Integer
         Dim i As Integer
-        For i = 0 To cond_count - 1
-            temp_order(i) = i
-            temp_layer_no(i) = condition(i).layer_index
-        Next
         ' Sorts the indices by layer_index, so the area with the lowest layer_index is tested
-        ' first and wins where areas overlap. Array.Sort is not stable, so the order of equal
-        ' layer_index values is not fixed.
-        Array.Sort(temp_layer_no, temp_order)
+        ' first and wins where areas overlap.
+        Dim temp_order() As Integer = layer_order(condition)
         For n As Integer = 0 To temp_order.GetUpperBound(0)
             i = temp_order(n)
             rect = condition_area(condition(i), _p_form.compose_capture_width, _p_form.compose_capture_height)

@@ -134,20 +134,13 @@ ByVal e As System.EventArgs) Handles Timer5.Tick
     ''' from the highest layer_index down, so the front area (the one the mouse picks) is on top.
     ''' </summary>
     Public Sub draw_superviser_area(ByVal bmp As Bitmap)
-        Dim cond_count As Integer = move_condition.Length
-        Dim order(cond_count - 1) As Integer
-        Dim layer(cond_count - 1) As Integer
+        Dim order() As Integer = layer_order(move_condition)
         Dim i As Integer
-        For i = 0 To cond_count - 1
-            order(i) = i
-            layer(i) = move_condition(i).layer_index
-        Next
-        Array.Sort(layer, order)
         Dim alpha As Integer = CInt(NumericUpDown36.Value * 255 / 100)
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim fnt As New Font(Me.Font.FontFamily, CSng(Math.Max(8, bmp.Height \ 30)), GraphicsUnit.Pixel)
         Dim n As Integer
-        For n = cond_count - 1 To 0 Step -1
+        For n = order.GetUpperBound(0) To 0 Step -1
             i = order(n)
             Dim rect As Rectangle = condition_area(move_condition(i), bmp.Width, bmp.Height)
             Dim c As Color = Color.Gray

@@ -1210,6 +1210,23 @@ Module Module1
     End Sub
 
     ''' <summary>
+    ''' The indices of condition sorted by layer_index, front (lowest) first. Array.Sort is not
+    ''' stable, so the order of equal layer_index values is not fixed.
+    ''' </summary>
+    Public Function layer_order(ByVal condition() As DetectCondition) As Integer()
+        Dim cond_count As Integer = condition.Length
+        Dim order(cond_count - 1) As Integer
+        Dim layer_no(cond_count - 1) As Integer
+        Dim i As Integer
+        For i = 0 To cond_count - 1
+            order(i) = i
+            layer_no(i) = condition(i).layer_index
+        Next
+        Array.Sort(layer_no, order)
+        Return order
+    End Function
+
+    ''' <summary>
     ''' Condition fields are in units of 1/10000 of the image. Positions scale by size − 1, so 10000
     ''' reaches the last pixel, while sizes scale by the full size. Example: on width 640, x 5000
     ''' and width 2500 give x 320 and w 160. The result is clipped to stay inside the image.
