@@ -212,8 +212,8 @@ Partial Public Class FrmTop
     ''' <summary>
     ''' Completes the graph on the capture pin: a sample grabber taking RGB 24 that keeps the last
     ''' sample (mSmp, read with GetCurrentBuffer), then the renderer, whose video window is owned by
-    ''' the monitor's PictureBox1. On success mGrp and mSmp hold the graph; on failure pGraph becomes
-    ''' Nothing.
+    ''' the monitor's PictureBox1, titled with get_camera_text. On success mGrp and mSmp hold the
+    ''' graph; on failure pGraph becomes Nothing.
     ''' </summary>
     Private Sub CreateGraph(ByRef pGraph As DirectShowDefine.IGraphBuilder, ByVal pin As DirectShowDefine.IPin)
         Dim pGrabberFilter As DirectShowDefine.IBaseFilter
@@ -258,6 +258,7 @@ Partial Public Class FrmTop
         VidWin = pGraph
         VidWin.put_Owner(frmMon.PictureBox1.Handle)
         VidWin.put_Visible(DirectShowDefine.OABool.OATRUE)
+        frmMon.Text = get_camera_text()
 
         mGrp = pGraph
         mSmp = pGrabber
