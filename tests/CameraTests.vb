@@ -30,7 +30,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub Monitor_shows_the_areas_and_their_edges_while_the_camera_is_off()
+    Public Sub Dragging_an_area_edge_on_the_monitor_resizes_it()
         Dim f As FrmTop = StartProgram()
         PickCamera(f, "640x480")
         f.Button6.PerformClick()
@@ -57,6 +57,15 @@ Public Class CameraTests
         Assert.Equal("8", f.TextBox44.Text)
         Mouse(pb, "MouseMove", x, y)
         Assert.Equal("2", f.TextBox44.Text)
+        Dim width_before As Integer = f.move_condition(0).width
+        Mouse(pb, "MouseDown", x, y)
+        Mouse(pb, "MouseMove", x - 2, y)
+        Mouse(pb, "MouseMove", x - 4, y)
+        Mouse(pb, "MouseUp", x - 4, y)
+        Assert.Equal(0, f.ComboBox3.SelectedIndex)
+        ' The right edge followed the pointer: the area is narrower, in the 動き検出2 tab's pixels too.
+        Assert.True(f.move_condition(0).width < width_before)
+        Assert.Equal(condition_area(f.move_condition(0), 640, 480).Width, CInt(f.NumericUpDown10.Value))
         f.Close()
     End Sub
 End Class
