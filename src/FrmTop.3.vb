@@ -518,15 +518,14 @@ Partial Public Class FrmTop
     '回転・反転、画像ファイルの合成、文字の合成をした新しい画像を返す
     Private Function make_snap_image(ByVal frame As Bitmap, ByVal dt As Date) As Bitmap
         Dim bmp As New Bitmap(frame)
-        Dim rfip As RotateFlipType = RotateFlipType.RotateNoneFlipNone
-        If RadioButton17.Checked Then
-            rfip = RotateFlipType.Rotate90FlipNone
-        ElseIf RadioButton18.Checked Then
-            rfip = RotateFlipType.Rotate180FlipNone
-        ElseIf RadioButton19.Checked Then
-            rfip = RotateFlipType.Rotate270FlipNone
-        End If
-        bmp.RotateFlip(rfip)
+        Select Case get_rotate_value()
+            Case 90
+                bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            Case 180
+                bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
+            Case 270
+                bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        End Select
         If CheckBox23.Checked Then
             bmp.RotateFlip(RotateFlipType.RotateNoneFlipX)
         End If

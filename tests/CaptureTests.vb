@@ -43,6 +43,20 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Public Sub Snap_without_the_camera_writes_nothing()
+        Dim f As FrmTop = StartProgram()
+        f.CheckBox128.Checked = True
+        f.TextBox1.Text = NewFolder()
+        Dim folder As String = "x"
+        Dim file As String = "x"
+        f.Snap(folder, file, False)
+        Assert.Equal("", folder & file)
+        Assert.Empty(Directory.GetFileSystemEntries(f.TextBox1.Text))
+        Assert.Contains("カメラがOFFのため撮影できません", f.TextBox19.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Buffer_size_resizes_the_capture_ring_while_the_camera_is_off()
         Dim f As FrmTop = StartProgram()
         f.NumericUpDown35.Value = 7
