@@ -469,7 +469,12 @@ Partial Public Class FrmTop
 
         If CheckBox12.Checked Then
             If dt >= interval_snap_date Then
-                interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                ' The next time follows the previous one, so the period does not drift with the
+                ' tick; after a stall it starts again from now.
+                interval_snap_date = interval_snap_date.AddSeconds(CDbl(NumericUpDown29.Value))
+                If interval_snap_date <= dt Then
+                    interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                End If
                 interval_picture(bmp, dt)
             End If
         End If

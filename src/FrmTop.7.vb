@@ -390,7 +390,12 @@ Partial Public Class FrmTop
             frmStat.is_interval = False
             set_user_interval_led(get_interval_color("off", True))
             If CameraRunning Then
-                write_log("インターバル撮影を停止します")
+                Dim c As Control = sender
+                If c.Name = "CheckBox12" Then
+                    write_log("インターバル撮影を停止します")
+                Else
+                    write_log("インターバル撮影を停止しています")
+                End If
             End If
         End If
         manage_base_capture()
