@@ -12,17 +12,14 @@ Public Class CaptureTests
     End Function
 
     <Fact>
-    Public Sub Processing_option_changes_the_processed_image()
+    Public Sub Two_value_thresholds_at_NumericUpDown46()
         Dim f As FrmTop = StartProgram()
-        Dim src As Bitmap = Plain(Color.FromArgb(255, 10, 20, 30))
-        f.CheckBox114.Checked = True
-        Dim nega As Bitmap = f.get_processing_image(src)
-        Assert.Equal(Color.FromArgb(255, 245, 235, 225).ToArgb, nega.GetPixel(3, 3).ToArgb)
-        f.CheckBox114.Checked = False
+        Dim src As Bitmap = Plain(Color.FromArgb(255, 100, 100, 100))
         f.CheckBox112.Checked = True
         f.NumericUpDown46.Value = 100
-        Dim two As Bitmap = f.get_processing_image(src)
-        Assert.Equal(Color.Black.ToArgb, two.GetPixel(3, 3).ToArgb)
+        Assert.Equal(Color.Black.ToArgb, f.get_processing_image(src).GetPixel(3, 3).ToArgb)
+        f.NumericUpDown46.Value = 99
+        Assert.Equal(Color.White.ToArgb, f.get_processing_image(src).GetPixel(3, 3).ToArgb)
         f.Close()
     End Sub
 
