@@ -531,11 +531,16 @@ Partial Public Class FrmTop
             Case 270
                 bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End Select
+        ' Mono's libgdiplus leaves RotateNoneFlipX / RotateNoneFlipY undone, so each flip is made
+        ' as a turn with a flip followed by a turn back: (90 + X, 90) mirrors, (90 + X, 270)
+        ' turns upside down.
         If CheckBox23.Checked Then
-            bmp.RotateFlip(RotateFlipType.RotateNoneFlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         End If
         If CheckBox24.Checked Then
-            bmp.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End If
 
         If CheckBox75.Checked Then
