@@ -484,7 +484,12 @@ Partial Public Class FrmTop
 
         If CheckBox12.Checked Then
             If dt >= interval_snap_date Then
-                interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                ' The next time follows the previous one, so the period does not drift with the
+                ' tick; after a stall it starts again from now.
+                interval_snap_date = interval_snap_date.AddSeconds(CDbl(NumericUpDown29.Value))
+                If interval_snap_date <= dt Then
+                    interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                End If
                 interval_picture(bmp, dt)
             End If
         End If
@@ -533,20 +538,24 @@ Partial Public Class FrmTop
     '回転・反転、画像ファイルの合成、文字の合成をした新しい画像を返す
     Private Function make_snap_image(ByVal frame As Bitmap, ByVal dt As Date) As Bitmap
         Dim bmp As New Bitmap(frame)
-        Dim rfip As RotateFlipType = RotateFlipType.RotateNoneFlipNone
-        If RadioButton17.Checked Then
-            rfip = RotateFlipType.Rotate90FlipNone
-        ElseIf RadioButton18.Checked Then
-            rfip = RotateFlipType.Rotate180FlipNone
-        ElseIf RadioButton19.Checked Then
-            rfip = RotateFlipType.Rotate270FlipNone
-        End If
-        bmp.RotateFlip(rfip)
+        Select Case get_rotate_value()
+            Case 90
+                bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            Case 180
+                bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
+            Case 270
+                bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        End Select
+        ' Mono's libgdiplus leaves RotateNoneFlipX / RotateNoneFlipY undone, so each flip is made
+        ' as a turn with a flip followed by a turn back: (90 + X, 90) mirrors, (90 + X, 270)
+        ' turns upside down.
         If CheckBox23.Checked Then
-            bmp.RotateFlip(RotateFlipType.RotateNoneFlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         End If
         If CheckBox24.Checked Then
-            bmp.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End If
 
         If CheckBox75.Checked Then
