@@ -1,7 +1,7 @@
 Imports DirectShowDefine
 Imports WebCameraSnap.Module1
 Public Class FrmMonitor
-    Private monitor_ratio As Single
+    Private monitor_ratio As Single = 100
 
     ''' <summary>
     ''' Set to Me in Load; Nothing before the form has loaded.
@@ -26,7 +26,7 @@ Public Class FrmMonitor
     Public mGrp As DirectShowDefine.IGraphBuilder
     Public mSmp As DirectShowDefine.ISampleGrabber
 
-    Private Sub FrmPic_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmPic_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Call disp_view()
 
         If mGrp Is Nothing = False Then
@@ -58,7 +58,7 @@ Public Class FrmMonitor
         End If
     End Sub
 
-    Private Sub FrmPic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmPic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Cancelling the close keeps the form and its controls for reuse; it is only hidden, and
         ' the parent's CheckBox11 is flipped to match.
         e.Cancel = True
@@ -253,19 +253,11 @@ Public Class FrmMonitor
         Dim rect As Rectangle
         Dim condition() As DetectCondition = _p_form.move_condition
         If condition Is Nothing Then Return result
-        Dim cond_count As Integer = condition.Length
 
-        Dim temp_order(cond_count - 1) As Integer
-        Dim temp_layer_no(cond_count - 1) As Integer
         Dim i As Integer
-        For i = 0 To cond_count - 1
-            temp_order(i) = i
-            temp_layer_no(i) = condition(i).layer_index
-        Next
         ' Sorts the indices by layer_index, so the area with the lowest layer_index is tested
-        ' first and wins where areas overlap. Array.Sort is not stable, so the order of equal
-        ' layer_index values is not fixed.
-        Array.Sort(temp_layer_no, temp_order)
+        ' first and wins where areas overlap.
+        Dim temp_order() As Integer = layer_order(condition)
         For n As Integer = 0 To temp_order.GetUpperBound(0)
             i = temp_order(n)
             rect = condition_area(condition(i), _p_form.compose_capture_width, _p_form.compose_capture_height)
@@ -320,6 +312,42 @@ Public Class FrmMonitor
     Private _layer_no As Integer
     Private _layer_edit As Integer
     Private previous_real_point As Point
+
+    ''' <summary>
+    ''' Tells where the point (capture pixels) lies in area layer_no: on an edge band 4 view pixels
+    ''' wide, 1 top, 2 right, 3 bottom, 4 left, or a corner, 5 top right, 6 bottom right, 7 bottom
+    ''' left, 8 top left; 0 further inside. The result is also set to layer_edit.
+    ''' </summary>
+    Private Function flag_edit_set(ByVal layer_no As Integer, ByVal x As Integer, ByVal y As Integer) As Integer
+        Dim rect As Rectangle = condition_area(_p_form.move_condition(layer_no), _p_form.compose_capture_width, _p_form.compose_capture_height)
+        ' The view is fitted into PictureBox2, so one view pixel is this many capture pixels.
+        Dim scale As Single = Math.Max(_p_form.compose_capture_width / PictureBox2.ClientSize.Width, _p_form.compose_capture_height / PictureBox2.ClientSize.Height)
+        Dim band As Integer = Math.Max(1, CInt(4 * scale))
+        Dim top As Boolean = (y - rect.Top < band)
+        Dim bottom As Boolean = (rect.Bottom - 1 - y < band)
+        Dim left As Boolean = (x - rect.Left < band)
+        Dim right As Boolean = (rect.Right - 1 - x < band)
+        Dim mode As Integer = 0
+        If top And right Then
+            mode = 5
+        ElseIf bottom And right Then
+            mode = 6
+        ElseIf bottom And left Then
+            mode = 7
+        ElseIf top And left Then
+            mode = 8
+        ElseIf top Then
+            mode = 1
+        ElseIf right Then
+            mode = 2
+        ElseIf bottom Then
+            mode = 3
+        ElseIf left Then
+            mode = 4
+        End If
+        layer_edit = mode
+        Return mode
+    End Function
 
     Public Sub zoom_superviser_area(ByVal real_x As Integer, ByVal real_y As Integer)
         Dim diff_x As Integer

@@ -34,6 +34,10 @@ Partial Public Class FrmTop
         frmMon.Form.Left = _form.Left
     End Sub
 
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        set_monitor_flag(Not CheckBox11.Checked)
+    End Sub
+
     ' モニター画面のタイトル(カメラ名と出力サイズ)
     Public Function get_camera_text() As String
         Return String.Format("{0} {1} {2}", TextBox2.Text, TextBox5.Text, TextBox7.Text).Trim()
@@ -317,6 +321,17 @@ Partial Public Class FrmTop
 
     End Sub
 
+    ''' <summary>
+    ''' Label18 is the camera's LED: lit while CheckBox10 is on, grey when off.
+    ''' </summary>
+    Private Sub init_camera_power_led()
+        If CheckBox10.Checked Then
+            Label18.BackColor = Color.Lime
+        Else
+            Label18.BackColor = Color.LightGray
+        End If
+    End Sub
+
     'ベースキャプチャー(Timer1)を必要な時だけ動かす
     Private Sub manage_base_capture()
         ' Frames are needed by the interval, by motion detection and by the monitor's right view;
@@ -476,7 +491,12 @@ Partial Public Class FrmTop
 
         If CheckBox12.Checked Then
             If dt >= interval_snap_date Then
-                interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                ' The next time follows the previous one, so the period does not drift with the
+                ' tick; after a stall it starts again from now.
+                interval_snap_date = interval_snap_date.AddSeconds(CDbl(NumericUpDown29.Value))
+                If interval_snap_date <= dt Then
+                    interval_snap_date = dt.AddSeconds(CDbl(NumericUpDown29.Value))
+                End If
                 interval_picture(bmp, dt)
             End If
         End If
@@ -525,20 +545,24 @@ Partial Public Class FrmTop
     '回転・反転、画像ファイルの合成、文字の合成をした新しい画像を返す
     Private Function make_snap_image(ByVal frame As Bitmap, ByVal dt As Date) As Bitmap
         Dim bmp As New Bitmap(frame)
-        Dim rfip As RotateFlipType = RotateFlipType.RotateNoneFlipNone
-        If RadioButton17.Checked Then
-            rfip = RotateFlipType.Rotate90FlipNone
-        ElseIf RadioButton18.Checked Then
-            rfip = RotateFlipType.Rotate180FlipNone
-        ElseIf RadioButton19.Checked Then
-            rfip = RotateFlipType.Rotate270FlipNone
-        End If
-        bmp.RotateFlip(rfip)
+        Select Case get_rotate_value()
+            Case 90
+                bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            Case 180
+                bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
+            Case 270
+                bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        End Select
+        ' Mono's libgdiplus leaves RotateNoneFlipX / RotateNoneFlipY undone, so each flip is made
+        ' as a turn with a flip followed by a turn back: (90 + X, 90) mirrors, (90 + X, 270)
+        ' turns upside down.
         If CheckBox23.Checked Then
-            bmp.RotateFlip(RotateFlipType.RotateNoneFlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         End If
         If CheckBox24.Checked Then
-            bmp.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+            bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End If
 
         If CheckBox75.Checked Then
