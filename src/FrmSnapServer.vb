@@ -53,6 +53,8 @@ Public Class FrmSnapServer
     Friend Function start_service() As Boolean
         Dim ret As Boolean = False
         If (myThread Is Nothing) Then
+            '受信スレッドはInvokeで画面に渡すので、表示前でもウィンドウハンドルが要る
+            If (Me.IsHandleCreated = False) Then Me.CreateHandle()
             'Threadオブジェクトを作成する
             myThread = New System.Threading.Thread( _
                 New System.Threading.ThreadStart(AddressOf MyServiceLoop))

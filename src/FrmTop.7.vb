@@ -82,6 +82,13 @@ Partial Public Class FrmTop
         MessageBox.Show(s, ApplicationName)
     End Sub
 
+    Private Sub Btn_Device_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Device.Click
+        Dim f As New FrmDevice
+        f.p_form = Me
+        f.ShowDialog(Me)
+        f.Dispose()
+    End Sub
+
     ''' <summary>
     ''' A name of the form "device#n" picks one of several devices with the same name. The part
     ''' before '#' is the device name and n is the skip count, with 2 and above reduced by one. For
@@ -201,6 +208,133 @@ Partial Public Class FrmTop
         End If
         Return False
     End Function
+
+    ''' <summary>
+    ''' Completes the graph on the capture pin: a sample grabber taking RGB 24 that keeps the last
+    ''' sample (mSmp, read with GetCurrentBuffer), then the renderer, whose video window is owned by
+    ''' the monitor's PictureBox1, titled with get_camera_text. On success mGrp and mSmp hold the
+    ''' graph; on failure pGraph becomes Nothing.
+    ''' </summary>
+    Private Sub CreateGraph(ByRef pGraph As DirectShowDefine.IGraphBuilder, ByVal pin As DirectShowDefine.IPin)
+        Dim pGrabberFilter As DirectShowDefine.IBaseFilter
+        Dim pGrabber As DirectShowDefine.ISampleGrabber
+        Dim pGrabberIn As DirectShowDefine.IPin
+        Dim pGrabberOut As DirectShowDefine.IPin
+        Dim mt As DirectShowDefine.AMMediaType
+        Dim VidWin As DirectShowDefine.IVideoWindow
+        Dim hr As Integer
+
+        pGrabberFilter = DirectShowUtility.CreateFilter(DirectShowDefine.GUIDString.CLSID_SampleGrabber)
+        If pGrabberFilter Is Nothing Then
+            write_log("サンプルグラバーを作成できません")
+            pGraph = Nothing
+            Exit Sub
+        End If
+        pGrabber = pGrabberFilter
+        mt = New DirectShowDefine.AMMediaType
+        mt.majorType = DirectShowDefine.GUIDString.MediaType.MEDIATYPE_Video
+        mt.subType = DirectShowDefine.GUIDString.MediaSubType.MEDIASUBTYPE_RGB24
+        hr = pGrabber.SetMediaType(mt)
+        If hr >= 0 Then
+            hr = pGraph.AddFilter(pGrabberFilter, "Sample Grabber")
+        End If
+        If hr >= 0 Then
+            pGrabberIn = DirectShowUtility.FindPin(pGrabberFilter, "Input")
+            pGrabberOut = DirectShowUtility.FindPin(pGrabberFilter, "Output")
+            hr = pGraph.Connect(pin, pGrabberIn)
+            If hr >= 0 Then
+                hr = pGraph.Render(pGrabberOut)
+            End If
+        End If
+        If hr >= 0 Then
+            hr = pGrabber.SetBufferSamples(True)
+        End If
+        If hr < 0 Then
+            write_log("グラフを作成できません(" & Hex(hr) & ")")
+            pGraph = Nothing
+            Exit Sub
+        End If
+
+        VidWin = pGraph
+        VidWin.put_Owner(frmMon.PictureBox1.Handle)
+        VidWin.put_Visible(DirectShowDefine.OABool.OATRUE)
+        frmMon.Text = get_camera_text()
+
+        mGrp = pGraph
+        mSmp = pGrabber
+        ViewSizeChange()
+    End Sub
+
+    ''' <summary>
+    ''' Stops the graph, takes the video window off the monitor and drops mGrp and mSmp.
+    ''' </summary>
+    Private Sub ReleaseGraph()
+        If mGrp Is Nothing = False Then
+            Dim pMediaCtrl As DirectShowDefine.IMediaControl = mGrp
+            Dim pMediaEvent As DirectShowDefine.IMediaEventEx = mGrp
+            Dim VidWin As DirectShowDefine.IVideoWindow = mGrp
+            pMediaCtrl.Stop()
+            pMediaEvent.SetNotifyWindow(IntPtr.Zero, 0, IntPtr.Zero)
+            VidWin.put_Visible(DirectShowDefine.OABool.OAFALSE)
+            VidWin.put_Owner(IntPtr.Zero)
+        End If
+        If mSmp Is Nothing = False AndAlso Marshal.IsComObject(mSmp) Then
+            Marshal.ReleaseComObject(mSmp)
+        End If
+        If mGrp Is Nothing = False AndAlso Marshal.IsComObject(mGrp) Then
+            Marshal.ReleaseComObject(mGrp)
+        End If
+        mSmp = Nothing
+        mGrp = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Fits the video window into the monitor's PictureBox1 with the frame's aspect, centred.
+    ''' </summary>
+    Public Sub ViewSizeChange()
+        If mGrp Is Nothing Then
+            Exit Sub
+        End If
+        Dim VidWin As DirectShowDefine.IVideoWindow = mGrp
+        Dim box_width As Integer = frmMon.PictureBox1.ClientSize.Width
+        Dim box_height As Integer = frmMon.PictureBox1.ClientSize.Height
+        Dim view_width As Integer = box_width
+        Dim view_height As Integer = box_height
+        If compose_capture_width > 0 And compose_capture_height > 0 Then
+            view_height = box_width * compose_capture_height \ compose_capture_width
+            If view_height > box_height Then
+                view_height = box_height
+                view_width = box_height * compose_capture_width \ compose_capture_height
+            End If
+        End If
+        VidWin.SetWindowPosition((box_width - view_width) \ 2, (box_height - view_height) \ 2, view_width, view_height)
+    End Sub
+
+    ''' <summary>
+    ''' Graph events arrive as message &H8001 (SetNotifyWindow in connect_device). Each event is read
+    ''' and freed; a lost device turns the camera off.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If m.Msg = &H8001 And mGrp Is Nothing = False Then
+            Dim pMediaEvent As DirectShowDefine.IMediaEventEx = mGrp
+            Dim lEventCode As Integer
+            Dim lParam1 As IntPtr
+            Dim lParam2 As IntPtr
+            Dim device_lost As Boolean = False
+            While pMediaEvent.GetEvent(lEventCode, lParam1, lParam2, 0) >= 0
+                ' EC_DEVICE_LOST (&H1F) with lParam2 0: the device was removed.
+                If lEventCode = &H1F And lParam2 = IntPtr.Zero Then
+                    device_lost = True
+                End If
+                pMediaEvent.FreeEventParams(lEventCode, lParam1, lParam2)
+            End While
+            If device_lost Then
+                write_log("カメラが切断されました")
+                CheckBox10.Checked = False
+            End If
+        End If
+        MyBase.WndProc(m)
+    End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Dim f As New FormBorderTest
@@ -379,6 +513,416 @@ Partial Public Class FrmTop
         manage_base_capture()
     End Sub
 
+    Private detect_change_date As DateTime '変化(RadioButton21では無変化)が続いている最初の時刻
+    Private detect_moving_date As DateTime '通知を開始(再開)した時刻
+    Private detect_notify_date As DateTime '最後に通知した時刻
+    Private detect_stop_date As DateTime '通知を停止した時刻
+    Private detect_notify_stop As Boolean '通知を停止している間True
+    Private detect_frame_date As DateTime '判定中のフレームの時刻
+    Private detect_animation_rest As Integer 'アニメーション用に残り保存するフレーム数
+
+    ''' <summary>
+    ''' One detection step for the base-capture tick: compares each enabled area of the previous
+    ''' and the current frame. The previous areas are kept in MovingXX from the last step and are
+    ''' read from previous_frame only when MovingXX is empty (MotionSnap clears it). The frame's
+    ''' dt is the time used; a change (RadioButton20), or no change (RadioButton21), that lasts
+    ''' detect_frame seconds is reported to alert_detect_result.
+    ''' </summary>
+    Friend Sub detect_moving_frame(ByVal previous_frame As CaptureStruct, ByVal current_frame As CaptureStruct)
+        If CheckBox46.Checked = False Or current_frame.bmp Is Nothing Then
+            Exit Sub
+        End If
+        Dim t As DateTime = current_frame.dt
+        If t = DateTime.MinValue Then
+            t = Now
+        End If
+        detect_frame_date = t
+        If detect_start_flag = False Then
+            ' get_detect_moving_delay's wait: nothing is compared until detect_start_date.
+            If t < detect_start_date Then
+                Exit Sub
+            End If
+            detect_start_flag = True
+            MovingXX.Clear()
+            write_log("動き検出を開始しました")
+            set_motion_detect_led(get_moving_color(False))
+            If CheckBox48.Checked Then
+                play_sound(TextBox33.Text, False)
+            End If
+        End If
+
+        Dim current_xx As Hashtable = get_moving_xx(current_frame.bmp)
+        If MovingXX.Count = 0 Then
+            ' The first frame after the start has nothing before it to compare with.
+            If previous_frame.bmp Is Nothing Then
+                MovingXX = current_xx
+                Exit Sub
+            End If
+            MovingXX = get_moving_xx(previous_frame.bmp)
+        End If
+        Dim msg As String = ""
+        Dim ht As New Hashtable
+        Dim moving As Boolean
+        moving = diff_image_xx_bmp(MovingXX, current_xx, move_condition, CheckBox93.Checked, msg, ht)
+        MovingXX = current_xx
+        If msg <> "" Then
+            write_log(msg)
+        End If
+
+        ' The bars show the area selected in ComboBox6 against the thresholds before (1) and
+        ' after (2) detection.
+        If CheckBox91.Checked And ht.ContainsKey(ComboBox6.SelectedIndex) Then
+            Dim ht_area As Hashtable = ht(ComboBox6.SelectedIndex)
+            draw_threshold_bar(1, ht_area("target_sum"), ht_area("check_total"), NumericUpDown13.Value)
+            draw_threshold_bar(2, ht_area("target_sum"), ht_area("check_total"), NumericUpDown30.Value)
+        End If
+
+        Dim flag As Boolean = False
+        If moving = detect_flag Then
+            If detect_change_date = DateTime.MinValue Then
+                detect_change_date = t
+            End If
+            flag = (t - detect_change_date).TotalSeconds >= detect_frame
+        Else
+            detect_change_date = DateTime.MinValue
+        End If
+        If flag Then
+            frmMovingResult.set_result(t, 2)
+        Else
+            frmMovingResult.set_result(t, 1)
+        End If
+        Dim k As String = ""
+        Dim h As String = ""
+        alert_detect_result(flag, t.ToString("yyyyMMddHHmmssfff"), current_frame.bmp, k, h, False)
+    End Sub
+
+    ''' <summary>
+    ''' The pixels of each enabled area of bmp, keyed by the area's index as diff_image_xx_bmp reads
+    ''' them.
+    ''' </summary>
+    Private Function get_moving_xx(ByVal bmp As Bitmap) As Hashtable
+        Dim xx As New Hashtable
+        For i As Integer = 0 To move_condition.GetUpperBound(0)
+            If move_condition(i).enabled_flag Then
+                Dim rect As Rectangle = condition_area(move_condition(i), bmp.Width, bmp.Height)
+                Dim arr(rect.Width * rect.Height - 1) As Integer
+                bitmap2xx(bmp, move_condition(i), arr)
+                xx(i) = arr
+            End If
+        Next
+        Return xx
+    End Function
+
+    ''' <summary>
+    ''' Acts on one judged frame: flag starts a detection, or continues one (a notice every
+    ''' NumericUpDown16 minutes with CheckBox33, else at each frame; with CheckBox25 the notices
+    ''' stop after NumericUpDown15 minutes and with CheckBox39 resume NumericUpDown17 minutes after
+    ''' that); no flag after a detection ends it. A notice sets the LED, logs, saves the picture
+    ''' into the TextBox38 folders (CheckBox50), mails (CheckBox133), uploads (CheckBox41) and
+    ''' plays the slot's sound. k returns 開始, 継続中 or 終了 and h the saved picture. reset clears
+    ''' the state and stops the sounds.
+    ''' </summary>
+    Private Sub alert_detect_result(ByVal flag As Boolean, ByVal fname As String, ByVal bmp As Bitmap, ByRef k As String, ByRef h As String, ByVal reset As Boolean)
+        k = ""
+        h = ""
+        If reset Then
+            detect_moving_flag = False
+            detect_notify_stop = False
+            detect_start_flag = False
+            detect_change_date = DateTime.MinValue
+            detect_animation_rest = 0
+            detect_mciplayclass.StopSoundFile()
+            If CheckBox46.Checked And CameraRunning Then
+                set_motion_detect_led(get_moving_color(False))
+                If CheckBox47.Checked Then
+                    play_sound(TextBox32.Text, False)
+                End If
+            End If
+            Exit Sub
+        End If
+        Dim t As DateTime = detect_frame_date
+        Dim mode As Integer = 0
+        If flag Then
+            If detect_moving_flag = False Then
+                detect_moving_flag = True
+                detect_moving_date = t
+                detect_notify_date = t
+                detect_time_start = t.ToString("yyyy-MM-dd HH:mm:ss")
+                mode = 1
+            ElseIf detect_notify_stop Then
+                If CheckBox39.Checked And (t - detect_stop_date).TotalMinutes >= NumericUpDown17.Value Then
+                    detect_notify_stop = False
+                    detect_moving_date = t
+                    detect_notify_date = t
+                    write_log("動きが継続しているため通知を再開します")
+                    mode = 2
+                End If
+            ElseIf CheckBox25.Checked And (t - detect_moving_date).TotalMinutes >= NumericUpDown15.Value Then
+                detect_notify_stop = True
+                detect_stop_date = t
+                write_log("動きが継続しているため通知を停止します")
+            ElseIf CheckBox33.Checked = False Or (t - detect_notify_date).TotalMinutes >= NumericUpDown16.Value Then
+                detect_notify_date = t
+                mode = 2
+            End If
+        ElseIf detect_moving_flag Then
+            detect_moving_flag = False
+            detect_notify_stop = False
+            mode = 3
+        End If
+
+        If mode = 0 Then
+            ' CheckBox69: the frames after a notice are saved too, NumericUpDown26 in all.
+            If detect_animation_rest > 0 And Not bmp Is Nothing Then
+                detect_animation_rest = detect_animation_rest - 1
+                Dim frame As Bitmap = make_snap_image(bmp, t)
+                h = save_detect_picture(frame, get_detect_folder(t), fname)
+                frame.Dispose()
+            End If
+            Exit Sub
+        End If
+
+        Dim kinds() As String = {"", "開始", "継続中", "終了"}
+        k = kinds(mode)
+        If RadioButton20.Checked Then
+            write_log("動きあり：" & k)
+        Else
+            write_log("動き無し：" & k)
+        End If
+        set_motion_detect_led(get_moving_color(mode <> 3))
+
+        Dim mail_files() As String = Nothing
+        If mode <> 3 And Not bmp Is Nothing Then
+            ' The picture is stamped and turned as snapshots are.
+            bmp = make_snap_image(bmp, t)
+            If CheckBox50.Checked Or CheckBox69.Checked Then
+                h = save_detect_picture(bmp, get_detect_folder(t), fname)
+            End If
+            If CheckBox69.Checked Then
+                detect_animation_rest = NumericUpDown26.Value - 1
+            End If
+            If CheckBox41.Checked Then
+                Dim up_file As String = h
+                If up_file = "" Then
+                    up_file = save_detect_image(bmp, Path.GetTempPath(), fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+                End If
+                If frmServer.upload_pic_mail(Path.GetDirectoryName(up_file), Path.GetFileName(up_file)) = False Then
+                    write_log("(x)pic_mailへの転送に失敗しました")
+                End If
+                If h = "" Then
+                    File.Delete(up_file)
+                End If
+            End If
+            If CheckBox133.Checked Then
+                ' The mail carries a NumericUpDown19 x NumericUpDown18 copy in ComboBox4's format,
+                ' turned with CheckBox43.
+                Dim thumb As Bitmap = get_thumbnail_image2(New Bitmap(bmp), NumericUpDown19.Value, NumericUpDown18.Value, CheckBox43.Checked)
+                ReDim mail_files(0)
+                mail_files(0) = save_detect_image(thumb, Path.GetTempPath(), fname & "_thumb", CStr(ComboBox4.SelectedItem), TrackBar2.Value)
+                thumb.Dispose()
+            End If
+            bmp.Dispose()
+        End If
+        If CheckBox133.Checked Then
+            send_detect_picture(mail_files, mode)
+            If Not mail_files Is Nothing Then
+                File.Delete(mail_files(0))
+            End If
+        End If
+        play_detect_sound(mode)
+    End Sub
+
+    ''' <summary>
+    ''' TextBox38 plus the CheckBox65 (yyyyMMdd), CheckBox66 (HH) and CheckBox67 (mm) folders.
+    ''' </summary>
+    Private Function get_detect_folder(ByVal t As DateTime) As String
+        Dim folder As String = TextBox38.Text
+        If CheckBox65.Checked Then
+            folder = Path.Combine(folder, t.ToString("yyyyMMdd"))
+        End If
+        If CheckBox66.Checked Then
+            folder = Path.Combine(folder, t.ToString("HH"))
+        End If
+        If CheckBox67.Checked Then
+            folder = Path.Combine(folder, t.ToString("mm"))
+        End If
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' Saves a detected picture in ComboBox1's format (TrackBar1 quality), processed with
+    ''' CheckBox135, and, with CheckBox89, keeps it among the monitor's animation frames.
+    ''' </summary>
+    Private Function save_detect_picture(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String) As String
+        Dim pic As Bitmap = bmp
+        If CheckBox135.Checked Then
+            pic = get_processing_image(bmp)
+        End If
+        Dim file As String = save_detect_image(pic, folder, fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
+        If CheckBox135.Checked Then
+            pic.Dispose()
+        End If
+        If CheckBox89.Checked Then
+            add_animation_frame(file)
+        End If
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Writes bmp as folder\fname.<format> with save_image and returns the file.
+    ''' </summary>
+    Private Function save_detect_image(ByVal bmp As Bitmap, ByVal folder As String, ByVal fname As String, ByVal format As String, ByVal quality As Integer) As String
+        If format = "" Then
+            format = DF_IMAGE_DEFAULT_FORMAT
+        End If
+        If folder <> "" Then
+            Directory.CreateDirectory(folder)
+        End If
+        Dim file As String = Path.Combine(folder, fname & "." & format.ToLower)
+        save_image(bmp, file, format, quality)
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Keeps the last NumericUpDown32 saved pictures, the oldest replaced first, for
+    ''' compose_animation_frame.
+    ''' </summary>
+    Private Sub add_animation_frame(ByVal file As String)
+        If animation_bmp Is Nothing Then
+            clear_animation_frame()
+        End If
+        If animation_pos >= NumericUpDown32.Value Then
+            animation_pos = 0
+        End If
+        If Not animation_bmp(animation_pos) Is Nothing Then
+            animation_bmp(animation_pos).Dispose()
+        End If
+        animation_frame(animation_pos) = file
+        animation_bmp(animation_pos) = read_bmp(file)
+        animation_pos = animation_pos + 1
+    End Sub
+
+    Private Sub clear_animation_frame()
+        If Not animation_bmp Is Nothing Then
+            For i As Integer = 0 To animation_bmp.GetUpperBound(0)
+                If Not animation_bmp(i) Is Nothing Then
+                    animation_bmp(i).Dispose()
+                End If
+            Next
+        End If
+        animation_frame = init_str(AnimationFrameBufSize)
+        animation_bmp = init_bmp(AnimationFrameBufSize)
+        animation_pos = 0
+    End Sub
+
+    ''' <summary>
+    ''' Draws the kept animation frames over bmp at the NumericUpDown34 opacity, for the monitor's
+    ''' view while CheckBox89 is on.
+    ''' </summary>
+    Public Sub compose_animation_frame(ByVal bmp As Bitmap)
+        If animation_bmp Is Nothing Then
+            Exit Sub
+        End If
+        For i As Integer = 0 To animation_bmp.GetUpperBound(0)
+            compose_picture(bmp, animation_bmp(i), NumericUpDown34.Value / 100)
+        Next
+    End Sub
+
+    Private Function get_detect_moving_delay() As Integer
+        Return NumericUpDown20.Value
+    End Function
+
+    Private Sub set_motion_detect_led(ByVal c As Color)
+        Label92.BackColor = c
+    End Sub
+
+    ''' <summary>
+    ''' Red while motion is reported; otherwise yellow while detection waits to start, lime while
+    ''' it runs, light gray when it is off.
+    ''' </summary>
+    Private Function get_moving_color(ByVal flag As Boolean) As Color
+        If flag Then
+            Return Color.Red
+        End If
+        If CheckBox46.Checked And CameraRunning Then
+            If detect_start_flag Then
+                Return Color.Lime
+            End If
+            Return Color.Yellow
+        End If
+        Return Color.LightGray
+    End Function
+
+    ''' <summary>
+    ''' 音声 tab: 開始/継続/終了/待機中 buttons choose the file of the box beside them.
+    ''' </summary>
+    Private Sub SoundFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            Button21.Click, Button22.Click, Button23.Click, Button35.Click, Button34.Click, Button33.Click, _
+            Button41.Click, Button40.Click, Button39.Click, Button49.Click, Button51.Click
+        Dim btns() As Button = {Button21, Button22, Button23, Button35, Button34, Button33, Button41, Button40, Button39, Button49, Button51}
+        Dim tbox As TextBox = get_sound_boxes()(Array.IndexOf(btns, sender))
+        Dim s As New OpenFileDialog()
+        s.Filter = "サウンドファイル(*.wav;*.mp3;*.mid)|*.wav;*.mp3;*.mid|すべてのファイル(*.*)|*.*"
+        If s.ShowDialog() = DialogResult.OK Then
+            tbox.Text = s.FileName
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 再生 buttons play the file of the box on their row.
+    ''' </summary>
+    Private Sub SoundPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            Button24.Click, Button25.Click, Button26.Click, Button30.Click, Button31.Click, Button32.Click, _
+            Button36.Click, Button37.Click, Button38.Click, Button48.Click, Button50.Click
+        Dim btns() As Button = {Button24, Button25, Button26, Button30, Button31, Button32, Button36, Button37, Button38, Button48, Button50}
+        play_sound(get_sound_boxes()(Array.IndexOf(btns, sender)).Text, False)
+    End Sub
+
+    Private Function get_sound_boxes() As TextBox()
+        Return New TextBox() {TextBox14, TextBox13, TextBox12, TextBox25, TextBox24, TextBox23, TextBox28, TextBox27, TextBox26, TextBox32, TextBox33}
+    End Function
+
+    Private Sub play_sound(ByVal file As String, ByVal repeat As Boolean)
+        detect_mciplayclass.OpenSoundFile(file)
+        detect_mciplayclass.PlaySoundFile(repeat)
+        If detect_mciplayclass.Message <> "" Then
+            write_log(detect_mciplayclass.Message)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Plays the start (1), continuing (2) or end (3) sound of the first enabled slot whose time
+    ''' window holds the frame's time: a random file of its folder with CheckBox55-57, in a loop
+    ''' with CheckBox61-63. With CheckBox58-60 the start sound keeps playing over the continuing
+    ''' and end sounds.
+    ''' </summary>
+    Private Sub play_detect_sound(ByVal mode As Integer)
+        Dim flags() As CheckBox = {CheckBox30, CheckBox31, CheckBox32}
+        Dim starts() As DateTimePicker = {DateTimePicker3, DateTimePicker5, DateTimePicker7}
+        Dim ends() As DateTimePicker = {DateTimePicker4, DateTimePicker6, DateTimePicker8}
+        Dim folders() As CheckBox = {CheckBox55, CheckBox56, CheckBox57}
+        Dim conts() As CheckBox = {CheckBox58, CheckBox59, CheckBox60}
+        Dim loops() As CheckBox = {CheckBox61, CheckBox62, CheckBox63}
+        Dim boxes() As TextBox = get_sound_boxes()
+        Dim tod As TimeSpan = detect_frame_date.TimeOfDay
+        For i As Integer = 0 To 2
+            If flags(i).Checked And starts(i).Value.TimeOfDay <= tod And tod <= ends(i).Value.TimeOfDay Then
+                If conts(i).Checked And mode <> 1 Then
+                    Exit Sub
+                End If
+                Dim f As String = boxes(i * 3 + mode - 1).Text
+                If folders(i).Checked And f <> "" Then
+                    Dim fl() As String = get_fname_from_path(Path.GetDirectoryName(f), "*" & Path.GetExtension(f), False)
+                    If Not fl Is Nothing Then
+                        f = fl(Int(Rnd() * fl.Length))
+                    End If
+                End If
+                play_sound(f, loops(i).Checked)
+                Exit Sub
+            End If
+        Next
+    End Sub
+
     'インターバル撮影の開始・停止
     Private Sub IntervalSnap(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
         If CheckBox12.Checked And CameraRunning Then
@@ -391,7 +935,12 @@ Partial Public Class FrmTop
             frmStat.is_interval = False
             set_user_interval_led(get_interval_color("off", True))
             If CameraRunning Then
-                write_log("インターバル撮影を停止します")
+                Dim c As Control = sender
+                If c.Name = "CheckBox12" Then
+                    write_log("インターバル撮影を停止します")
+                Else
+                    write_log("インターバル撮影を停止しています")
+                End If
             End If
         End If
         manage_base_capture()

@@ -92,56 +92,59 @@ Public Class MailReportTests
     End Sub
 
     <Fact>
-    Public Sub Md5_button_answers_the_challenge()
-        Dim f As FrmTop = StartProgram()
+    Public Sub Md5_button_and_test_mail_with_a_fresh_picture()
+        Dim smtp As New SmtpListener
+        Dim f As FrmTop = ScheduleServerTests.StartWithCamera("[start]" & vbCrLf & "power=1" & vbCrLf)
+        smtp.Use(f)
+        Click(f.Button77)
+        Assert.Equal(1, smtp.Messages.Count)
+        Assert.Contains("filename=" & f.TextBox4.Text, smtp.Messages(0))
         ' RFC 2195's example: challenge, user tim, password tanstaaftanstaaf.
         f.TextBox36.Text = Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("<1896.697170952@postoffice.reston.mci.net>"))
         f.TextBox16.Text = "tim"
         f.TextBox17.Text = "tanstaaftanstaaf"
         Click(f.Button52)
         Assert.Equal("dGltIGI5MTNhNjAyYzdlZGE3YTQ5NWI0ZTZlNzMzNGQzODkw", f.TextBox37.Text)
+        smtp.Stop()
         f.Close()
     End Sub
 
     <Fact>
     Public Sub Report_mail_and_auto_delete_at_their_times()
         Dim smtp As New SmtpListener
-        Dim f As FrmTop = StartProgram()
+        Dim images As String = NewFolder()
+        Dim old_file As String = Picture(images, "old.jpg")
+        File.SetLastWriteTime(old_file, Now.AddDays(-10))
+        Dim new_file As String = Picture(images, "new.jpg")
+        Dim f As FrmTop = ScheduleServerTests.StartWithCamera("[start]" & vbCrLf & "power=1" & vbCrLf)
         smtp.Use(f)
-        Dim pics As String = NewFolder()
-        Dim p1 As String = Picture(pics, "r1.jpg")
-        Dim p2 As String = Picture(pics, "r2.jpg")
-        f.TextBox31.Text = p1 & vbCrLf & p2 & vbCrLf
+        f.TextBox1.Text = images
         f.CheckBox84.Checked = True
         f.CheckBox27.Checked = True
         f.CheckBox72.Checked = True
         f.CheckBox74.Checked = True
         f.CheckBox71.Checked = True
-        f.DateTimePicker15.Value = Now
-        Dim images As String = NewFolder()
-        Dim old_file As String = Picture(images, "old.jpg")
-        File.SetLastWriteTime(old_file, Now.AddDays(-10))
-        Dim new_file As String = Picture(images, "new.jpg")
-        f.TextBox1.Text = images
         f.NumericUpDown24.Value = 3
         f.CheckBox64.Checked = True
+        While Now.Millisecond > 500
+            Threading.Thread.Sleep(10)
+        End While
+        f.ListBox1.Items.Add(Now.ToString("HH:mm:ss"))
+        f.DateTimePicker15.Value = Now
         f.DateTimePicker13.Value = Now
         f.Timer4_Tick(Nothing, EventArgs.Empty)
 
         Assert.Equal(1, smtp.Messages.Count)
-        Assert.Contains("r1.jpg", smtp.Messages(0))
-        Assert.Contains("r2.jpg", smtp.Messages(0))
+        Assert.Contains("filename=" & f.TextBox4.Text, smtp.Messages(0))
         Assert.Equal("", f.TextBox31.Text)
-        Assert.False(File.Exists(p1))
         WaitFor(Function() Not File.Exists(old_file))
-        Assert.False(File.Exists(old_file))
-        Assert.True(File.Exists(new_file))
+        Assert.Equal(New String() {new_file}, Directory.GetFiles(images, "*", SearchOption.AllDirectories))
         smtp.Stop()
         f.Close()
     End Sub
 
     <Fact>
-    Public Sub Report_without_addresses_fails_and_keeps_pictures()
+    Public Sub Report_without_addresses_fails()
         Dim f As FrmTop = StartProgram()
         Dim errmes As String = ""
         f.CheckBox36.Checked = False

@@ -1,0 +1,71 @@
+Imports System.Reflection
+Imports System.Runtime.InteropServices
+
+Public Class CameraTests
+    Private Shared Function Monitor(ByVal f As FrmTop) As FrmMonitor
+        Return Application.OpenForms.OfType(Of FrmMonitor)().First(Function(m) m.p_form Is f)
+    End Function
+
+    ''' <summary>Raises a mouse event on the control as the pointer would.</summary>
+    Private Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
+        GetType(Control).GetMethod("On" & what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    ''' <summary>カメラ変更 as the user does it: the stand-in camera at the given size.</summary>
+    Private Shared Sub PickCamera(ByVal f As FrmTop, ByVal size As String)
+        Dim d As New FrmDevice
+        d.p_form = f
+        d.Show()
+        d.ComboBox2.SelectedItem = size
+        d.Button1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Device_dialog_OK_fills_camera_and_size()
+        Dim f As FrmTop = StartProgram()
+        PickCamera(f, "640x480")
+        Assert.Equal("Stub Camera", f.TextBox5.Text)
+        Assert.Equal("640x480", f.TextBox7.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Dragging_an_area_edge_on_the_monitor_resizes_it()
+        Dim f As FrmTop = StartProgram()
+        PickCamera(f, "640x480")
+        f.Button6.PerformClick()
+        f.Button10.PerformClick()
+        f.CheckBox88.Checked = True
+        Dim pb As PictureBox = Monitor(f).PictureBox2
+        ' With the camera off, Timer5 draws the areas on the monitor's right view.
+        Dim t As DateTime = Now.AddSeconds(5)
+        While pb.Image Is Nothing And Now < t
+            Application.DoEvents()
+        End While
+        Dim r As Rectangle = condition_area(f.move_condition(0), 640, 480)
+        Dim c As Color = CType(pb.Image, Bitmap).GetPixel(r.X + r.Width \ 2, r.Y + r.Height \ 2)
+        Assert.True(c.R > c.G)
+        ' Area 0 on the view: the view is the 640x480 frame fitted into PictureBox2, centred.
+        Dim scale As Double = Math.Max(640 / pb.ClientSize.Width, 480 / pb.ClientSize.Height)
+        Dim ox As Integer = CInt((pb.ClientSize.Width - 640 / scale) / 2)
+        Dim oy As Integer = CInt((pb.ClientSize.Height - 480 / scale) / 2)
+        Dim x As Integer = ox + CInt((r.Right - 3) / scale)
+        Dim y As Integer = oy + CInt((r.Top + r.Height / 2) / scale)
+        Mouse(pb, "MouseMove", ox + CInt((r.Left + r.Width / 2) / scale), y)
+        Assert.Equal("0", f.TextBox44.Text)
+        Mouse(pb, "MouseMove", ox + CInt((r.Left + 3) / scale), oy + CInt((r.Top + 3) / scale))
+        Assert.Equal("8", f.TextBox44.Text)
+        Mouse(pb, "MouseMove", x, y)
+        Assert.Equal("2", f.TextBox44.Text)
+        Dim width_before As Integer = f.move_condition(0).width
+        Mouse(pb, "MouseDown", x, y)
+        Mouse(pb, "MouseMove", x - 2, y)
+        Mouse(pb, "MouseMove", x - 4, y)
+        Mouse(pb, "MouseUp", x - 4, y)
+        Assert.Equal(0, f.ComboBox3.SelectedIndex)
+        ' The right edge followed the pointer: the area is narrower, in the 動き検出2 tab's pixels too.
+        Assert.True(f.move_condition(0).width < width_before)
+        Assert.Equal(condition_area(f.move_condition(0), 640, 480).Width, CInt(f.NumericUpDown10.Value))
+        f.Close()
+    End Sub
+End Class
