@@ -193,6 +193,10 @@ Public Class FrmMonitor
             TableLayoutPanel1.ColumnStyles(1) = New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, right_width)
             PictureBox1.Visible = left_fg
             PictureBox2.Visible = True
+            ' The detection areas are drawn over the view while 領域表示 (CheckBox88) is on.
+            If _p_form.CheckBox88.Checked Then
+                _p_form.draw_superviser_area(bmp)
+            End If
 
             ' Takes ownership of bmp. The new image is set before the old one is disposed, so the
             ' box never holds a disposed image; callers must not dispose bmp themselves.

@@ -110,8 +110,8 @@ ByVal e As System.EventArgs) Handles Timer5.Tick
     End Sub
 
     ''' <summary>
-    ''' While the camera is off, shows the detection areas on the monitor's right view over an empty
-    ''' frame of the capture size, so that they can be placed with the mouse.
+    ''' While the camera is off, shows an empty frame of the capture size on the monitor's right
+    ''' view, where disp_view draws the detection areas, so that they can be placed with the mouse.
     ''' </summary>
     Private Sub test_superviser_monitor()
         If CameraRunning Then
@@ -124,7 +124,6 @@ ByVal e As System.EventArgs) Handles Timer5.Tick
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.Clear(Color.DimGray)
         g.Dispose()
-        draw_superviser_area(bmp)
         frmMon.disp_view(bmp)
     End Sub
 
