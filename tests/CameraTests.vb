@@ -30,6 +30,43 @@ Public Class CameraTests
     End Sub
 
     <Fact>
+    Public Sub Camera_turns_on_with_the_folder_frames_and_off()
+        Dim frames As String = NewFolder()
+        Using bmp As New Bitmap(320, 240)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.Red)
+                g.FillRectangle(Brushes.Blue, 160, 0, 160, 240)
+            End Using
+            bmp.Save(Path.Combine(frames, "a.png"))
+        End Using
+        Environment.SetEnvironmentVariable("WEBCAMERASNAP_FRAMES", frames)
+        Try
+            Dim f As FrmTop = StartProgram()
+            PickCamera(f, "320x240")
+            f.Button10.PerformClick()
+            f.CheckBox10.Checked = True
+            Assert.Equal(Color.Lime, f.Label18.BackColor)
+            Assert.NotNull(Monitor(f).mSmp)
+            Assert.Equal(f.get_camera_text(), Monitor(f).Text)
+            Assert.Contains("カメラはONです", File.ReadAllText(Path.Combine(ApplicationPath, "WebCameraSnap.log")))
+            ' A picture taken now is the folder's image: red on the left, blue on the right.
+            Dim folder As String = ""
+            Dim fname As String = ""
+            f.Snap(folder, fname, False)
+            Using pic As New Bitmap(Path.Combine(folder, fname))
+                Assert.True(pic.GetPixel(80, 120).R > 200 And pic.GetPixel(80, 120).B < 50)
+                Assert.True(pic.GetPixel(240, 120).B > 200 And pic.GetPixel(240, 120).R < 50)
+            End Using
+            f.CheckBox10.Checked = False
+            Assert.Equal(Color.LightGray, f.Label18.BackColor)
+            Assert.Null(Monitor(f).mGrp)
+            f.Close()
+        Finally
+            Environment.SetEnvironmentVariable("WEBCAMERASNAP_FRAMES", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Dragging_an_area_edge_on_the_monitor_resizes_it()
         Dim f As FrmTop = StartProgram()
         PickCamera(f, "640x480")
