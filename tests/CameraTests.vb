@@ -67,6 +67,18 @@ Public Class CameraTests
     End Sub
 
     <Fact>
+    Public Sub A_size_the_camera_lacks_leaves_it_off()
+        Dim f As FrmTop = StartProgram()
+        PickCamera(f, "320x240")
+        f.TextBox7.Text = "800x600"
+        f.CheckBox10.Checked = True
+        Assert.False(f.CheckBox10.Checked)
+        Assert.Equal(Color.LightGray, f.Label18.BackColor)
+        Assert.False(f.Button12.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Dragging_an_area_edge_on_the_monitor_resizes_it()
         Dim f As FrmTop = StartProgram()
         PickCamera(f, "640x480")
