@@ -484,9 +484,12 @@ Partial Public Class FrmTop
             If CheckBox89.Checked Then
                 compose_animation_frame(view)
             End If
+            compose_monitor_status(view, dt)
             frmMon.disp_view(view)
         ElseIf RadioButton32.Checked Then
-            frmMon.disp_view(get_processing_image(bmp))
+            Dim view As Bitmap = get_processing_image(bmp)
+            compose_monitor_status(view, dt)
+            frmMon.disp_view(view)
         End If
 
         If CheckBox12.Checked Then
@@ -581,6 +584,23 @@ Partial Public Class FrmTop
                        get_border(CheckBox22, Label24, NumericUpDown5))
         Return bmp
     End Function
+
+    ''' <summary>
+    ''' モニター画面の右側の表示に時刻(CheckBox49、左上)と動作状態(CheckBox42、右上)を描く。
+    ''' </summary>
+    Private Sub compose_monitor_status(ByVal view As Bitmap, ByVal dt As DateTime)
+        Dim status As String = "動き検出OFF"
+        If detect_moving_flag Then
+            status = "動きあり"
+        ElseIf CheckBox46.Checked And detect_start_flag Then
+            status = "動き検出中"
+        ElseIf CheckBox46.Checked Then
+            status = "動き検出待機中"
+        End If
+        compose_string(view, dt.ToString("yyyy/MM/dd HH:mm:ss"), status, "", _
+                       If(CheckBox49.Checked, 1, 0), If(CheckBox42.Checked, 3, 0), 0, _
+                       New BorderStruct, New BorderStruct, New BorderStruct)
+    End Sub
 
     Private Function get_border(ByVal chk As CheckBox, ByVal color_label As Label, ByVal width As NumericUpDown) As BorderStruct
         Dim b As BorderStruct

@@ -216,4 +216,26 @@ Public Class CaptureTests
         End Using
         Finish(f)
     End Sub
+
+    <Fact>
+    Public Sub Monitor_view_shows_the_time_only_when_asked()
+        Dim f As FrmTop = StartCamera(FrameColor, FrameColor)
+        f.CheckBox11.Checked = True
+        f.CheckBox49.Checked = True
+        f.CheckBox42.Checked = False
+        f.RadioButton31.Checked = True
+        Pump(1000)
+        Dim view As Bitmap = Application.OpenForms.OfType(Of FrmMonitor)().Single().PictureBox2.Image
+        Dim stamped As Integer = 0
+        For x As Integer = 0 To 319
+            For y As Integer = 0 To 39
+                If view.GetPixel(x, y).ToArgb <> FrameColor.ToArgb Then
+                    Assert.True(x < 200, "右上には何も描かない")
+                    stamped += 1
+                End If
+            Next
+        Next
+        Assert.True(stamped > 0)
+        Finish(f)
+    End Sub
 End Class
