@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Runtime.InteropServices
-
 Public Class CameraTests
     Private Shared Function Monitor(ByVal f As FrmTop) As FrmMonitor
         Return Application.OpenForms.OfType(Of FrmMonitor)().First(Function(m) m.p_form Is f)

@@ -1,8 +1,6 @@
 ' Stand-in for the DirectShow helper class the program calls: graph, device list and device
 ' filter, the sample grabber filter, pins and formats of the stand-in camera (StubCamera.vb).
 ' Only the members the project uses.
-Imports System.Runtime.InteropServices
-Imports DirectShowDefine
 
 Public Class DirectShowUtility
 

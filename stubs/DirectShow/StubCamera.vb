@@ -3,12 +3,6 @@
 ' graph manager with its video renderer window. There is no camera here: the frames are the images
 ' of the folder named by the environment variable WEBCAMERASNAP_FRAMES (name order, the next one at
 ' each grab, looping), or without it a generated scene that changes at each grab.
-Imports System.Drawing
-Imports System.Drawing.Imaging
-Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Windows.Forms
-Imports DirectShowDefine
 
 Friend Module HResult
     Public Const S_OK As Integer = 0
