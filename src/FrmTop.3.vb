@@ -545,9 +545,7 @@ Partial Public Class FrmTop
         write_log("撮影しました(" & TextBox30.Text & ")")
 
         If CheckBox80.Checked Then
-            If Not frmServer.upload_pic_mail(folder, file) Then
-                write_log("画像を送信できませんでした(" & file & ")")
-            End If
+            upload_picture(folder, file)
         End If
 
         If preview Then
@@ -597,6 +595,15 @@ Partial Public Class FrmTop
                        get_border(CheckBox22, Label24, NumericUpDown5))
         Return bmp
     End Function
+
+    ''' <summary>
+    ''' Uploads folder\file to pic_mail; a failure is logged.
+    ''' </summary>
+    Private Sub upload_picture(ByVal folder As String, ByVal file As String)
+        If Not frmServer.upload_pic_mail(folder, file) Then
+            write_log("画像を送信できませんでした(" & file & ")")
+        End If
+    End Sub
 
     ''' <summary>
     ''' モニター画面の右側の表示に時刻(CheckBox49、左上)と動作状態(CheckBox42、右上)を描く。
@@ -1387,9 +1394,7 @@ Partial Public Class FrmTop
             write_log("レポート用の画像を撮影しました(" & file & ")")
         End If
         If report = False Or CheckBox18.Checked Then
-            If Not frmServer.upload_pic_mail(folder, file) Then
-                write_log("画像を送信できませんでした(" & file & ")")
-            End If
+            upload_picture(folder, file)
         End If
         If report = False Then
             System.IO.File.Delete(Path.Combine(folder, file))

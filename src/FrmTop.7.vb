@@ -974,9 +974,7 @@ Partial Public Class FrmTop
             send_interval_picture(fullpath)
         End If
         If CheckBox79.Checked Then
-            If Not frmServer.upload_pic_mail(folder, fname) Then
-                write_log("画像を送信できませんでした(" & fname & ")")
-            End If
+            upload_picture(folder, fname)
         End If
         If Not CheckBox132.Checked Then
             File.Delete(fullpath)
