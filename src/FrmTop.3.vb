@@ -712,6 +712,8 @@ Partial Public Class FrmTop
             func_soft_arr32(arr, w, h)
         End If
         If CheckBox119.Checked Then
+            ' 実行前にグレースケール処理を実施します (Label149)
+            If Not CheckBox109.Checked Then func_grayscale_arr32(arr, w, h, get_grayscale_mode())
             func_edge_arr32(arr, w, h)
         End If
         If CheckBox112.Checked Then

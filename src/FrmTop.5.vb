@@ -29,6 +29,8 @@ Partial Public Class FrmTop
             lib_common.read_ini_file(profile_filename, area_keys.ToArray(), table)
         End If
 
+        ' 読み込んだ設定はファイルにあるので、メモリ上だけの印(_init_flag)は外す
+        table.Remove("_init_flag")
         table.Item("_file_flag") = True
         InitValue.Item(no) = table
         Return True

@@ -883,6 +883,8 @@ Partial Public Class FrmTop
     End Function
 
     Private Sub play_sound(ByVal file As String, ByVal repeat As Boolean)
+        ' The previous file is closed first, so an empty or missing file plays nothing.
+        detect_mciplayclass.StopSoundFile()
         detect_mciplayclass.OpenSoundFile(file)
         detect_mciplayclass.PlaySoundFile(repeat)
         If detect_mciplayclass.Message <> "" Then

@@ -12,7 +12,7 @@ Public Class CaptureTests
     End Function
 
     <Fact>
-    Public Sub Two_value_thresholds_at_NumericUpDown46()
+    Public Sub Two_value_thresholds_and_edges_on_gray()
         Dim f As FrmTop = StartProgram()
         Dim src As Bitmap = Plain(Color.FromArgb(255, 100, 100, 100))
         f.CheckBox112.Checked = True
@@ -20,6 +20,15 @@ Public Class CaptureTests
         Assert.Equal(Color.Black.ToArgb, f.get_processing_image(src).GetPixel(3, 3).ToArgb)
         f.NumericUpDown46.Value = 99
         Assert.Equal(Color.White.ToArgb, f.get_processing_image(src).GetPixel(3, 3).ToArgb)
+        ' 輪郭抽出 grays the picture first: red beside green, equal in blue, gives an edge.
+        Dim rg As Bitmap = Plain(Color.Red)
+        Using g As Graphics = Graphics.FromImage(rg)
+            g.FillRectangle(Brushes.Lime, 8, 0, 8, 12)
+        End Using
+        f.CheckBox112.Checked = False
+        f.CheckBox119.Checked = True
+        Dim edge As Bitmap = f.get_processing_image(rg)
+        Assert.True(edge.GetPixel(7, 6).B + edge.GetPixel(8, 6).B > 0)
         f.Close()
     End Sub
 

@@ -1,6 +1,7 @@
 ''' <summary>
-''' Motion detection (J7), sounds (J10) and Button29: frames go through detect_moving_frame as the
-''' base-capture tick hands them over.
+''' Motion detection (J7), sounds (J10) and Button29: the first test runs the stand-in camera's
+''' frames through Timer1; the tests of the detection's rules hand frames to detect_moving_frame as
+''' the base-capture tick does.
 ''' </summary>
 Public Class MotionTests
     Private t0 As DateTime
@@ -16,8 +17,9 @@ Public Class MotionTests
     End Function
 
     ' Detection on with the camera running, a 60 s start delay that CheckBox77 skips unless wait;
-    ' the detected pictures go to a folder of their own.
-    Private Function StartDetection(ByVal no_change As Boolean, Optional ByVal wait As Boolean = False) As FrmTop
+    ' the detected pictures go to a folder of their own. With frames, the stand-in camera is turned
+    ' on with that folder's pictures.
+    Private Function StartDetection(ByVal no_change As Boolean, Optional ByVal wait As Boolean = False, Optional ByVal frames As String = Nothing) As FrmTop
         Dim f As FrmTop = StartProgram()
         f.TextBox38.Text = NewFolder()
         f.CheckBox50.Checked = True
@@ -25,7 +27,15 @@ Public Class MotionTests
         f.NumericUpDown20.Value = 60
         f.NumericUpDown14.Value = 1
         f.RadioButton21.Checked = no_change
-        CameraRunning = True
+        If frames Is Nothing Then
+            CameraRunning = True
+        Else
+            Environment.SetEnvironmentVariable("WEBCAMERASNAP_FRAMES", frames)
+            f.TextBox5.Text = "Stub Camera"
+            f.TextBox7.Text = "320x240"
+            f.NumericUpDown1.Value = 100
+            f.CheckBox10.Checked = True
+        End If
         f.CheckBox46.Checked = True
         t0 = Now.AddSeconds(1)
         Return f
@@ -37,41 +47,35 @@ Public Class MotionTests
         Next
     End Sub
 
-    ' A hidden button takes no click: it and its tabs are brought forward first (Button27 is
-    ' hidden by the designer).
-    Private Sub Click(ByVal b As Button)
-        Dim c As Control = b
-        While Not c.Parent Is Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = c
-            c.Visible = True
-            c = c.Parent
-        End While
-        b.PerformClick()
-    End Sub
-
     Private Function Log(ByVal f As FrmTop) As String
         Return File.ReadAllText(Path.Combine(ApplicationPath, ApplicationLogCurrent))
     End Function
 
     Private Sub Finish(ByVal f As FrmTop)
-        CameraRunning = False
         f.Close()
+        CameraRunning = False
+        Environment.SetEnvironmentVariable("WEBCAMERASNAP_FRAMES", Nothing)
     End Sub
 
     <Fact>
-    Public Sub Changing_frames_report_motion()
-        Dim f As FrmTop = StartDetection(False)
-        Feed(f, Frame(Color.Black, 0), Frame(Color.White, 0), Frame(Color.Black, 1))
+    Public Sub Changing_camera_frames_report_and_save_motion()
+        Dim frames As String = NewFolder()
+        For Each c As Color In {Color.Black, Color.White}
+            Using bmp As New Bitmap(320, 240)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    g.Clear(c)
+                End Using
+                bmp.Save(Path.Combine(frames, c.Name & ".png"), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Dim f As FrmTop = StartDetection(False, False, frames)
+        MailReportTests.WaitFor(Function() Directory.GetFiles(f.TextBox38.Text, "*.jpg", SearchOption.AllDirectories).Length > 0)
         Assert.Contains("動きあり：開始", Log(f))
         Assert.Equal(Color.Red, f.Label92.BackColor)
-        Assert.Single(Directory.GetFiles(f.TextBox38.Text, "*.jpg", SearchOption.AllDirectories))
-        Click(f.Button27)
-        Dim m As FrmMotionDetect = Nothing
-        For Each o As Form In Application.OpenForms
-            If TypeOf o Is FrmMotionDetect Then m = o
-        Next
-        Dim cell As String = CStr(t0.AddSeconds(1).Hour * 4 + t0.AddSeconds(1).Minute \ 15)
-        Assert.Equal(Color.Red, m.Panel1.Controls(cell).BackColor)
+        Assert.NotEmpty(Directory.GetFiles(f.TextBox38.Text, "*.jpg", SearchOption.AllDirectories))
+        MailReportTests.Click(f.Button27)
+        Dim m As FrmMotionDetect = Application.OpenForms.OfType(Of FrmMotionDetect)().First()
+        Assert.Contains(m.Panel1.Controls.Cast(Of Control)(), Function(c) c.BackColor = Color.Red)
         m.Dispose()
         Finish(f)
     End Sub
@@ -133,10 +137,13 @@ Public Class MotionTests
         Dim wav As String = Path.Combine(NewFolder(), "start.wav")
         File.WriteAllBytes(wav, New Byte(43) {})
         f.TextBox14.Text = wav
-        Click(f.Button24)
+        MailReportTests.Click(f.Button24)
         Assert.Equal(wav, f.detect_mciplayclass.fname)
         Assert.Equal("", f.detect_mciplayclass.Message)
-        f.detect_mciplayclass.StopSoundFile()
+        ' An empty box plays nothing, not the sound before it.
+        f.TextBox13.Text = ""
+        MailReportTests.Click(f.Button25)
+        Assert.Equal("", f.detect_mciplayclass.fname)
         f.CheckBox30.Checked = True
         f.DateTimePicker3.Value = Today
         f.DateTimePicker4.Value = Today.AddHours(23).AddMinutes(59)
@@ -147,50 +154,18 @@ Public Class MotionTests
         Finish(f)
     End Sub
 
-    ' A one-mail SMTP listener on loopback; returns the DATA it received.
-    Private Function ReceiveMail(ByVal listener As Net.Sockets.TcpListener) As Threading.Tasks.Task(Of String)
-        Return Threading.Tasks.Task.Run(Function()
-                                            Using c As Net.Sockets.TcpClient = listener.AcceptTcpClient(), st As Net.Sockets.NetworkStream = c.GetStream()
-                                                Dim r As New StreamReader(st)
-                                                Dim w As New StreamWriter(st) With {.NewLine = vbCrLf, .AutoFlush = True}
-                                                Dim data As String = ""
-                                                w.WriteLine("220 test")
-                                                Do
-                                                    Dim l As String = r.ReadLine()
-                                                    If l Is Nothing OrElse l.StartsWith("QUIT") Then Exit Do
-                                                    If l.StartsWith("DATA") Then
-                                                        w.WriteLine("354 go")
-                                                        Do
-                                                            l = r.ReadLine()
-                                                            If l = "." Then Exit Do
-                                                            data &= l & vbCrLf
-                                                        Loop
-                                                    End If
-                                                    w.WriteLine("250 ok")
-                                                Loop
-                                                Return data
-                                            End Using
-                                        End Function)
-    End Function
-
     <Fact>
     Public Sub Detection_mails_the_picture()
-        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        listener.Start()
-        Dim mail As Threading.Tasks.Task(Of String) = ReceiveMail(listener)
+        Dim smtp As New SmtpListener
         Dim f As FrmTop = StartDetection(False)
-        f.TextBox18.Text = "127.0.0.1"
-        f.TextBox21.Text = CStr(CType(listener.LocalEndpoint, Net.IPEndPoint).Port)
-        f.CheckBox38.Checked = False
-        f.TextBox9.Text = "watch@example.com"
-        f.CheckBox36.Checked = True
+        smtp.Use(f)
         f.CheckBox81.Checked = True
         f.CheckBox27.Checked = True
         f.CheckBox133.Checked = True
         Feed(f, Frame(Color.Black, 0), Frame(Color.White, 0), Frame(Color.Black, 1))
-        Assert.True(mail.Wait(10000))
-        Assert.Contains("_thumb.", mail.Result)
-        listener.Stop()
+        MailReportTests.WaitFor(Function() smtp.Messages.Count > 0)
+        Assert.Contains("_thumb.", smtp.Messages(0))
+        smtp.Stop()
         Finish(f)
     End Sub
 
@@ -199,7 +174,7 @@ Public Class MotionTests
         Dim f As FrmTop = StartProgram()
         base_capture_bmp = New Bitmap(2, 2)
         base_capture_arr = New Integer(3) {}
-        Click(f.Button29)
+        MailReportTests.Click(f.Button29)
         Assert.Null(base_capture_bmp)
         Assert.Null(base_capture_arr)
         f.Close()

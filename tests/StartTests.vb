@@ -40,6 +40,7 @@ Public Class StartTests
         Assert.True(f.RadioButton36.Checked)
         Assert.True(f.RadioButton4.Checked)
         Assert.Equal("9:30", f.ListBox1.Items(0))
+        Assert.False(f.Button6.Enabled)
         f.Close()
     End Sub
 

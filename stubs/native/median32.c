@@ -4,7 +4,7 @@
  *
  * median_arr: a 3x3 median over the w x h buffer of 32-bit ARGB pixels at ptr, in place, taken
  * separately for R, G and B as Module1.func_median_arr32 does: only inner pixels change, the
- * one-pixel border keeps its colour, alpha becomes 255. Returns the number of pixels changed.
+ * one-pixel border keeps its colour, alpha becomes 255. Returns the number of pixels whose colour the median changed.
  * add: returns a + b.
  */
 #include <stdint.h>
@@ -47,9 +47,11 @@ int median_arr(uint32_t *ptr, int w, int h)
                     k++;
                 }
             }
-            ptr[(size_t)y * w + x] = 0xFF000000u | ((uint32_t)median9(r) << 16) |
-                                     ((uint32_t)median9(g) << 8) | (uint32_t)median9(b);
-            count++;
+            uint32_t m = 0xFF000000u | ((uint32_t)median9(r) << 16) |
+                         ((uint32_t)median9(g) << 8) | (uint32_t)median9(b);
+            if ((m & 0xFFFFFFu) != (src[(size_t)y * w + x] & 0xFFFFFFu))
+                count++;
+            ptr[(size_t)y * w + x] = m;
         }
     }
     free(src);
