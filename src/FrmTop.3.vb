@@ -1514,10 +1514,6 @@ Partial Public Class FrmTop
         End If
     End Sub
 
-    Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
-        If Directory.Exists(TextBox1.Text) Then shell_open(TextBox1.Text)
-    End Sub
-
     Function font2str(ByVal font As Font, ByVal color As Color) As String
         Dim ret As String = ""
         ' Default Arial 12 in white gives

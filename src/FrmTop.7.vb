@@ -706,9 +706,7 @@ Partial Public Class FrmTop
                 If up_file = "" Then
                     up_file = save_detect_image(bmp, Path.GetTempPath(), fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
                 End If
-                If frmServer.upload_pic_mail(Path.GetDirectoryName(up_file), Path.GetFileName(up_file)) = False Then
-                    write_log("(x)pic_mailへの転送に失敗しました")
-                End If
+                upload_picture(Path.GetDirectoryName(up_file), Path.GetFileName(up_file))
                 If h = "" Then
                     File.Delete(up_file)
                 End If

@@ -428,23 +428,12 @@ Partial Public Class FrmTop
     Private Sub Button94_Click(sender As Object, e As EventArgs) Handles Button94.Click
         ' An empty TextBox48 makes GetDirectoryName throw before the existence check.
         Dim fn As String = IO.Path.GetDirectoryName(Me.TextBox48.Text)
-        If IO.Directory.Exists(fn) Then
-            Try
-                ' A folder path opens in the shell. Any failure is ignored.
-                System.Diagnostics.Process.Start(fn)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.Directory.Exists(fn) Then shell_open(fn)
     End Sub
 
     Private Sub Button95_Click(sender As Object, e As EventArgs) Handles Button95.Click
         Dim fn As String = Me.TextBox48.Text
-        If IO.File.Exists(fn) Then
-            Try
-                System.Diagnostics.Process.Start(fn)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.File.Exists(fn) Then shell_open(fn)
     End Sub
 
     Private Sub Button89_Click(sender As Object, e As EventArgs) Handles Button89.Click
@@ -520,9 +509,10 @@ Partial Public Class FrmTop
     End Sub
 
     ''' <summary>
-    ''' 開く: Button2 opens the picture folder (TextBox1), Button53 the detection folder (TextBox38).
+    ''' 開く: Button2 and Button58 open the picture folder (TextBox1), Button53 the detection folder
+    ''' (TextBox38).
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, Button53.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, Button53.Click, Button58.Click
         Dim folder As String = Me.TextBox1.Text
         If sender Is Me.Button53 Then folder = Me.TextBox38.Text
         If IO.Directory.Exists(folder) Then shell_open(folder)
@@ -770,22 +760,12 @@ Partial Public Class FrmTop
         ' Opens the current log with whatever program the shell associates with it, and does
         ' nothing if the file is absent.
         Dim fn As String = IO.Path.Combine(ApplicationPath, ApplicationLogCurrent)
-        If IO.File.Exists(fn) Then
-            Try
-                System.Diagnostics.Process.Start(fn)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.File.Exists(fn) Then shell_open(fn)
     End Sub
 
     Private Sub Button78_Click(sender As Object, e As EventArgs) Handles Button78.Click
         Dim fn As String = ApplicationPath
-        If IO.Directory.Exists(fn) Then
-            Try
-                System.Diagnostics.Process.Start(fn)
-            Catch ex As Exception
-            End Try
-        End If
+        If IO.Directory.Exists(fn) Then shell_open(fn)
     End Sub
 
     Private Sub GroupBox10_Enter(sender As Object, e As EventArgs)

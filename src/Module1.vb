@@ -1191,17 +1191,10 @@ Module Module1
         End If
 
         condition(no).layer_index = -1
-        Dim gometsu(len - 1) As Integer
-        Dim layer_seq(len - 1) As Integer
+        ' Entries that share a layer_index may come out in either order (layer_order).
+        Dim gometsu() As Integer = layer_order(condition)
         Dim i As Integer
         Dim index As Integer
-        For i = 0 To len - 1
-            gometsu(i) = i
-            layer_seq(i) = condition(i).layer_index
-        Next i
-        ' Array.Sort is not stable, so entries that share a layer_index may come out in either
-        ' order.
-        Array.Sort(layer_seq, gometsu)
         For index = 0 To gometsu.GetUpperBound(0)
             i = gometsu(index)
             condition(i).layer_index = index
