@@ -37,6 +37,7 @@ Public Class FormBorderTest
         Mybrush.Dispose()
         MyBGbrush.Dispose()
         pen.Dispose()
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -109,10 +110,9 @@ Public Class FormBorderTest
 
             Case 5
                 one_rect = New RectangleF((disp_size.Width - String_size.Width) / 2, (disp_size.Height - String_size.Height) / 2, String_size.Width, String_size.Height)
-                ' The margins are subtracted here too; e.g. width 632 and text width 200 give x =
-                ' 216 - 12 = 204.
-                initial_x = (disp_size.Width - String_size.Width) / 2 - margin_w
-                initial_y = (disp_size.Height - String_size.Height) / 2 - margin_h
+                ' Centred with no margins; e.g. width 632 and text width 200 give x = 216.
+                initial_x = (disp_size.Width - String_size.Width) / 2
+                initial_y = (disp_size.Height - String_size.Height) / 2
         End Select
         'FontFamilyオブジェクトとフォントスタイル、ピクセル単位で指定したフォントサイズ、描画基点座標を
         '指定してpathにパス追加。
@@ -167,6 +167,8 @@ Public Class FormBorderTest
         Dim border_color As Color = Color.Black
         Dim width As Integer = 2
         draw_string2(disp_size, g, fnt, color, place, place_pos, border_color, width)
+        g.Dispose()
+        fnt.Dispose()
 
     End Sub
 

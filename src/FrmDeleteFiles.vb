@@ -118,9 +118,11 @@ Public Class FrmDeleteFiles
 
         Dim sum As Integer = 0
 
-        ' If the folder is missing, the worker exits without updating the window.
+        ' If the folder is missing, the worker says so and ends the pass as a stop does.
         If Not System.IO.Directory.Exists(path) Then
             Console.WriteLine("ディレクトリがありません")
+            Invoke(SetMsgMarshaler, New Object() {"ディレクトリがありません"})
+            Invoke(ReSetButtonMarshaler)
             Exit Sub
         End If
 
@@ -171,7 +173,13 @@ Public Class FrmDeleteFiles
                               Optional ByVal check As Boolean = False, _
                               Optional ByVal offset As Integer = 0) As Integer
         Dim sum As Integer = 0
-        Dim files() As String = System.IO.Directory.GetFiles(path, pattern)
+        Dim files() As String
+        Try
+            files = System.IO.Directory.GetFiles(path, pattern)
+        Catch ex As Exception
+            ' A folder that cannot be read is passed over.
+            Return 0
+        End Try
 
         For Each filename As String In files
             ' global_search_flag is the stop signal cleared by Button1. It is checked before each
@@ -188,12 +196,12 @@ Public Class FrmDeleteFiles
                 del = "○"
                 Try
                     ' In check mode nothing is deleted, but matches are counted the same way. A
-                    ' file whose delete throws is still counted.
+                    ' file whose delete throws is not counted.
                     If Not check Then
                         System.IO.File.Delete(filename)
                     End If
                 Catch ex As Exception
-
+                    sum -= 1
                 End Try
                 Try
                     Dim s As String = ""

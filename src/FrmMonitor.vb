@@ -60,10 +60,12 @@ Public Class FrmMonitor
 
     Private Sub FrmPic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Cancelling the close keeps the form and its controls for reuse; it is only hidden, and
-        ' the parent's CheckBox11 is flipped to match.
-        e.Cancel = True
-        _p_form.CheckBox11.Checked = Not _p_form.CheckBox11.Checked
-        Me.Visible = False
+        ' the parent's CheckBox11 is flipped to match. An application exit or shutdown closes it.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            _p_form.CheckBox11.Checked = Not _p_form.CheckBox11.Checked
+            Me.Visible = False
+        End If
     End Sub
 
     Public Sub disp_view()
@@ -378,11 +380,11 @@ Public Class FrmMonitor
                     detect_area.Y = detect_area.Y + diff_y : detect_area.Height = detect_area.Height - diff_y
                 End If
             Case 2 '右
-                If detect_area.Width + diff_x > 0 And detect_area.Width + diff_x <= _p_form.compose_capture_width Then
+                If detect_area.Width + diff_x > 0 And detect_area.X + detect_area.Width + diff_x <= _p_form.compose_capture_width Then
                     detect_area.Width = detect_area.Width + diff_x
                 End If
             Case 3 '下
-                If detect_area.Height + diff_y > 0 And detect_area.Height + diff_y <= _p_form.compose_capture_height Then
+                If detect_area.Height + diff_y > 0 And detect_area.Y + detect_area.Height + diff_y <= _p_form.compose_capture_height Then
                     detect_area.Height = detect_area.Height + diff_y
                 End If
             Case 4 '左
@@ -390,22 +392,22 @@ Public Class FrmMonitor
                     detect_area.X = detect_area.X + diff_x : detect_area.Width = detect_area.Width - diff_x
                 End If
             Case 5 '右上
-                If detect_area.Width + diff_x > 0 And detect_area.Width + diff_x <= _p_form.compose_capture_width Then
+                If detect_area.Width + diff_x > 0 And detect_area.X + detect_area.Width + diff_x <= _p_form.compose_capture_width Then
                     If detect_area.Height - diff_y > 0 And detect_area.Y + diff_y >= 0 Then
                         detect_area.Width = detect_area.Width + diff_x
                         detect_area.Y = detect_area.Y + diff_y : detect_area.Height = detect_area.Height - diff_y
                     End If
                 End If
             Case 6 '右下
-                If detect_area.Width + diff_x > 0 And detect_area.Width + diff_x <= _p_form.compose_capture_width Then
-                    If detect_area.Height + diff_y > 0 And detect_area.Height + diff_y <= _p_form.compose_capture_height Then
+                If detect_area.Width + diff_x > 0 And detect_area.X + detect_area.Width + diff_x <= _p_form.compose_capture_width Then
+                    If detect_area.Height + diff_y > 0 And detect_area.Y + detect_area.Height + diff_y <= _p_form.compose_capture_height Then
                         detect_area.Width = detect_area.Width + diff_x
                         detect_area.Height = detect_area.Height + diff_y
                     End If
                 End If
             Case 7 '左下 
                 If detect_area.Width - diff_x > 0 And detect_area.X + diff_x >= 0 Then
-                    If detect_area.Height + diff_y > 0 And detect_area.Height + diff_y <= _p_form.compose_capture_height Then
+                    If detect_area.Height + diff_y > 0 And detect_area.Y + detect_area.Height + diff_y <= _p_form.compose_capture_height Then
                         detect_area.X = detect_area.X + diff_x : detect_area.Width = detect_area.Width - diff_x
                         detect_area.Height = detect_area.Height + diff_y
                     End If

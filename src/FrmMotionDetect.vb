@@ -2,9 +2,11 @@ Public Class FrmMotionDetect
 
     Private Sub FrmMotionDetect_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling and hiding keeps this instance, so the grid and its conditions survive
-        ' closing and reopening.
-        e.Cancel = True
-        Me.Hide()
+        ' closing and reopening; an application exit or shutdown closes it.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     ''' <summary>

@@ -19,8 +19,10 @@ Public Class FrmSnapServer
         End Get
     End Property
     Private Sub FrmSnapServer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        e.Cancel = True
-        Me.Visible = False
+        If (e.CloseReason = CloseReason.UserClosing) Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
     End Sub
     Public Property isRunning() As Boolean
         Set(ByVal Value As Boolean)
@@ -71,6 +73,8 @@ Public Class FrmSnapServer
         Dim ret As Boolean = False
         If (myThread Is Nothing = False) Then
             Try
+                '待ち受け中のAcceptを終わらせ、ポートを空ける
+                If (IsNothing(listen_socket) = False) Then listen_socket.Close()
                 myThread.Abort()
             Catch ex As Exception
             Finally
@@ -87,6 +91,7 @@ Public Class FrmSnapServer
         '状態表示の更新
         disp_status()
     End Sub
+    Private listen_socket As System.Net.Sockets.Socket = Nothing
     Public Sub MyServiceLoop()
         Dim listenSocket As System.Net.Sockets.Socket = Nothing
         Dim sessionSocket As System.Net.Sockets.Socket = Nothing
@@ -98,6 +103,7 @@ Public Class FrmSnapServer
                 System.Net.Sockets.AddressFamily.InterNetwork, _
                 System.Net.Sockets.SocketType.Stream, _
                 System.Net.Sockets.ProtocolType.Tcp)
+            listen_socket = listenSocket
             MyPrint("待機ソケットを作成しました")
 
             'ローカルのIPアドレスとポート番号を指定する
@@ -208,12 +214,16 @@ Public Class FrmSnapServer
                 Else
                     errmes = errmes & result
                 End If
+                _p_form.write_log(errmes)
                 ret = False
             End If
 
             Return ret
         Catch ex As Exception
             errmes = "ファイル転送中にエラーが発生しました(2)" & vbCrLf & ex.Message & vbCrLf
+            fs.Close()
+            req.Abort()
+            _p_form.write_log(errmes)
         End Try
         Return False
     End Function
@@ -409,13 +419,14 @@ Public Class FrmSnapServer
             Dim ns As New System.Net.Sockets.NetworkStream(sock)
             'データを読み書きする
             Dim sr As New System.IO.StreamReader(ns, System.Text.Encoding.UTF8)
-            Dim sw As New System.IO.StreamWriter(ns, System.Text.Encoding.UTF8)
+            Dim sw As New System.IO.StreamWriter(ns, New System.Text.UTF8Encoding(False))
             '改行コードを最後に送信
             sw.NewLine = vbCrLf
             sw.AutoFlush = True
 
             While (True)
                 recvstr = sr.ReadLine()
+                sendstr = ""
 
                 'closeが来た時の対応
                 If IsNothing(recvstr) Then
@@ -588,10 +599,14 @@ Public Class FrmSnapServer
             email = TextBox10.Text
             If (is_listed_email(email, p_form.TextBox22.Text) = True) Then
                 p_form.Snap(path, filepath, False)
-                upload_server(path, filepath, taskid)
+                Dim ret As Boolean = upload_server(path, filepath, taskid)
                 Me.TextBox3.Text = ""
                 TextBox10.Text = ""
-                TextBox28.Text = TextBox28.Text & Now & ":taskid(" & taskid & "),email(" & email & ")にCAPTURE結果を連携しました" & vbCrLf
+                If (ret = True) Then
+                    TextBox28.Text = TextBox28.Text & Now & ":taskid(" & taskid & "),email(" & email & ")にCAPTURE結果を連携しました" & vbCrLf
+                Else
+                    TextBox28.Text = TextBox28.Text & Now & ":taskid(" & taskid & "),email(" & email & ")へのCAPTURE結果連携失敗" & vbCrLf
+                End If
             Else
                 TextBox28.Text = TextBox28.Text & Now & ":メールアドレスがマッチしないのでCAPTUREしません" & vbCrLf
             End If

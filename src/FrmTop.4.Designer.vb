@@ -67,7 +67,7 @@ Partial Public Class FrmTop
         Me.Label77.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         'NumericUpDown17
         Me.NumericUpDown17.Location = New System.Drawing.Point(272, 140)
-        Me.NumericUpDown17.Maximum = New Decimal(New Integer() {600, 0, 0, 0})
+        Me.NumericUpDown17.Maximum = New Decimal(New Integer() {1440, 0, 0, 0})
         Me.NumericUpDown17.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown17.Name = "NumericUpDown17"
         Me.NumericUpDown17.Size = New System.Drawing.Size(48, 19)

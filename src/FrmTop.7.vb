@@ -141,15 +141,17 @@ Partial Public Class FrmTop
                 Throw New System.Exception("選択したデバイスは使用できません。")
             End If
         Catch ex As Exception
+            mes = ex.Message
         End Try
-        ' Any failure while adding the device is swallowed; the caller then gets False with mes
-        ' left unchanged.
+        ' A failure while adding the device gives False with its message in mes.
         If pVCap Is Nothing Then
+            If Marshal.IsComObject(pGraph) Then Marshal.ReleaseComObject(pGraph)
             Return False
         End If
         pVCapPin = DirectShowUtility.FindPin(pVCap, "キャプチャ")
         If pVCapPin Is Nothing Then
             mes = "出力ピンが見つかりません"
+            If Marshal.IsComObject(pGraph) Then Marshal.ReleaseComObject(pGraph)
             Return False
         End If
         vih = Nothing
@@ -180,6 +182,7 @@ Partial Public Class FrmTop
         End Try
         If format_idx < 0 Then
             mes = "フォーマットを取得できませんでした"
+            If Marshal.IsComObject(pGraph) Then Marshal.ReleaseComObject(pGraph)
             Return False
         End If
         CreateGraph(pGraph, pVCapPin)
@@ -196,9 +199,9 @@ Partial Public Class FrmTop
             pMediaCtrl = pGraph
             hr_run = pMediaCtrl.Run
             pMediaCtrl = Nothing
-            ' Only a return value of 1 counts as a started camera; any other value, including 0,
-            ' releases the graph and reports failure.
-            If hr_run <> 1 Then
+            ' S_OK (0) and S_FALSE (1, still starting) count as a started camera; a negative
+            ' HRESULT releases the graph and reports failure.
+            If hr_run < 0 Then
                 MessageBox.Show("カメラのONに失敗しました", ApplicationName)
                 ReleaseGraph()
                 Return False
@@ -1411,6 +1414,7 @@ Partial Public Class FrmTop
         Else
             MessageBox.Show("SMTPサーバ名またはポート番号が不正です", ApplicationName)
         End If
+        tcp.Close()
     End Sub
 
     Public Sub connect_test2()
@@ -1424,9 +1428,9 @@ Partial Public Class FrmTop
         Dim smtp As Valritia.Mail.Smtp
         smtp = New Valritia.Mail.Smtp
         smtp.SmtpServer = TextBox18.Text
-        smtp.SmtpPort = TextBox21.Text
+        smtp.SmtpPort = CInt(Val(TextBox21.Text))
 
-        ' This test accepts ports 1 to 65534.
+        ' This test accepts ports 1 to 65534; text that is not a number gives 0.
         If smtp.SmtpPort <= 0 Or smtp.SmtpPort >= 65535 Then
             MessageBox.Show("(x)ポート番号が不正です", ApplicationName)
             Exit Sub
@@ -1565,7 +1569,8 @@ Partial Public Class FrmTop
             If CheckBox38.Checked Then
                 sc.Credentials = New System.Net.NetworkCredential(TextBox16.Text, TextBox17.Text)
             End If
-            sc.EnableSsl = False
+            ' The user name and password go only over TLS (STARTTLS).
+            sc.EnableSsl = CheckBox38.Checked
             Try
                 ' Timeout is in milliseconds. Values from 0 to 1,000,000 are used as given, and
                 ' anything else, including text that is not a number, becomes 1000.

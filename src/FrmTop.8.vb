@@ -624,6 +624,11 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
             skate_image = Path.Combine(folder, "skate027.png")
             street_image = Path.Combine(folder, "skate028.png")
         End If
+        ' The test runs only when both samples exist. Otherwise the button is simply re-enabled.
+        If Not (File.Exists(skate_image) And File.Exists(street_image)) Then
+            Button88.Enabled = True
+            Exit Sub
+        End If
 
         img_src = CType(New Bitmap(skate_image), Bitmap)
         img_dst = CType(New Bitmap(street_image), Bitmap)
@@ -654,6 +659,9 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         End If
 
         img_result.Save(resulting_image)
+        img_src.Dispose()
+        img_dst.Dispose()
+        img_result.Dispose()
         If File.Exists(resulting_image) Then
             Try
                 System.Diagnostics.Process.Start(resulting_image)
@@ -703,6 +711,7 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
 
 
             img_src.Save(result_image)
+            img_src.Dispose()
 
             If File.Exists(result_image) = True Then
                 Try

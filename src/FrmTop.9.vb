@@ -130,7 +130,7 @@ Partial Public Class FrmTop
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = h * y
+                tmp1 = w * y
                 For x = 0 To w - 1
                     tmp2 = tmp1 + x
                     color = tmparr(tmp2)
@@ -147,7 +147,7 @@ Partial Public Class FrmTop
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = h * y
+                tmp1 = w * y
                 For x = 0 To w - 1
                     tmp2 = tmp1 + x
                     ' In VB this hex literal is the Integer -1, so it fits the Integer array
@@ -167,7 +167,7 @@ Partial Public Class FrmTop
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = h * y
+                tmp1 = w * y
                 For x = 0 To w - 1
                     tmp2 = tmp1 + x
                     'tmparr1をtmparr2にコピー
@@ -202,7 +202,7 @@ Partial Public Class FrmTop
         sw.Reset()
         sw.Start()
         For i = 0 To times - 1
-            CopyMemory(y1, y2, v2)
+            CopyMemory(y1, y2, New IntPtr(v2))
         Next
         ' The watch is stopped before the frees, so releasing the two buffers is not counted.
         sw.Stop()
@@ -358,6 +358,8 @@ Partial Public Class FrmTop
         i = CInt(t / times)
         msg = String.Format("既存のbitmapからNew Bitmap()でコピーを生成:{0},{1}", i, t)
         disp_TextBox47(msg)
+        bmp.Dispose()
+        bmp2.Dispose()
 
         Me.Button92.Enabled = True
     End Sub
@@ -438,7 +440,7 @@ Partial Public Class FrmTop
 
     Private Sub Button89_Click(sender As Object, e As EventArgs) Handles Button89.Click
         Dim s As New OpenFileDialog()
-        s.InitialDirectory = IO.Path.GetDirectoryName(Me.TextBox48.Text)
+        If Me.TextBox48.Text <> "" Then s.InitialDirectory = IO.Path.GetDirectoryName(Me.TextBox48.Text)
         s.Filter = "すべてのファイル(*.*)|*.*|" & _
         "PNG(*.png)|*.png|" & _
         "JPEG(*.jpg)|*.jpg"
@@ -673,17 +675,14 @@ Partial Public Class FrmTop
         Dim filename_blck As String = "C:\tmp\snap\オプティカルフロー実験用\street\result2.png"
         bmp.Save(filename_red)
 
-        Runtime.InteropServices.Marshal.FreeHGlobal(iArrayAddr)
         bmp.Save(filename_blck)
 
         bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
         bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
 
-        Runtime.InteropServices.Marshal.FreeHGlobal(iArrayAddr)
         bmp.Save(filename_blck)
 
         Dim bmp2 As New Bitmap(bmp)
-        Runtime.InteropServices.Marshal.FreeHGlobal(iArrayAddr)
 
         bmp2.Save(filename_blck)
 
@@ -703,6 +702,11 @@ Partial Public Class FrmTop
         g.Clear(Color.Black)
         Runtime.InteropServices.Marshal.Copy(iArrayAddr, iarr, 0, array_count)
         Console.WriteLine("{0},{1}", iarr(0), iarr(CInt(array_count - 1)))
+        ' bmp draws on the block, so it is freed once, after the bitmaps are gone.
+        g.Dispose()
+        bmp2.Dispose()
+        bmp.Dispose()
+        Runtime.InteropServices.Marshal.FreeHGlobal(iArrayAddr)
     End Sub
 
 

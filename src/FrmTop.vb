@@ -375,7 +375,7 @@ Partial Public Class FrmTop
     ''' locked with Bitmap.LockBits. Nothing here checks bounds, so a length larger than either
     ''' buffer reads or writes outside it.
     ''' </summary>
-    Public Declare Auto Function CopyMemory Lib "kernel32" Alias "RtlMoveMemory" (ByVal dst As IntPtr, ByVal src As IntPtr, ByVal length As Long) As Integer
+    Public Declare Auto Function CopyMemory Lib "kernel32" Alias "RtlMoveMemory" (ByVal dst As IntPtr, ByVal src As IntPtr, ByVal length As IntPtr) As Integer
     ''' <summary>
     ''' median_arr hands the buffer at ptr, described by w and h, to native code. The memory must
     ''' stay locked or pinned until the call returns, because the garbage collector may move

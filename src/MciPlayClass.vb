@@ -9,11 +9,11 @@ Public Class MciPlayClass
     Private _fname As String = ""      'ファイル名
     Private _snd_alias As String = "MySound"
 
-    Private Declare Ansi Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Long, _
-                                  ByVal hwndCallback As Long) As Integer
+    Private Declare Ansi Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, _
+                                  ByVal hwndCallback As IntPtr) As Integer
 
     Private Declare Ansi Function mciGetErrorString Lib "winmm.dll" Alias "mciGetErrorStringA" (ByVal dwError As Integer, ByVal lpstrBuffer As String, _
-                                       ByVal uLength As Long) As Integer
+                                       ByVal uLength As Integer) As Integer
 
     ''' <summary>
     ''' Each instance opens its file under this alias, so two instances sharing one alias would
@@ -50,7 +50,7 @@ Public Class MciPlayClass
 
         ' An empty buffer of length 0 asks for no answer, as Nothing does; Mono cannot pass
         ' Nothing for a Declare's String.
-        ret = mciSendString(Order, "", 0, 0)
+        ret = mciSendString(Order, "", 0, IntPtr.Zero)
         If ret = 0 Then
             _msg = ""
         Else
@@ -86,8 +86,8 @@ Public Class MciPlayClass
         End If
 
         Order = [String].Format("open ""{0}"" alias {1}", fname, _snd_alias)
-        Execute(Order)
-        Me.fname = fname
+        ' fname is kept only when the device opened, so the other commands address an open alias.
+        If Execute(Order) = 0 Then Me.fname = fname
     End Sub
 
     Public Sub PlaySoundFile(Optional ByVal repeat As Boolean = False)
@@ -112,13 +112,11 @@ Public Class MciPlayClass
 
     Public Sub StopSoundFile()
         Dim Order As String
+        ' The alias is closed even when its file is gone from disk.
         If fname = "" Then
             Return
         End If
 
-        If Not File.Exists(fname) Then
-            Return
-        End If
         Order = [String].Format("Close {0}", _snd_alias)
         Execute(Order)
         ' Clearing fname marks the alias as free, so later Play and Pause calls return early.

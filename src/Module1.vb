@@ -961,12 +961,14 @@ Module Module1
         ' positions stay at -1 and are drawn at -1, -1. The boxes are drawn best first, so the
         ' second and third boxes cover the red one where they overlap.
         graph = Graphics.FromImage(img)
-        graph.DrawImage(bmp2, min_vx, min_vy, dst_width, dst_height)
-        graph.DrawRectangle(New System.Drawing.Pen(Color.Red, 8), New System.Drawing.Rectangle(min_vx, min_vy, dst_width, dst_height))
-        graph.DrawImage(bmp2, min2_vx, min2_vy, dst_width, dst_height)
-        graph.DrawRectangle(New System.Drawing.Pen(Color.Aqua, 5), New System.Drawing.Rectangle(min2_vx, min2_vy, dst_width, dst_height))
-        graph.DrawImage(bmp2, min3_vx, min3_vy, dst_width, dst_height)
-        graph.DrawRectangle(New System.Drawing.Pen(Color.Aqua, 2), New System.Drawing.Rectangle(min3_vx, min3_vy, dst_width, dst_height))
+        Using pen1 As New System.Drawing.Pen(Color.Red, 8), pen2 As New System.Drawing.Pen(Color.Aqua, 5), pen3 As New System.Drawing.Pen(Color.Aqua, 2)
+            graph.DrawImage(bmp2, min_vx, min_vy, dst_width, dst_height)
+            graph.DrawRectangle(pen1, New System.Drawing.Rectangle(min_vx, min_vy, dst_width, dst_height))
+            graph.DrawImage(bmp2, min2_vx, min2_vy, dst_width, dst_height)
+            graph.DrawRectangle(pen2, New System.Drawing.Rectangle(min2_vx, min2_vy, dst_width, dst_height))
+            graph.DrawImage(bmp2, min3_vx, min3_vy, dst_width, dst_height)
+            graph.DrawRectangle(pen3, New System.Drawing.Rectangle(min3_vx, min3_vy, dst_width, dst_height))
+        End Using
 
         graph.Dispose()
         graph = Nothing
@@ -1155,6 +1157,7 @@ Module Module1
         Dim graph As Graphics
         graph = Graphics.FromImage(bmp)
         graph.FillRectangle(myBrush, rect)
+        myBrush.Dispose()
         graph.Dispose()
         graph = Nothing
     End Sub
@@ -1565,6 +1568,7 @@ Module Module1
         End Select
         Dim brush As Brush = New SolidBrush(color)
         g.DrawString(mes, fnt, brush, rect)
+        brush.Dispose()
     End Sub
 
 
@@ -1713,13 +1717,16 @@ Module Module1
 
     ''' <summary>
     ''' The file is opened outside the Try, so a missing or locked file throws to the caller. Only
-    ''' decoding errors show a message and return Nothing.
+    ''' decoding errors show a message and return Nothing. The bitmap is a copy, so it stays usable
+    ''' after the stream is closed.
     ''' </summary>
     Public Function draw_picture(ByVal fname As String) As Bitmap
         Dim fstream As New FileStream(fname, FileMode.Open, FileAccess.Read)
         Dim img As Image = Nothing
         Try
-            img = Image.FromStream(fstream)
+            Using src As Image = Image.FromStream(fstream)
+                img = New Bitmap(src)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             img = Nothing

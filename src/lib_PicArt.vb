@@ -12,10 +12,10 @@ Module lib_PicArt
     ''' </summary>
     Public Function get_nearest_color(ByVal PicArtColor() As Byte, ByVal c As Byte) As Integer
         Dim m As Integer = 0
-        Dim min_dif As Integer = PicArtColor(0) - c
+        Dim min_dif As Integer = CInt(PicArtColor(0)) - c
         If min_dif < 0 Then min_dif = -min_dif
         For n As Integer = 1 To PicArtColor.GetUpperBound(0)
-            Dim dif As Integer = PicArtColor(n) - c
+            Dim dif As Integer = CInt(PicArtColor(n)) - c
             If dif < 0 Then dif = -dif
             If dif < min_dif Then
                 m = n
@@ -71,6 +71,7 @@ Module lib_PicArt
             dst_position += 1
         Next
         snap_bg.UnlockBits(bmp)
+        snap_bg.Dispose()
 
         Dim bg_twide As Integer = 0
         Dim bg_thigh As Integer = 0

@@ -62,8 +62,14 @@ Module lib_common
     Public Function read_bmp(ByVal fname As String) As Bitmap
         Dim ret As Bitmap
         Dim fs As New system.IO.FileStream(fname, IO.FileMode.Open, IO.FileAccess.Read)
-        ret = Bitmap.FromStream(fs)
-        fs.Close()
+        ' A copy keeps the bitmap usable after the stream is closed.
+        Try
+            Using src As Image = Bitmap.FromStream(fs)
+                ret = New Bitmap(src)
+            End Using
+        Finally
+            fs.Close()
+        End Try
         Return ret
     End Function
 

@@ -112,6 +112,22 @@ Public Class CameraTests
         ' The right edge followed the pointer: the area is narrower, in the 動き検出2 tab's pixels too.
         Assert.True(f.move_condition(0).width < width_before)
         Assert.Equal(condition_area(f.move_condition(0), 640, 480).Width, CInt(f.NumericUpDown10.Value))
+        ' Its left edge moved right, the area's right edge still stops at the frame's edge.
+        r = condition_area(f.move_condition(0), 640, 480)
+        x = ox + CInt((r.Left + 1) / scale)
+        Mouse(pb, "MouseMove", x, y)
+        Assert.Equal("4", f.TextBox44.Text)
+        Mouse(pb, "MouseDown", x, y)
+        Mouse(pb, "MouseMove", x + 20, y)
+        Mouse(pb, "MouseUp", x + 20, y)
+        r = condition_area(f.move_condition(0), 640, 480)
+        x = ox + CInt((r.Right - 3) / scale)
+        Mouse(pb, "MouseMove", x, y)
+        Mouse(pb, "MouseDown", x, y)
+        Mouse(pb, "MouseMove", x + 10, y)
+        Mouse(pb, "MouseUp", x + 10, y)
+        Assert.True(r.X > 0)
+        Assert.True(f.NumericUpDown6.Value + f.NumericUpDown10.Value <= 640)
         f.Close()
     End Sub
 End Class

@@ -33,6 +33,11 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Public Sub Mosaic_palette_colour_nearest_above_or_below()
+        Assert.Equal(1, get_nearest_color(New Byte() {10, 200, 250}, 150))
+    End Sub
+
+    <Fact>
     Public Sub Compose_image_writes_an_overlaid_copy_beside_the_file()
         Dim f As FrmTop = StartProgram()
         Dim pic As String = Path.Combine(NewFolder(), "a.png")

@@ -1,9 +1,12 @@
 ''' <summary>
-''' A small SMTP listener on loopback for the mail tests; it keeps the DATA text of each message.
+''' A small SMTP listener on loopback for the mail tests; it keeps the command lines and the DATA
+''' text of each message, and answers the end of DATA with DataReply.
 ''' </summary>
 Public Class SmtpListener
     Private ReadOnly listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
     Public ReadOnly Messages As New Collections.Generic.List(Of String)
+    Public ReadOnly Lines As New Collections.Generic.List(Of String)
+    Public DataReply As String = "250 ok"
     Public ReadOnly Port As Integer
 
     Public Sub New()
@@ -25,6 +28,10 @@ Public Class SmtpListener
                     w.WriteLine("220 test")
                     Dim line As String = r.ReadLine()
                     While line IsNot Nothing AndAlso Not line.ToUpper().StartsWith("QUIT")
+                        SyncLock Lines
+                            Lines.Add(line)
+                        End SyncLock
+                        Dim reply As String = "250 ok"
                         If line.ToUpper().StartsWith("DATA") Then
                             w.WriteLine("354 go")
                             Dim sb As New Text.StringBuilder
@@ -36,8 +43,9 @@ Public Class SmtpListener
                             SyncLock Messages
                                 Messages.Add(sb.ToString())
                             End SyncLock
+                            reply = DataReply
                         End If
-                        w.WriteLine("250 ok")
+                        w.WriteLine(reply)
                         line = r.ReadLine()
                     End While
                     w.WriteLine("221 bye")
@@ -141,6 +149,58 @@ Public Class MailReportTests
         Assert.Equal(New String() {new_file}, Directory.GetFiles(images, "*", SearchOption.AllDirectories))
         smtp.Stop()
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Password_goes_only_over_TLS_and_a_bad_port_is_refused()
+        Dim smtp As New SmtpListener
+        Dim f As FrmTop = ScheduleServerTests.StartWithCamera("[start]" & vbCrLf & "power=1" & vbCrLf)
+        smtp.Use(f)
+        f.CheckBox38.Checked = True
+        f.RadioButton24.Checked = True
+        f.TextBox16.Text = "user"
+        f.TextBox17.Text = "secret"
+        ' The listener offers no STARTTLS: neither the connection test nor the test mail signs in.
+        Using d As New SettingsControlsTests.DialogAnswer
+            Click(f.Button28)
+            Click(f.Button77)
+            f.TextBox21.Text = ""
+            Click(f.Button28)
+            Assert.StartsWith("(x)接続できませんでした", d.Texts(0))
+            Assert.Equal("(x)ポート番号が不正です", d.Texts(1))
+        End Using
+        Assert.Empty(smtp.Messages)
+        Assert.Contains("STARTTLS", smtp.Lines)
+        Assert.DoesNotContain(smtp.Lines, Function(l) l.StartsWith("AUTH"))
+        smtp.Stop()
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Smtp_brackets_addresses_doubles_dots_and_reads_each_reply()
+        Dim smtp As New SmtpListener With {.DataReply = "554 rejected"}
+        Dim s As New Valritia.Mail.Smtp With {.SmtpServer = "127.0.0.1", .SmtpPort = smtp.Port}
+        Dim m As New Valritia.Mail.SmtpMailMessage With {.From = "cam@test.local", .To = "a@b.c", .Subject = "s", .Body = ".x" & vbCrLf & "." & vbCrLf & "end"}
+        Assert.True(s.connect())
+        Assert.False(s.Send(m))
+        Assert.StartsWith("554", s.message)
+        s.disconnect()
+        Assert.Contains("MAIL FROM:<cam@test.local>", smtp.Lines)
+        Assert.Contains("RCPT TO:<a@b.c>", smtp.Lines)
+        Assert.Contains(String.Join(Environment.NewLine, {"", "..x", "..", "end", ""}), smtp.Messages(0))
+        smtp.Stop()
+        ' A server that closes in the middle of its greeting ends the dialogue.
+        Dim closing As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        closing.Start()
+        s.SmtpPort = CType(closing.LocalEndpoint, Net.IPEndPoint).Port
+        Assert.True(s.connect())
+        Using c As Net.Sockets.TcpClient = closing.AcceptTcpClient()
+            c.GetStream().Write(Text.Encoding.ASCII.GetBytes("220"), 0, 3)
+        End Using
+        Dim sent As Threading.Tasks.Task(Of Boolean) = Threading.Tasks.Task.Run(Function() s.Send(m))
+        Assert.True(sent.Wait(10000))
+        Assert.False(sent.Result)
+        closing.Stop()
     End Sub
 
     <Fact>

@@ -65,7 +65,13 @@ Public Class ScheduleServerTests
         MailReportTests.WaitFor(Function() Directory.GetFiles(uploads).Length > 0)
         Assert.Equal(1, Directory.GetFiles(uploads).Length)
         Assert.Contains("taskid(12)", globalServer.TextBox28.Text)
+        ' Stopped and started again, the server listens on its port; a failed upload is logged as such.
+        f.CheckBox17.Checked = False
+        f.CheckBox17.Checked = True
         up.Stop()
+        Assert.Equal("OK", Command(port, "CAPTURE 14,a@b.c"))
+        MailReportTests.WaitFor(Function() globalServer.TextBox28.Text.Contains("taskid(14)"))
+        Assert.Contains("taskid(14),email(a@b.c)へのCAPTURE結果連携失敗", globalServer.TextBox28.Text)
         f.Close()
     End Sub
 

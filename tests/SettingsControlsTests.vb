@@ -8,7 +8,7 @@ Public Class SettingsControlsTests
     ''' Answers each modal window that opens while it lives (message boxes, colour and font
     ''' dialogs) with OK, after handing it to act.
     ''' </summary>
-    Private Class DialogAnswer
+    Friend Class DialogAnswer
         Implements IDisposable
         Public Texts As New List(Of String)
         Private WithEvents t As New Timer With {.Interval = 50}
@@ -162,6 +162,25 @@ Public Class SettingsControlsTests
         MailReportTests.Click(f.Button92)
         Assert.Contains("APIによるアンマネージメモリの一括コピー", f.TextBox47.Text)
         Assert.True(f.Button92.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Experiment_buttons_without_samples_or_path_and_on_own_memory()
+        Dim f As FrmTop = Start()
+        f.TextBox45.Text = ""
+        MailReportTests.Click(f.Button88)
+        Assert.True(f.Button88.Enabled)
+        f.TextBox48.Text = ""
+        Using d As New DialogAnswer()
+            MailReportTests.Click(f.Button89)
+            Assert.Equal(1, d.Texts.Count)
+        End Using
+        ' The bitmap on its own memory is saved while that memory lives; it is freed once.
+        MailReportTests.Click(f.Button97)
+        Using bmp As New Bitmap("C:\tmp\snap\オプティカルフロー実験用\street\result2.png")
+            Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(0, 0).ToArgb())
+        End Using
         f.Close()
     End Sub
 

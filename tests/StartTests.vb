@@ -71,6 +71,22 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Windows_hide_when_closed_but_let_the_program_exit()
+        Dim f As FrmTop = StartProgram()
+        f.Button10.PerformClick()
+        Dim mon As FrmMonitor = Application.OpenForms.OfType(Of FrmMonitor)().First(Function(m) m.p_form Is f)
+        For Each w As Form In New Form() {New FrmMotionDetect, mon, globalServer}
+            Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            Dim exiting As New FormClosingEventArgs(CloseReason.ApplicationExitCall, False)
+            GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {closing})
+            GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {exiting})
+            Assert.True(closing.Cancel)
+            Assert.False(exiting.Cancel)
+        Next
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Statistics_window_toggles_from_the_monitor()
         Dim f As FrmTop = StartProgram()
         f.set_monitor_flag(True)

@@ -240,8 +240,8 @@ int WritePrivateProfileString(const char *app, const char *key, const char *valu
     return ok;
 }
 
-int RtlMoveMemory(void *dst, const void *src, long long length)
+int RtlMoveMemory(void *dst, const void *src, size_t length)
 {
-    memmove(dst, src, (size_t)length);
+    memmove(dst, src, length);
     return 0;
 }

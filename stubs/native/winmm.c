@@ -70,7 +70,7 @@ static void answer(char *ret, int64_t len, const char *text)
     }
 }
 
-int mciSendStringA(const char *command, char *ret, int64_t ret_len, int64_t hwnd)
+int mciSendStringA(const char *command, char *ret, unsigned int ret_len, void *hwnd)
 {
     char verb[32], name[512], arg[512];
     const char *s;
@@ -124,7 +124,7 @@ int mciSendStringA(const char *command, char *ret, int64_t ret_len, int64_t hwnd
     return 0;
 }
 
-int mciGetErrorStringA(int error, char *buffer, int64_t length)
+int mciGetErrorStringA(int error, char *buffer, unsigned int length)
 {
     const char *text;
     switch (error) {

@@ -2,8 +2,8 @@ Imports System.Text
 
 Namespace Valritia.Mail
 ''' <summary>
-''' One outgoing message. From and To go unchanged into both the MAIL FROM/RCPT TO commands and the
-''' From:/To: headers.
+''' One outgoing message. From and To go into the MAIL FROM/RCPT TO commands in angle brackets and
+''' unchanged into the From:/To: headers.
 ''' </summary>
 Public Class SmtpMailMessage
     Public Property From As String
@@ -113,7 +113,7 @@ Public Class Smtp
         End Set
     End Property
 
-    Private _stream As System.Net.Sockets.NetworkStream
+    Private _stream As System.IO.Stream
 
     Public Shared Sub Main()
 
@@ -169,6 +169,7 @@ Public Class Smtp
 
         Catch ex As Exception
             _message = ex.Message
+            _soc.Close()
         End Try
 
         Return ret
@@ -207,6 +208,20 @@ Public Class Smtp
                 _message = _recMsg
                 Return False
             End If
+            If AuthMethod = SmtpAuthMethod.Plain Or AuthMethod = SmtpAuthMethod.Login Then
+                ' PLAIN and LOGIN carry the password itself, so they go over TLS (STARTTLS).
+                SendData("STARTTLS" & vbCrLf)
+                ReceiveData()
+                If Not (_recMsg.StartsWith("220")) Then
+                    _message = _recMsg
+                    Return False
+                End If
+                Dim ssl As New System.Net.Security.SslStream(_stream)
+                ssl.AuthenticateAsClient(SmtpServer)
+                _stream = ssl
+                SendData("EHLO " & namehost & vbCrLf)
+                ReceiveData()
+            End If
             If AuthMethod <> SmtpAuthMethod.None Then
                 If Authenticate() Then
                     _authResult = True
@@ -227,7 +242,7 @@ Public Class Smtp
             End If
 
             'MAIL FROM応答確認
-            SendData("MAIL FROM:" & mail.From & vbCrLf)
+            SendData("MAIL FROM:<" & mail.From & ">" & vbCrLf)
             ReceiveData()
             If Not (_recMsg.StartsWith("250")) Then
                 _message = _recMsg
@@ -235,7 +250,7 @@ Public Class Smtp
             End If
 
             'RCPT TO応答確認
-            SendData("RCPT TO:" & mail.To & vbCrLf)
+            SendData("RCPT TO:<" & mail.To & ">" & vbCrLf)
             ReceiveData()
             If Not (_recMsg.StartsWith("250")) Then
                 _message = _recMsg
@@ -262,14 +277,18 @@ Public Class Smtp
             mailString &= "Content-Type: text/plain; charset=ISO-2022-JP" & vbCrLf
 
             mailString &= vbCrLf
-            ' A body line holding only "." would end DATA early, so it is doubled; the server
-            ' strips the extra dot.
-            mailString &= mail.Body.Replace(vbCrLf & "." & vbCrLf, vbCrLf & ".." & vbCrLf) & vbCrLf
+            ' A body line starting with "." would lose it or end DATA early, so the dot is doubled;
+            ' the server strips the extra dot.
+            mailString &= (vbLf & mail.Body).Replace(vbLf & ".", vbLf & "..").Substring(1) & vbCrLf
             ' A lone "." line ends the DATA section.
             mailString &= "." & vbCrLf
 
             SendData(mailString)
             ReceiveData()
+            If Not (_recMsg.StartsWith("250")) Then
+                _message = _recMsg
+                Return False
+            End If
 
             'Quit応答確認
             SendData("QUIT" & vbCrLf)
@@ -301,6 +320,8 @@ Public Class Smtp
         ' OK\r\n" stops. EHLO replies span several lines like this.
         Do
             size = _stream.Read(resBytes, 0, resBytes.Length)
+            ' 0 bytes: the server closed the connection, so the reply ends here.
+            If size = 0 Then Exit Do
             ms.Write(resBytes, 0, size)
             resText = enc.GetString(ms.ToArray())
         Loop While Not (resText.EndsWith(vbCrLf)) _
