@@ -55,22 +55,27 @@ Public Class FrmDevice
         If pGraph Is Nothing Then
             Exit Sub
         End If
-        c_name = _p_form.check_camera_name(ComboBox1.Text, skp_pos)
-        pVCap = DirectShowUtility.AddFilter(pGraph, DirectShowDefine.GUIDString.FilterCategory.CLSID_VideoInputDeviceCategory, c_name, skp_pos, "")
-        If pVCap Is Nothing Then
-            Exit Sub
-        End If
-        pVCapPin = DirectShowUtility.FindPin(pVCap, "キャプチャ")
-        If pVCapPin Is Nothing Then
-            Exit Sub
-        End If
-        For Each fi As DirectShowUtility.FORMATINFORMATION In DirectShowUtility.EnumFormat(pVCapPin)
-            size_str = String.Format("{0}x{1}", fi.Size.Width, fi.Size.Height)
-            ' A size offered in several formats is listed once.
-            If ComboBox2.Items.Contains(size_str) = False Then
-                ComboBox2.Items.Add(size_str)
+        ' The graph only probes the device, so it is released on every way out.
+        Try
+            c_name = _p_form.check_camera_name(ComboBox1.Text, skp_pos)
+            pVCap = DirectShowUtility.AddFilter(pGraph, DirectShowDefine.GUIDString.FilterCategory.CLSID_VideoInputDeviceCategory, c_name, skp_pos, "")
+            If pVCap Is Nothing Then
+                Exit Sub
             End If
-        Next
+            pVCapPin = DirectShowUtility.FindPin(pVCap, "キャプチャ")
+            If pVCapPin Is Nothing Then
+                Exit Sub
+            End If
+            For Each fi As DirectShowUtility.FORMATINFORMATION In DirectShowUtility.EnumFormat(pVCapPin)
+                size_str = String.Format("{0}x{1}", fi.Size.Width, fi.Size.Height)
+                ' A size offered in several formats is listed once.
+                If ComboBox2.Items.Contains(size_str) = False Then
+                    ComboBox2.Items.Add(size_str)
+                End If
+            Next
+        Finally
+            If Runtime.InteropServices.Marshal.IsComObject(pGraph) Then Runtime.InteropServices.Marshal.ReleaseComObject(pGraph)
+        End Try
         If ComboBox2.Items.Count > 0 Then
             ComboBox2.SelectedIndex = Math.Max(0, ComboBox2.Items.IndexOf(_p_form.TextBox7.Text))
         End If
