@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 4: snapshot, base capture and interval, image processing.
+''' Snapshot, base capture and interval, image processing.
 ''' </summary>
 Public Class CaptureTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Motion detection (J7), sounds (J10) and Button29: the first test runs the stand-in camera's
+''' Motion detection, sounds and Button29: the first test runs the stand-in camera's
 ''' frames through Timer1; the tests of the detection's rules hand frames to detect_moving_frame as
 ''' the base-capture tick does.
 ''' </summary>

@@ -1,6 +1,5 @@
 ''' <summary>
-''' Issue 7: the settings controls (J14), the licence (J15) and the tools of the 実験2 tab and the
-''' motion grid window (J17).
+''' The settings controls, the licence and the tools of the 実験2 tab and the motion grid window.
 ''' </summary>
 Public Class SettingsControlsTests
 
