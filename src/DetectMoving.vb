@@ -75,7 +75,7 @@ Module DetectMoving
         Dim width As Integer
         Dim pt As IntPtr
         Dim rect As Drawing.Rectangle
-        Dim offset_x As Integer
+        Dim bpp As Integer
         Dim pos_x As Integer
         Dim pos_y As Integer
         Dim myArea As Drawing.Rectangle
@@ -101,12 +101,12 @@ Module DetectMoving
 
         pt = bmpData.Scan0                                      '配列の先頭へのポインタを取得する
         stride = bmpData.Stride                                 '一行のデータの長さ(通常、4の倍数=ビット数の4の倍数)
-        offset_x = stride / bmpData.Width                       '次の点への移動が可能な幅
+        bpp = stride / bmpData.Width                            '次の点への移動が可能な幅
         idx = 0
         For j = myArea.Y To (myArea.Y + myArea.Height - 1)
             pos_y = stride * j
             For i = myArea.X To (myArea.X + myArea.Width - 1)
-                pos_x = pos_y + i * offset_x
+                pos_x = pos_y + i * bpp
                 ' On little-endian memory, bytes B, G, R, A read as one Int32 give 0xAARRGGBB.
                 ' That is the layout the distance functions mask.
                 arr(idx) = System.Runtime.InteropServices.Marshal.ReadInt32(pt, pos_x)
@@ -134,9 +134,7 @@ Module DetectMoving
 
     Public Function get_distance_gray(x1 As Integer, x2 As Integer) As Integer
         Dim dis As Integer
-        Dim dis_r As Integer
-        Dim dis_g As Integer
-        Dim dis_b As Integer
+        Dim dis_gray As Integer
         Dim r1 As Integer
         Dim g1 As Integer
         Dim b1 As Integer
@@ -154,11 +152,11 @@ Module DetectMoving
         g2 = ((x2 And &HFF00) >> 8)
         b2 = ((x2 And &HFF))
         gray2 = Int((r2 * 77 + g2 * 151 + b2 * 28) >> 8)
-        dis_r = gray2 - gray1
+        dis_gray = gray2 - gray1
         ' sqrt(3 * d * d) = d * 1.732 puts a grey difference on the same scale as the RGB
         ' distance. For example, a grey step of 255 gives 441.67, which rounds to 442, just like a
         ' full white-to-black colour change. A step of 10 gives 17.
-        dis = System.Math.Sqrt(3 * dis_r * dis_r)
+        dis = System.Math.Sqrt(3 * dis_gray * dis_gray)
         Return dis
     End Function
 
@@ -256,7 +254,6 @@ Module DetectMoving
         '--比較項目--
         c_val = condition.check_value
         Dim c_res(c_val.GetUpperBound(0)) As Integer
-        Dim c_pct As Decimal = 1
         '----------
         Dim my_area As Rectangle = condition_area(condition, width, height)
         ' c_val is the same array object as condition.check_value, so this also overwrites
@@ -270,7 +267,7 @@ Module DetectMoving
         Dim r_precision As Integer
         Dim r As Integer
         Dim c As Integer
-        Dim old_c As Integer
+        Dim row_start As Integer
         Dim idx As Integer
         Dim distance As Integer
         Dim j As Integer
@@ -281,11 +278,11 @@ Module DetectMoving
         c = r_precision
         '高速化のためサブルーチン中では変数をインスタンスを使わないようにする
         For j = my_area.Y To (my_area.Y + my_area.Height - 1)
-            old_c = width * j
+            row_start = width * j
             For i = my_area.X To (my_area.X + my_area.Width - 1)
                 ' xx1 and xx2 are full-frame arrays indexed as row * width + column. Only points
                 ' inside my_area are visited.
-                idx = old_c + i
+                idx = row_start + i
                 ' precision is the percentage of points that get compared. Each run of precision
                 ' points is compared and the next 100 - precision are skipped. For example,
                 ' precision 60 compares 60 points, skips 40, then repeats. At 100 or above, every
@@ -364,7 +361,6 @@ Module DetectMoving
         '--比較項目--
         c_val = condition.check_value
         Dim c_res(c_val.GetUpperBound(0)) As Integer
-        Dim c_pct As Decimal = 1
         '----------
         c_val(0) = condition.level
         For i = 0 To c_res.GetUpperBound(0)

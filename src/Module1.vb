@@ -105,8 +105,6 @@ Module Module1
 
         Dim ptr As System.IntPtr = bmpdata.Scan0
 
-        Dim stride As Integer = bmpdata.Stride
-        Dim channel As Integer = CInt(CDbl(stride) / bmpdata.Width)
 
         ' コピー
         System.Runtime.InteropServices.Marshal.Copy(ptr, arr, 0, width * height)
@@ -145,12 +143,6 @@ Module Module1
     Public Sub func_mozaic_arr32(ByRef arr() As Int32, _
         ByVal width As Integer, ByVal height As Integer, _
         ByVal step_x As Integer, ByVal step_y As Integer)
-        Dim orig_x1 As Integer
-        Dim orig_y1 As Integer
-        Dim arr_y As Integer
-        Dim arr_x As Integer
-        Dim offsetX As Integer
-        Dim offsetY As Integer
         Dim startY As Integer
         Dim startX As Integer
         Dim rect_width As Integer
@@ -162,28 +154,22 @@ Module Module1
         Dim avgColor As Integer
         Dim org_x1 As Integer
         Dim org_y1 As Integer
-        Dim color_array As Integer
+        Dim pixel As Integer
         Dim count_x As Integer
         Dim count_y As Integer
 
-        orig_x1 = 0
-        orig_y1 = 0
-        arr_y = height - 1
-        arr_x = 0
-        offsetX = step_x
-        offsetY = step_y
-        For org_y1 = orig_y1 To arr_y Step offsetY
+        For org_y1 = 0 To height - 1 Step step_y
             If org_y1 + step_y > height Then
-                rect_height = CInt(height - org_y1)
+                rect_height = height - org_y1
             Else
                 rect_height = step_y
             End If
-            For org_x1 = arr_x To width - 1 Step offsetX
+            For org_x1 = 0 To width - 1 Step step_x
                 avgR = 0
                 avgG = 0
                 avgB = 0
                 If org_x1 + step_x > width Then
-                    rect_width = CInt(width - org_x1)
+                    rect_width = width - org_x1
                 Else
                     rect_width = step_x
                 End If
@@ -193,10 +179,10 @@ Module Module1
                     startY = width * (org_y1 + count_y)
                     For count_x = 0 To rect_width - 1
                         startX = startY + (org_x1 + count_x)
-                        color_array = arr(startX)
-                        avgR += (color_array >> 16) And &HFF
-                        avgG += (color_array >> 8) And &HFF
-                        avgB += (color_array) And &HFF
+                        pixel = arr(startX)
+                        avgR += (pixel >> 16) And &HFF
+                        avgG += (pixel >> 8) And &HFF
+                        avgB += (pixel) And &HFF
                     Next count_x
                 Next count_y
                 ' CInt rounds halves to even, so an average of 2.5 becomes 2.
@@ -254,7 +240,7 @@ Module Module1
         Dim avgR As Integer
         Dim avgG As Integer
         Dim avgB As Integer
-        Dim srcR As Integer
+        Dim pixel As Integer
         Dim m As Integer
         Dim n As Integer
 
@@ -284,10 +270,10 @@ Module Module1
                         If y > height - 1 Then
                             y = height - 1
                         End If
-                        srcR = src(y * width + x)
-                        avgR = avgR + (CInt(srcR And &HFF0000) >> 16)
-                        avgG = avgG + (CInt(srcR And &HFF00) >> 8)
-                        avgB = avgB + (CInt(srcR And &HFF))
+                        pixel = src(y * width + x)
+                        avgR = avgR + ((pixel And &HFF0000) >> 16)
+                        avgG = avgG + ((pixel And &HFF00) >> 8)
+                        avgB = avgB + (pixel And &HFF)
                         arraySize = arraySize + 1 ' 平均を求めるピクセル数
                     Next n
                 Next m
@@ -332,17 +318,14 @@ Module Module1
 
         Dim srcX() As Int32 = arr.Clone()
         Dim srcY() As Int32 = arr.Clone()
-        Dim xx As Integer
+        Dim pos As Integer
         Dim row As Integer
         Dim col As Integer
         Dim i As Integer
         Dim j As Integer
-        Dim avgR As Integer
-        Dim avgG As Integer
-        Dim avgB As Integer
         Dim val_rx As Integer
         Dim val_ry As Integer
-        Dim avgRy As Integer
+        Dim edge_avg As Integer
 
 
         ' The two responses are averaged, so which copy gets which kernel does not change the
@@ -351,23 +334,20 @@ Module Module1
         func_filter_arr32(srcY, width, height, MASK_PATTERN.edge_x)
         For i = 0 To height - 1
             For j = 0 To width - 1
-                avgR = 0
-                avgG = 0
-                avgB = 0
 
                 For row = -1 To 1
                     For col = -1 To 1
-                        xx = i * width + j
-                        val_rx = srcX(xx)
-                        val_ry = srcY(xx)
-                        avgRy = ((val_rx And &HFF) + (val_ry And &HFF)) >> 1
-                        If avgRy > &HFF Then
-                            avgRy = &HFF
+                        pos = i * width + j
+                        val_rx = srcX(pos)
+                        val_ry = srcY(pos)
+                        edge_avg = ((val_rx And &HFF) + (val_ry And &HFF)) >> 1
+                        If edge_avg > &HFF Then
+                            edge_avg = &HFF
                         End If
-                        If avgRy < &H0 Then
-                            avgRy = &H0
+                        If edge_avg < &H0 Then
+                            edge_avg = &H0
                         End If
-                        arr(xx) = &HFF000000 Or (avgRy << 16) Or (avgRy << 8) Or avgRy
+                        arr(pos) = &HFF000000 Or (edge_avg << 16) Or (edge_avg << 8) Or edge_avg
                     Next col
                 Next row
 
@@ -395,7 +375,7 @@ Module Module1
         Dim avgR As Integer
         Dim avgG As Integer
         Dim avgB As Integer
-        Dim srcR As Integer
+        Dim pixel As Integer
         Dim cur_index As Integer
         Dim row As Integer
         Dim col As Integer
@@ -431,10 +411,10 @@ Module Module1
                         If pos_y > height - 1 Then
                             pos_y = height - 1
                         End If
-                        srcR = src(pos_y * width + pos_x)
-                        avgR = avgR + (mask(cur_index) * CInt((srcR And &HFF0000) >> 16))
-                        avgG = avgG + (mask(cur_index) * CInt((srcR And &HFF00) >> 8))
-                        avgB = avgB + (mask(cur_index) * CInt(srcR And &HFF))
+                        pixel = src(pos_y * width + pos_x)
+                        avgR = avgR + (mask(cur_index) * ((pixel And &HFF0000) >> 16))
+                        avgG = avgG + (mask(cur_index) * ((pixel And &HFF00) >> 8))
+                        avgB = avgB + (mask(cur_index) * (pixel And &HFF))
                         cur_index = cur_index + 1
                     Next col
                 Next row
@@ -480,7 +460,7 @@ Module Module1
         Dim medR() As Int32
         Dim medG() As Int32
         Dim medB() As Int32
-        Dim col_array As Integer
+        Dim pixel As Integer
         Dim cur_index As Integer
         Dim i As Integer
         Dim row As Integer
@@ -516,10 +496,10 @@ Module Module1
                         If pos_y < 0 Then pos_y = 0
                         If pos_x > width - 1 Then pos_x = width - 1
                         If pos_y > height - 1 Then pos_y = height - 1
-                        col_array = src(pos_y * width + pos_x)
-                        medR(cur_index) = (col_array And &HFF0000) >> 16
-                        medG(cur_index) = (col_array And &HFF00) >> 8
-                        medB(cur_index) = (col_array And &HFF)
+                        pixel = src(pos_y * width + pos_x)
+                        medR(cur_index) = (pixel And &HFF0000) >> 16
+                        medG(cur_index) = (pixel And &HFF00) >> 8
+                        medB(cur_index) = (pixel And &HFF)
                         cur_index = cur_index + 1
                     Next col
                 Next row
@@ -713,11 +693,11 @@ Module Module1
         Dim dst_width As Integer = bmp2.Width
         Dim dst_height As Integer = bmp2.Height
         Dim graph As Graphics
-        Dim display_count As Integer = 0
+        Dim compare_count As Integer = 0
         Dim compare_result As Integer
-        Dim min_pos As Integer = Integer.MaxValue
-        Dim min2_pos As Integer = Integer.MaxValue
-        Dim min3_pos As Integer = Integer.MaxValue
+        Dim min_cost As Integer = Integer.MaxValue
+        Dim min2_cost As Integer = Integer.MaxValue
+        Dim min3_cost As Integer = Integer.MaxValue
         Dim min_vx As Integer = -1
         Dim min_vy As Integer = -1
         Dim min2_vx As Integer = -1
@@ -735,10 +715,10 @@ Module Module1
         Dim dst_channel1 As Integer
         Dim srcoffsetX1 As Integer
         Dim dstoffsetX1 As Integer
-        Dim compare_result12 As Int64
-        Dim compare_result22 As Int64
-        Dim compare_result4 As Integer
-        Dim compare_result5 As Integer
+        Dim src_pixels64 As Int64
+        Dim dst_pixels64 As Int64
+        Dim src_pixel As Integer
+        Dim dst_pixel As Integer
         Dim srcarr() As Int32
         Dim dstarr() As Int32
         Dim src_bmpdata1 As Imaging.BitmapData
@@ -811,26 +791,26 @@ Module Module1
                             For row = 0 To dst_height - 1
                                 src_pos = src_stride1 * (r + row)
                                 dst_pos = dst_stride1 * row
-                                srcoffsetX1 = src_pos + (c + 0) * src_channel1
-                                dstoffsetX1 = dst_pos + 0
+                                srcoffsetX1 = src_pos + c * src_channel1
+                                dstoffsetX1 = dst_pos
                                 ' This path reads two adjacent pixels per ReadInt64. It is taken
                                 ' only when the template width is even, so the last read of a row
                                 ' stays inside the row.
                                 If flag_64bits And dst_width Mod 2 = 0 Then
                                     For col = 0 To dst_width - 1 Step 2
-                                        display_count = display_count + 1
-                                        compare_result12 = Marshal.ReadInt64(src_ptr1, srcoffsetX1)
-                                        compare_result22 = Marshal.ReadInt64(dst_ptr1, dstoffsetX1)
-                                        compare_result += get_distance_r64(compare_result12, compare_result22)
+                                        compare_count = compare_count + 1
+                                        src_pixels64 = Marshal.ReadInt64(src_ptr1, srcoffsetX1)
+                                        dst_pixels64 = Marshal.ReadInt64(dst_ptr1, dstoffsetX1)
+                                        compare_result += get_distance_r64(src_pixels64, dst_pixels64)
                                         srcoffsetX1 = srcoffsetX1 + src_channel1 * 2
                                         dstoffsetX1 = dstoffsetX1 + dst_channel1 * 2
                                     Next col
                                 Else
                                     For col = 0 To dst_width - 1
-                                        display_count = display_count + 1
-                                        compare_result4 = Marshal.ReadInt32(src_ptr1, srcoffsetX1)
-                                        compare_result5 = Marshal.ReadInt32(dst_ptr1, dstoffsetX1)
-                                        compare_result += get_distance_r32(compare_result4, compare_result5)
+                                        compare_count = compare_count + 1
+                                        src_pixel = Marshal.ReadInt32(src_ptr1, srcoffsetX1)
+                                        dst_pixel = Marshal.ReadInt32(dst_ptr1, dstoffsetX1)
+                                        compare_result += get_distance_r32(src_pixel, dst_pixel)
                                         srcoffsetX1 = srcoffsetX1 + src_channel1
                                         dstoffsetX1 = dstoffsetX1 + dst_channel1
                                     Next col
@@ -839,30 +819,30 @@ Module Module1
                                 ' cannot become the best, so the remaining rows are skipped. A
                                 ' position pruned here is never recorded as second or third best
                                 ' either, even if its full sum would have qualified.
-                                If compare_result > min_pos Then
+                                If compare_result > min_cost Then
                                     Exit For
                                 End If
                             Next row
                             ' Strict comparisons keep the earliest position in row-major scan
                             ' order when costs tie. Each new best moves the old best and the old
                             ' second down one place.
-                            If compare_result < min_pos Then
-                                min3_pos = min2_pos
+                            If compare_result < min_cost Then
+                                min3_cost = min2_cost
                                 min3_vx = min2_vx
                                 min3_vy = min2_vy
-                                min2_pos = min_pos
+                                min2_cost = min_cost
                                 min2_vx = min_vx
                                 min2_vy = min_vy
-                                min_pos = compare_result
+                                min_cost = compare_result
                                 min_vx = c
                                 min_vy = r
-                            ElseIf compare_result < min2_pos Then
-                                min2_pos = compare_result
+                            ElseIf compare_result < min2_cost Then
+                                min2_cost = compare_result
                                 min2_vx = c
                                 min2_vy = r
 
-                            ElseIf compare_result < min3_pos Then
-                                min3_pos = compare_result
+                            ElseIf compare_result < min3_cost Then
+                                min3_cost = compare_result
                                 min3_vx = c
                                 min3_vy = r
                             End If
@@ -914,32 +894,32 @@ Module Module1
                                 rowoffset = width1 * (r + row)
                                 rowoffset_dst = dst_width * row
                                 For col = 0 To dst_width - 1
-                                    display_count = display_count + 1
+                                    compare_count = compare_count + 1
                                     src_pos = rowoffset + (c + col)
                                     dst_pos = rowoffset_dst + col
                                     compare_result += get_distance_r32(srcarr(src_pos), dstarr(dst_pos))
                                 Next col
-                                If compare_result > min_pos Then
+                                If compare_result > min_cost Then
                                     Exit For
                                 End If
                             Next row
-                            If compare_result < min_pos Then
-                                min3_pos = min2_pos
+                            If compare_result < min_cost Then
+                                min3_cost = min2_cost
                                 min3_vx = min2_vx
                                 min3_vy = min2_vy
-                                min2_pos = min_pos
+                                min2_cost = min_cost
                                 min2_vx = min_vx
                                 min2_vy = min_vy
-                                min_pos = compare_result
+                                min_cost = compare_result
                                 min_vx = c
                                 min_vy = r
-                            ElseIf compare_result < min2_pos Then
-                                min2_pos = compare_result
+                            ElseIf compare_result < min2_cost Then
+                                min2_cost = compare_result
                                 min2_vx = c
                                 min2_vy = r
 
-                            ElseIf compare_result < min3_pos Then
-                                min3_pos = compare_result
+                            ElseIf compare_result < min3_cost Then
+                                min3_cost = compare_result
                                 min3_vx = c
                                 min3_vy = r
                             End If
@@ -953,7 +933,7 @@ Module Module1
 
         Dim end_ms As Integer = System.Environment.TickCount
 
-        Console.Write("{0}回,{1}ミリ秒", display_count, end_ms - start_ms)
+        Console.Write("{0}回,{1}ミリ秒", compare_count, end_ms - start_ms)
         Console.Write("min_vx:{0},min_vy:{1}" & vbCrLf, min_vx, min_vy)
 
 
@@ -984,7 +964,7 @@ Module Module1
     ''' comparisons made.
     ''' </summary>
     Public Function func_optical_flow_arr(ByVal arr1() As Int32, ByVal arr2() As Int32, ByRef arr3() As Int32, ByVal width As Integer, ByVal height As Integer, ByVal block_size As Integer, ByVal block_range As Integer, ByVal pixcel As Boolean) As Integer
-        Dim distance As Integer
+        Dim compare_count As Integer
         Dim col As Integer
         Dim col_end As Integer
         Dim row As Integer
@@ -1002,11 +982,11 @@ Module Module1
         Dim nowpos As Integer
         Dim nextpos As Integer
         Dim col_color As System.Drawing.Color
-        Dim msg2 As String
+        Dim msg As String
 
         col_end = width - 1
         row_end = height - 1
-        distance = 0
+        compare_count = 0
 
         For row = 0 To row_end Step block_size
             For col = 0 To col_end Step block_size
@@ -1038,7 +1018,7 @@ Module Module1
                                             pixcel_distance = get_distance_r255(arr1(nowpos), arr2(nextpos))
                                         End If
                                         tmp_distance = tmp_distance + pixcel_distance
-                                        distance = distance + 1
+                                        compare_count = compare_count + 1
                                     End If
                                 Next col_offset
                                 '同一座標で距離が閾値を超えた場合
@@ -1062,8 +1042,8 @@ Module Module1
                 ' left, blue a shift to the right, and yellow a purely vertical shift.
                 If min_vx <> 0 OrElse min_vy <> 0 Then
                     If False And row Mod 100 = 0 Then
-                        msg2 = String.Format("y:{0},x:{1},min_vx:{2},min_vy:{3}", row, col, min_vx, min_vy)
-                        Console.WriteLine(msg2)
+                        msg = String.Format("y:{0},x:{1},min_vx:{2},min_vy:{3}", row, col, min_vx, min_vy)
+                        Console.WriteLine(msg)
                     End If
                     If min_vx < 0 Then
                         col_color = System.Drawing.Color.Red
@@ -1081,7 +1061,7 @@ Module Module1
                 End If
             Next col
         Next row
-        Return distance
+        Return compare_count
     End Function
 
     ''' <summary>
@@ -1099,14 +1079,14 @@ Module Module1
         Dim img As Bitmap = New Bitmap(bmp1)
         Dim height As Integer = bmp1.Height
         Dim width As Integer = bmp1.Width
-        Dim dis As Integer
+        Dim compare_count As Integer
 
         arr1 = get_bmp2int32(bmp1)
         arr2 = get_bmp2int32(bmp2)
         arr3 = get_bmp2int32(img)
 
-        dis = func_optical_flow_arr(arr1, arr2, arr3, width, height, block_size, block_range, pixcel)
-        msg = "処理回数:" & dis
+        compare_count = func_optical_flow_arr(arr1, arr2, arr3, width, height, block_size, block_range, pixcel)
+        msg = "処理回数:" & compare_count
         copy_arr2bmp(img, arr3)
 
         Return img
@@ -1195,11 +1175,11 @@ Module Module1
 
         condition(no).layer_index = -1
         ' Entries that share a layer_index may come out in either order (layer_order).
-        Dim gometsu() As Integer = layer_order(condition)
+        Dim order() As Integer = layer_order(condition)
         Dim i As Integer
         Dim index As Integer
-        For index = 0 To gometsu.GetUpperBound(0)
-            i = gometsu(index)
+        For index = 0 To order.GetUpperBound(0)
+            i = order(index)
             condition(i).layer_index = index
         Next index
 
@@ -1338,7 +1318,7 @@ Module Module1
         Dim tmp_row As Integer
         Dim tmp_col As Integer
         Dim last_color As Integer
-        Dim gray_value As Integer
+        Dim pixel As Integer
         Dim i As Integer
         Dim j As Integer
 
@@ -1375,12 +1355,12 @@ Module Module1
                         y_stride = width * tmp_row
                         For tmp_col = j To max_x - 1
                             x = y_stride + tmp_col
-                            gray_value = arr(x)
+                            pixel = arr(x)
                             ' Red moves halfway toward 255, and green and blue are halved.
                             ' Example: (100, 100, 100) becomes (178, 50, 50).
-                            last_color = ((CInt(((gray_value >> 16) And &HFF) * 0.5 + 127.5) And &HFF) << 16) _
-                                         Or ((CInt(((gray_value >> 8) And &HFF) * 0.5) And &HFF) << 8) _
-                                         Or CInt((gray_value And &HFF) * 0.5) And &HFF
+                            last_color = ((CInt(((pixel >> 16) And &HFF) * 0.5 + 127.5) And &HFF) << 16) _
+                                         Or ((CInt(((pixel >> 8) And &HFF) * 0.5) And &HFF) << 8) _
+                                         Or CInt((pixel And &HFF) * 0.5) And &HFF
 
                             arr(x) = last_color
 
@@ -1704,8 +1684,7 @@ Module Module1
     Public Function get_thumbnail_image2(ByVal bmp As System.Drawing.Bitmap, ByVal thumb_width As Integer, ByVal thumb_height As Integer, Optional ByVal rotate As Boolean = False) As Bitmap
         Dim bmp2 As Bitmap
         If rotate Then
-            Dim rfip As RotateFlipType = RotateFlipType.Rotate90FlipNone
-            bmp.RotateFlip(rfip)
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         End If
         bmp2 = New Bitmap(thumb_width, thumb_height)
         Using g As Graphics = Graphics.FromImage(bmp2)

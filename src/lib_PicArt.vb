@@ -29,8 +29,8 @@ Module lib_PicArt
     Public Sub compose_PicArtThumb(ByRef snap_bmp As Bitmap, _
                                 ByVal picart_thumb() As Bitmap, _
                                 ByVal picart_color As Byte(), _
-                                ByVal picart_campus_width As Integer, _
-                                ByVal picart_campus_height As Integer, _
+                                ByVal picart_canvas_width As Integer, _
+                                ByVal picart_canvas_height As Integer, _
                                 ByVal picart_thumb_width As Integer, _
                                 ByVal picart_thumb_height As Integer, _
                                 ByVal line_thick As Integer, _
@@ -42,8 +42,8 @@ Module lib_PicArt
 
         ' "/" gives a Double that is rounded on assignment. For example, 100 / 30 = 3.33 gives 3
         ' cells.
-        Dim picart_x_axis As Integer = picart_campus_width / picart_thumb_width
-        Dim picart_y_axis As Integer = picart_campus_height / picart_thumb_height
+        Dim picart_x_axis As Integer = picart_canvas_width / picart_thumb_width
+        Dim picart_y_axis As Integer = picart_canvas_height / picart_thumb_height
 
         Dim snap_bg As Bitmap = New Bitmap(picart_x_axis, picart_y_axis)
         Using g As Graphics = Graphics.FromImage(snap_bg)
@@ -53,11 +53,11 @@ Module lib_PicArt
             g.DrawImage(snap_bmp, 0, 0, picart_x_axis, picart_y_axis)
         End Using
 
-        Dim lump As New Rectangle(0, 0, picart_x_axis, picart_y_axis)
-        Dim bmp As BitmapData = snap_bg.LockBits(lump, ImageLockMode.ReadWrite, snap_bg.PixelFormat)
-        Dim p As IntPtr = bmp.Scan0
+        Dim rect As New Rectangle(0, 0, picart_x_axis, picart_y_axis)
+        Dim bmp_data As BitmapData = snap_bg.LockBits(rect, ImageLockMode.ReadWrite, snap_bg.PixelFormat)
+        Dim p As IntPtr = bmp_data.Scan0
         ' Bytes per pixel. A new Bitmap is 32bpp ARGB, so 400-byte stride / 100 px = 4.
-        Dim stride_to_pixel_rate As Integer = bmp.Stride / bmp.Width
+        Dim stride_to_pixel_rate As Integer = bmp_data.Stride / bmp_data.Width
         Dim cnt As Integer = picart_x_axis * picart_y_axis * stride_to_pixel_rate
         Dim pix(0 To cnt - 1) As Byte
         Dim snap_color(0 To picart_x_axis * picart_y_axis - 1) As Byte
@@ -70,21 +70,21 @@ Module lib_PicArt
             snap_color(dst_position) = pix(count)
             dst_position += 1
         Next
-        snap_bg.UnlockBits(bmp)
+        snap_bg.UnlockBits(bmp_data)
         snap_bg.Dispose()
 
-        Dim bg_twide As Integer = 0
-        Dim bg_thigh As Integer = 0
+        Dim bg_lines_width As Integer = 0
+        Dim bg_lines_height As Integer = 0
         If line_thick > 0 Then
             ' One line before each cell plus a closing line. For example, 10 cells at thickness 2
             ' add 22 px.
-            bg_twide = picart_x_axis * line_thick + line_thick
-            bg_thigh = picart_y_axis * line_thick + line_thick
+            bg_lines_width = picart_x_axis * line_thick + line_thick
+            bg_lines_height = picart_y_axis * line_thick + line_thick
         Else
             ' Negative thickness counts as none, so cell offsets stay non-negative.
             line_thick = 0
         End If
-        Dim bg As Bitmap = New Bitmap(picart_campus_width + bg_twide, picart_campus_height + bg_thigh)
+        Dim bg As Bitmap = New Bitmap(picart_canvas_width + bg_lines_width, picart_canvas_height + bg_lines_height)
         Dim g2 As Graphics = Graphics.FromImage(bg)
         g2.Clear(line_color)
         For py As Integer = 0 To picart_y_axis - 1

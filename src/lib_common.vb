@@ -92,10 +92,10 @@ Module lib_common
                     ret = True
                     Dim AppName As String = flist(0)
                     Dim KeyName As String = flist(1)
-                    Dim key_name As String = flist(2)
+                    Dim value_type As String = flist(2)
                     Try
                         Dim val
-                        If (key_name = "bool") Then
+                        If (value_type = "bool") Then
                             If (ht(key)) Then
                                 val = 1
                             Else
@@ -145,11 +145,9 @@ Module lib_common
         Dim AppName As String
 
         Dim KeyName As String
-        Dim key_name As String
+        Dim value_type As String
         Dim value As Object
         Dim flist() As String
-
-        Dim cnt As Integer = 0
 
         If (key Is Nothing) Then Return False
         If (key.Length <= 0) Then Return False
@@ -169,19 +167,19 @@ Module lib_common
 
                 AppName = flist(0)
                 KeyName = flist(1)
-                key_name = flist(2)
+                value_type = flist(2)
                 value = Nothing
 
-                If (key_name = "int") Then
+                If (value_type = "int") Then
                     Dim v As Integer = 0
                     If (ht.Contains(key(i))) Then v = ht(key(i))
                     value = GetPrivateProfileInt(AppName, KeyName, v, fname)
-                ElseIf (key_name = "str") Then
+                ElseIf (value_type = "str") Then
                     Dim v As String = ""
                     If (ht.Contains(key(i))) Then v = ht(key(i))
                     r = GetPrivateProfileString(AppName, KeyName, v, vbuf, vbuf.Capacity, fname)
                     value = vbuf.ToString()
-                ElseIf (key_name = "bool") Then
+                ElseIf (value_type = "bool") Then
                     Dim v As Integer = 0
                     If (ht.Contains(key(i))) Then
                         If (ht(key(i))) Then
@@ -218,22 +216,22 @@ Module lib_common
     Public Function AuthenticateCRAM_MD5(ByVal challenge As String, ByVal user As String, ByVal pass As String) As String
         Dim hmacMd5 As New System.Security.Cryptography.HMACMD5(System.Text.Encoding.ASCII.GetBytes(pass))
 
-        Dim pre_hash As String = ""
+        Dim response As String = ""
         Try
 
             Dim challenge_bytes() As Byte = System.Convert.FromBase64String(challenge)
             Dim hash As Byte() = hmacMd5.ComputeHash(challenge_bytes)
 
-            Dim key As String = ""
+            Dim digest_hex As String = ""
             For Each b As Byte In hash
-                key = key + b.ToString("x02")
+                digest_hex = digest_hex + b.ToString("x02")
             Next
 
-            pre_hash = System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(String.Format("{0} {1}", user, key)))
+            response = System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(String.Format("{0} {1}", user, digest_hex)))
         Catch ex As Exception
 
         End Try
-        Return pre_hash
+        Return response
     End Function
     Public Function get_fname_from_path(ByVal path As String, ByVal pattern As String, ByVal flag As Boolean) As String()
         If Not Directory.Exists(path) Then Return (Nothing)
@@ -259,21 +257,21 @@ Module lib_common
         End If
         If (flag) Then
             ' recursive mode
-            Dim fname2 As String
-            Dim files2() As String
+            Dim sub_dir As String
+            Dim sub_files() As String
             Dim st As Integer
-            For Each fname2 In System.IO.Directory.GetDirectories(path)
-                files2 = get_fname_from_path(fname2, pattern, flag)
+            For Each sub_dir In System.IO.Directory.GetDirectories(path)
+                sub_files = get_fname_from_path(sub_dir, pattern, flag)
 
-                If (Not files2 Is Nothing) Then
-                    If (files2.Length > 0) Then
+                If (Not sub_files Is Nothing) Then
+                    If (sub_files.Length > 0) Then
                         If (files Is Nothing) Then
                             st = 0
                         Else
                             st = files.Length
                         End If
-                        ReDim Preserve files(st - 1 + files2.Length)
-                        Array.Copy(files2, 0, files, st, files2.Length)
+                        ReDim Preserve files(st - 1 + sub_files.Length)
+                        Array.Copy(sub_files, 0, files, st, sub_files.Length)
                     End If
                 End If
             Next
