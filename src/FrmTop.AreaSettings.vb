@@ -447,7 +447,7 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         ' as long as the combo list.
         ReDim Preserve move_condition(iLayer)
         move_condition(iLayer) = detect_cond_new
-        ComboBox6.Items.Add(CObj(iLayer))
+        ComboBox6.Items.Add(iLayer)
         ComboBox6.SelectedIndex = iLayer
         set_new_layer_index(move_condition, iLayer)
     End Sub
@@ -610,31 +610,31 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         Dim img_src As Bitmap
         Dim img_dst As Bitmap
         Dim img_result As Bitmap
-        Dim skate_image As String
-        Dim street_image As String
+        Dim src_image As String
+        Dim dst_image As String
         Dim folder As String
 
         folder = TextBox45.Text
         If CheckBox106.Checked Then
             folder = Path.Combine(folder, "street")
-            skate_image = Path.Combine(folder, "street001.png")
-            street_image = Path.Combine(folder, "street004.png")
+            src_image = Path.Combine(folder, "street001.png")
+            dst_image = Path.Combine(folder, "street004.png")
         Else
             folder = Path.Combine(folder, "skate")
-            skate_image = Path.Combine(folder, "skate027.png")
-            street_image = Path.Combine(folder, "skate028.png")
+            src_image = Path.Combine(folder, "skate027.png")
+            dst_image = Path.Combine(folder, "skate028.png")
         End If
         ' The test runs only when both samples exist. Otherwise the button is simply re-enabled.
-        If Not (File.Exists(skate_image) And File.Exists(street_image)) Then
+        If Not (File.Exists(src_image) And File.Exists(dst_image)) Then
             Button88.Enabled = True
             Exit Sub
         End If
 
-        img_src = CType(New Bitmap(skate_image), Bitmap)
-        img_dst = CType(New Bitmap(street_image), Bitmap)
+        img_src = New Bitmap(src_image)
+        img_dst = New Bitmap(dst_image)
 
-        Dim str As String
-        str = ""
+        Dim msg As String
+        msg = ""
         Dim interleaved As Boolean
         Dim resulting_image As String
         ' The timer measures only get_optical_flow. The sample images are loaded before it starts.
@@ -646,11 +646,11 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
         cell_size = CInt(NumericUpDown45.Value)
         interleaved = CheckBox105.Checked
 
-        img_result = get_optical_flow(img_src, img_dst, str, window_size, cell_size, interleaved)
+        img_result = get_optical_flow(img_src, img_dst, msg, window_size, cell_size, interleaved)
         timer.Stop()
-        str = str & vbNewLine & CStr(timer.ElapsedMilliseconds) & "ミリ秒"
+        msg = msg & vbNewLine & CStr(timer.ElapsedMilliseconds) & "ミリ秒"
 
-        disp_TextBox47(str)
+        disp_TextBox47(msg)
         resulting_image = Path.Combine(folder, "result.png")
         ' Any earlier result.png is deleted before saving. Process.Start then opens the file with
         ' its associated program, and a failure there is ignored.
@@ -693,7 +693,7 @@ ByVal e As System.EventArgs) Handles CheckBox88.CheckedChanged
             End If
             Dim img_src As Bitmap
 
-            img_src = CType(New Bitmap(street_image), Bitmap)
+            img_src = New Bitmap(street_image)
 
             Call get_mozaic_arr(img_src, CInt(NumericUpDown37.Value), _
                 CInt(NumericUpDown41.Value), True)

@@ -353,7 +353,7 @@ Partial Public Class FrmTop
         btn = sender
         Dim ccl As Color = Drawing.Color.Black
         Dim tmp_label As Label = Nothing
-        Dim idx As Integer
+        Dim argb As Integer
         Select Case btn.Name
             Case "Button14"
                 tmp_label = Label22
@@ -364,8 +364,8 @@ Partial Public Class FrmTop
         End Select
         If tmp_label Is Nothing Then
         Else
-            If Integer.TryParse(tmp_label.Text, idx) Then
-                ccl = Color.FromArgb(idx)
+            If Integer.TryParse(tmp_label.Text, argb) Then
+                ccl = Color.FromArgb(argb)
             End If
         End If
         ColorDialog1.Color = ccl
@@ -478,28 +478,28 @@ Partial Public Class FrmTop
             detect_frame = NumericUpDown14.Value
             If CameraRunning Then
                 MovingXX.Clear()
-                Dim k As String = ""
-                Dim h As String = ""
-                alert_detect_result(False, "", Nothing, k, h, True)
-                Dim il As Integer
+                Dim kind As String = ""
+                Dim saved_file As String = ""
+                alert_detect_result(False, "", Nothing, kind, saved_file, True)
+                Dim delay_sec As Integer
                 ' CheckBox77 sets the start delay to zero; otherwise the delay comes from
                 ' get_detect_moving_delay, in seconds.
-                il = get_detect_moving_delay()
+                delay_sec = get_detect_moving_delay()
                 If CheckBox77.Checked Then
-                    il = 0
+                    delay_sec = 0
                 End If
-                detect_start_date = Now.AddSeconds(il)
+                detect_start_date = Now.AddSeconds(delay_sec)
                 detect_start_flag = False
-                If il > 0 Then
-                    write_log(il & "秒後に動き検出を開始します")
+                If delay_sec > 0 Then
+                    write_log(delay_sec & "秒後に動き検出を開始します")
                 Else
                     write_log("動き検出を開始します")
                 End If
             End If
         Else
-            Dim k As String = ""
-            Dim h As String = ""
-            alert_detect_result(False, "", Nothing, k, h, True)
+            Dim kind As String = ""
+            Dim saved_file As String = ""
+            alert_detect_result(False, "", Nothing, kind, saved_file, True)
             set_motion_detect_led(get_moving_color(False))
             If CameraRunning Then
                 Dim c As CheckBox
@@ -594,9 +594,9 @@ Partial Public Class FrmTop
         Else
             frmMovingResult.set_result(t, 1)
         End If
-        Dim k As String = ""
-        Dim h As String = ""
-        alert_detect_result(flag, t.ToString("yyyyMMddHHmmssfff"), current_frame.bmp, k, h, False)
+        Dim kind As String = ""
+        Dim saved_file As String = ""
+        alert_detect_result(flag, t.ToString("yyyyMMddHHmmssfff"), current_frame.bmp, kind, saved_file, False)
     End Sub
 
     ''' <summary>
@@ -622,12 +622,12 @@ Partial Public Class FrmTop
     ''' stop after NumericUpDown15 minutes and with CheckBox39 resume NumericUpDown17 minutes after
     ''' that); no flag after a detection ends it. A notice sets the LED, logs, saves the picture
     ''' into the TextBox38 folders (CheckBox50), mails (CheckBox133), uploads (CheckBox41) and
-    ''' plays the slot's sound. k returns 開始, 継続中 or 終了 and h the saved picture. reset clears
+    ''' plays the slot's sound. kind returns 開始, 継続中 or 終了 and saved_file the saved picture. reset clears
     ''' the state and stops the sounds.
     ''' </summary>
-    Private Sub alert_detect_result(ByVal flag As Boolean, ByVal fname As String, ByVal bmp As Bitmap, ByRef k As String, ByRef h As String, ByVal reset As Boolean)
-        k = ""
-        h = ""
+    Private Sub alert_detect_result(ByVal flag As Boolean, ByVal fname As String, ByVal bmp As Bitmap, ByRef kind As String, ByRef saved_file As String, ByVal reset As Boolean)
+        kind = ""
+        saved_file = ""
         If reset Then
             detect_moving_flag = False
             detect_notify_stop = False
@@ -679,18 +679,18 @@ Partial Public Class FrmTop
             If detect_animation_rest > 0 And Not bmp Is Nothing Then
                 detect_animation_rest = detect_animation_rest - 1
                 Dim frame As Bitmap = make_snap_image(bmp, t)
-                h = save_detect_picture(frame, get_detect_folder(t), fname)
+                saved_file = save_detect_picture(frame, get_detect_folder(t), fname)
                 frame.Dispose()
             End If
             Exit Sub
         End If
 
         Dim kinds() As String = {"", "開始", "継続中", "終了"}
-        k = kinds(mode)
+        kind = kinds(mode)
         If RadioButton20.Checked Then
-            write_log("動きあり：" & k)
+            write_log("動きあり：" & kind)
         Else
-            write_log("動き無し：" & k)
+            write_log("動き無し：" & kind)
         End If
         set_motion_detect_led(get_moving_color(mode <> 3))
 
@@ -699,18 +699,18 @@ Partial Public Class FrmTop
             ' The picture is stamped and turned as snapshots are.
             bmp = make_snap_image(bmp, t)
             If CheckBox50.Checked Or CheckBox69.Checked Then
-                h = save_detect_picture(bmp, get_detect_folder(t), fname)
+                saved_file = save_detect_picture(bmp, get_detect_folder(t), fname)
             End If
             If CheckBox69.Checked Then
                 detect_animation_rest = NumericUpDown26.Value - 1
             End If
             If CheckBox41.Checked Then
-                Dim up_file As String = h
+                Dim up_file As String = saved_file
                 If up_file = "" Then
                     up_file = save_detect_image(bmp, Path.GetTempPath(), fname, CStr(ComboBox1.SelectedItem), TrackBar1.Value)
                 End If
                 upload_picture(Path.GetDirectoryName(up_file), Path.GetFileName(up_file))
-                If h = "" Then
+                If saved_file = "" Then
                     File.Delete(up_file)
                 End If
             End If
@@ -1009,19 +1009,19 @@ Partial Public Class FrmTop
         ' without notice.
         If File.Exists(lfp) = False Then
             Try
-                Dim l1 As FileStream = File.Create(lfp)
-                l1.Close()
+                Dim fs As FileStream = File.Create(lfp)
+                fs.Close()
             Catch ex As Exception
             End Try
         End If
         If File.Exists(lfp) Then
             Try
-                Dim l2 As StreamWriter = New StreamWriter(lfp, True, Encoding.Default)
-                l2.BaseStream.Seek(0, SeekOrigin.End)
-                l2.Write("{0}", msg)
-                l2.Flush()
-                l2.Close()
-                l2 = Nothing
+                Dim sw As StreamWriter = New StreamWriter(lfp, True, Encoding.Default)
+                sw.BaseStream.Seek(0, SeekOrigin.End)
+                sw.Write("{0}", msg)
+                sw.Flush()
+                sw.Close()
+                sw = Nothing
                 ' The log rotates when the file passes NumericUpDown47 megabytes; for example, 5
                 ' gives 5,242,880 bytes. The backup is deleted first because File.Move throws when
                 ' the target exists, so only one backup generation is kept.
@@ -1032,8 +1032,8 @@ Partial Public Class FrmTop
                         File.Delete(bfp)
                     End If
                     File.Move(lfp, bfp)
-                    Dim l3 As FileStream = File.Create(lfp)
-                    l3.Close()
+                    Dim fs As FileStream = File.Create(lfp)
+                    fs.Close()
                     ' This entry goes through write_log into the freshly created, near-empty file,
                     ' so it cannot set off another rotation.
                     write_log("ログファイルを新規作成しました")
@@ -1074,12 +1074,12 @@ Partial Public Class FrmTop
     End Sub
 
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click, Button19.Click, Button20.Click
-        Dim emails() As String = Nothing
+        Dim attach_files() As String = Nothing
         Dim t_email As String
         Dim btn As Button
         t_email = ""
         btn = sender
-        Dim flg As Boolean = False
+        Dim do_attach As Boolean = False
 
         Dim btns() As String = {"Button18", "Button19", "Button20"}
         Dim tbox() As TextBox = {TextBox9, TextBox10, TextBox11}
@@ -1092,30 +1092,30 @@ Partial Public Class FrmTop
                 If chk(k).Checked = False Then
                     Exit For
                 End If
-                flg = True
+                do_attach = True
                 Exit For
             End If
         Next k
 
         Dim dir_name As String = "C:\tmp\webcamerasnaptest"
-        emails = {dir_name & "\20080804111730530_thumb.jpg"}
-        flg = False
+        attach_files = {dir_name & "\20080804111730530_thumb.jpg"}
+        do_attach = False
         Dim message As String
         message = ""
+        Dim body As String
+
         Dim subject As String
+        subject = TextBox15.Text
 
-        Dim email_to As String
-        email_to = TextBox15.Text
-
-        subject = "テストメール"
+        body = "テストメール"
 
         Dim r As Boolean
 
         If t_email <> "" Then
-            If flg = False Then
-                emails = Nothing
+            If do_attach = False Then
+                attach_files = Nothing
             End If
-            r = send_attach_email(emails, email_to, subject, t_email, message)
+            r = send_attach_email(attach_files, subject, body, t_email, message)
         Else
             message = "電子メールアドレスを指定してください"
         End If
@@ -1133,7 +1133,7 @@ Partial Public Class FrmTop
         Dim to_mail_address() As String
         Dim body As String
         Dim base_subject As String
-        Dim tmp_do_attach() As String
+        Dim attach_files() As String
         ReDim do_enable(2)
         ReDim do_enable_attach(2)
         ReDim do_attach(2)
@@ -1164,12 +1164,12 @@ Partial Public Class FrmTop
                         Dim r As Boolean
                         Dim m As String
                         m = ""
-                        tmp_do_attach = Nothing
+                        attach_files = Nothing
                         If do_attach(ppos) Then
-                            ReDim tmp_do_attach(0)
-                            tmp_do_attach(0) = fname
+                            ReDim attach_files(0)
+                            attach_files(0) = fname
                         End If
-                        r = send_attach_email(tmp_do_attach, base_subject, body, to_mail_address(ppos), m)
+                        r = send_attach_email(attach_files, base_subject, body, to_mail_address(ppos), m)
                         If r = False Then
                             write_log(m)
                         End If
@@ -1190,7 +1190,7 @@ Partial Public Class FrmTop
         Dim body As String
         Dim base_subject As String
         Dim moving_str As String
-        Dim tmp_do_attach() As String
+        Dim attach_files() As String
         ReDim do_enable(2)
         ReDim do_enable_attach(2)
         ReDim do_attach(2)
@@ -1240,11 +1240,11 @@ Partial Public Class FrmTop
                         Dim r As Boolean
                         Dim m As String
                         m = ""
-                        tmp_do_attach = Nothing
+                        attach_files = Nothing
                         If do_attach(ppos) Then
-                            tmp_do_attach = fname
+                            attach_files = fname
                         End If
-                        r = send_attach_email(tmp_do_attach, base_subject, body, to_mail_address(ppos), m)
+                        r = send_attach_email(attach_files, base_subject, body, to_mail_address(ppos), m)
                         If r = False Then
                             write_log(m)
                         End If
@@ -1296,8 +1296,8 @@ Partial Public Class FrmTop
                     Dim r As Boolean
                     Dim m As String
                     m = ""
-                    Dim tmp_do_attach() As String = Nothing
-                    r = send_attach_email(tmp_do_attach, base_subject, body, to_mail_address(ppos), m)
+                    Dim attach_files() As String = Nothing
+                    r = send_attach_email(attach_files, base_subject, body, to_mail_address(ppos), m)
                     If r = False Then
                         write_log(m)
                     End If
@@ -1479,18 +1479,17 @@ Partial Public Class FrmTop
     Public Function send_attach_email(ByVal fname() As String, ByVal subject As String, ByVal body As String, ByVal e_to As String, ByRef message As String) As Boolean
         message = ""
         Dim attachment() As System.Net.Mail.Attachment
-        Dim no_attach As Boolean
         Dim pos_s, pos_e As Integer
         Dim pos_w_s As Integer
-        Dim to_email As String = ""
-        to_email = TextBox20.Text
+        Dim from_email As String = ""
+        from_email = TextBox20.Text
         ' TextBox20 is the sender address; when it is empty, the recipient address is also used as
         ' the sender.
-        If to_email = "" Then
-            to_email = e_to
+        If from_email = "" Then
+            from_email = e_to
         End If
         ' Code page 50220 is ISO-2022-JP; it encodes the header words and the body.
-        Dim encoding_sjis As System.Text.Encoding = System.Text.Encoding.GetEncoding(50220)
+        Dim encoding_jis As System.Text.Encoding = System.Text.Encoding.GetEncoding(50220)
         Dim err_flg As Boolean
         err_flg = False
         Dim err_mes As String
@@ -1505,9 +1504,9 @@ Partial Public Class FrmTop
         org_display_name = org_display_name.Replace("""", "")
 
         Try
-            msg.From = New System.Net.Mail.MailAddress(to_email, lib_common.EncodeMailHeader(org_display_name, encoding_sjis))
-            msg.To.Add(New System.Net.Mail.MailAddress(e_to, lib_common.EncodeMailHeader("", encoding_sjis)))
-            msg.Subject = lib_common.EncodeMailHeader(subject, encoding_sjis)
+            msg.From = New System.Net.Mail.MailAddress(from_email, lib_common.EncodeMailHeader(org_display_name, encoding_jis))
+            msg.To.Add(New System.Net.Mail.MailAddress(e_to, lib_common.EncodeMailHeader("", encoding_jis)))
+            msg.Subject = lib_common.EncodeMailHeader(subject, encoding_jis)
         Catch ex As Exception
             err_flg = True
             err_mes = ex.Message()
@@ -1517,7 +1516,7 @@ Partial Public Class FrmTop
             Return False
         End If
 
-        msg.BodyEncoding = encoding_sjis
+        msg.BodyEncoding = encoding_jis
         msg.Body = body
         Dim do_attach As Boolean
         do_attach = False
@@ -1552,13 +1551,13 @@ Partial Public Class FrmTop
         '接続先およびポートの設定
         Dim sc As System.Net.Mail.SmtpClient
         sc = New System.Net.Mail.SmtpClient()
-        Dim pp As Integer
+        Dim port As Integer
         Try
             ' Val turns non-numeric text into 0, which leaves the port at SmtpClient's default;
             ' only a conversion that throws sets 25.
-            pp = CInt(Val(TextBox21.Text))
-            If 0 < pp And pp < 65536 Then
-                sc.Port = pp
+            port = CInt(Val(TextBox21.Text))
+            If 0 < port And port < 65536 Then
+                sc.Port = port
             End If
         Catch ex As Exception
             sc.Port = 25

@@ -151,14 +151,14 @@ Partial Public Class FrmTop
                     Exit Sub
                 End If
 
-                Dim bmp1 As Drawing.Bitmap
-                bmp1 = draw_picture(source_file)
-                Dim bmp2 As Drawing.Bitmap
-                bmp2 = trans_compose_image(bmp1, compose_capture_width, compose_capture_height)
-                ' bmp1 is disposed right after scaling, so trans_compose_image must return a
+                Dim source_bmp As Drawing.Bitmap
+                source_bmp = draw_picture(source_file)
+                Dim scaled_bmp As Drawing.Bitmap
+                scaled_bmp = trans_compose_image(source_bmp, compose_capture_width, compose_capture_height)
+                ' source_bmp is disposed right after scaling, so trans_compose_image must return a
                 ' bitmap that does not depend on it.
-                bmp1.Dispose()
-                bmp1 = Nothing
+                source_bmp.Dispose()
+                source_bmp = Nothing
 
                 Select Case mode.ToUpper
                     Case "CAPTURE"
@@ -168,13 +168,13 @@ Partial Public Class FrmTop
                             compose_capture_image.Dispose()
                             compose_capture_image = Nothing
                         End If
-                        compose_capture_image = bmp2
+                        compose_capture_image = scaled_bmp
                     Case "NET"
                         If Not compose_net_image Is Nothing Then
                             compose_net_image.Dispose()
                             compose_net_image = Nothing
                         End If
-                        compose_net_image = bmp2
+                        compose_net_image = scaled_bmp
                 End Select
             End If
         End If
@@ -216,7 +216,7 @@ Partial Public Class FrmTop
         CompareSameTimes = CType(NumericUpDown33.Value, Integer)
 
         Dim flag_result As Boolean
-        Dim bool As Boolean = False
+        Dim connected As Boolean = False
 
         If CheckBox10.Checked Then
             Dim camera_name As String = ""
@@ -243,8 +243,8 @@ Partial Public Class FrmTop
             If (camera_name <> "") And (size_str <> "") Then
                 Dim device_name As String
                 device_name = ""
-                bool = connect_device(camera_name, size_str, device_name)
-                If bool = False Then
+                connected = connect_device(camera_name, size_str, device_name)
+                If connected = False Then
 
                     frmMon.mGrp = Nothing
                     frmMon.mSmp = Nothing
@@ -1057,22 +1057,22 @@ Partial Public Class FrmTop
         End If
 
         If sender.GetType().Name = "RadioButton" Then
-            Dim chk As RadioButton
-            chk = CType(sender, RadioButton)
+            Dim radio As RadioButton
+            radio = CType(sender, RadioButton)
 
-            If chk.Name = "RadioButton31" Then
+            If radio.Name = "RadioButton31" Then
                 frmMon.RadioButton31.Checked = RadioButton31.Checked
             End If
 
-            If chk.Name = "RadioButton32" Then
+            If radio.Name = "RadioButton32" Then
                 frmMon.RadioButton32.Checked = RadioButton32.Checked
             End If
 
-            If chk.Name = "RadioButton33" Then
+            If radio.Name = "RadioButton33" Then
                 frmMon.RadioButton33.Checked = RadioButton33.Checked
             End If
 
-            If chk.Name = "RadioButton33" Then
+            If radio.Name = "RadioButton33" Then
                 If RadioButton33.Checked Then
                     ' Checking RadioButton33 also refreshes the monitor with no frame; unchecking
                     ' it only mirrors the state.
@@ -1552,16 +1552,16 @@ Partial Public Class FrmTop
         If int2bool(CType(hash("bold"), Integer)) Then
             ' These sums match the FontStyle values: Bold 1, Italic 2, Underline 4, Strikeout 8.
             ' Bold plus italic gives 3.
-            fstyle += 1
+            fstyle += FontStyle.Bold
         End If
         If int2bool(CType(hash("italic"), Integer)) Then
-            fstyle += 2
+            fstyle += FontStyle.Italic
         End If
         If int2bool(CType(hash("strikeout"), Integer)) Then
-            fstyle += 8
+            fstyle += FontStyle.Strikeout
         End If
         If int2bool(CType(hash("underline"), Integer)) Then
-            fstyle += 4
+            fstyle += FontStyle.Underline
         End If
 
         ' A missing size converts to 0, which the Font constructor rejects with an exception.
@@ -1586,8 +1586,7 @@ Partial Public Class FrmTop
     End Function
 
     Function ComposeStringStruct2str(ByVal compose As ComposeStringStruct) As String
-        Dim ret As String = font2str(compose.font, compose.color)
-        Return ret
+        Return font2str(compose.font, compose.color)
     End Function
 
     Sub init_compose_string(ByRef ht As Hashtable)

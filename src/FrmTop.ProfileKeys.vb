@@ -22,7 +22,7 @@ Partial Public Class FrmTop
         'image
         profile_hash.Item("image.path.str") = Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures), ApplicationShortName)
         ' The format names JPG, matching the JPEG quality default two lines below.
-        profile_hash.Item("image.format.str") = "JPG"
+        profile_hash.Item("image.format.str") = DF_IMAGE_DEFAULT_FORMAT
         profile_hash.Item("image.header.str") = ""
         ' Still images and motion images start from the same JPEG quality constant. Changing it
         ' moves both defaults together.
@@ -243,7 +243,7 @@ Partial Public Class FrmTop
         profile_hash.Item("mail.timeout.int") = 1000
         'server
         profile_hash.Item("server.snap_flag.bool") = False
-        profile_hash.Item("server.snap_port.int") = 48918
+        profile_hash.Item("server.snap_port.int") = DF_LISTEN_PORT
         profile_hash.Item("server.snap_email.str") = ""
         profile_hash.Item("server.pic_time_flag.bool") = False
         profile_hash.Item("server.pic_time_time.str") = ""

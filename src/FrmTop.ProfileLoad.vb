@@ -356,7 +356,7 @@ Partial Public Class FrmTop
         Try
             NumericUpDown14.Value = CInt(TmpConf("motion.detect_frame.int"))
         Catch ex As Exception
-            NumericUpDown14.Value = CInt(3)
+            NumericUpDown14.Value = 3
         End Try
         ' Read back from the control so detect_frame also receives the fallback value.
         detect_frame = NumericUpDown14.Value
@@ -364,19 +364,19 @@ Partial Public Class FrmTop
         Try
             NumericUpDown16.Value = CInt(TmpConf("motion.cont_time.int"))
         Catch ex As Exception
-            NumericUpDown16.Value = CInt(10)
+            NumericUpDown16.Value = 10
         End Try
         CheckBox25.Checked = TmpConf("motion.stop_flag.bool")
         Try
             NumericUpDown15.Value = CInt(TmpConf("motion.stop_time.int"))
         Catch ex As Exception
-            NumericUpDown15.Value = CInt(1)
+            NumericUpDown15.Value = 1
         End Try
         CheckBox39.Checked = TmpConf("motion.restart_flag.bool")
         Try
             NumericUpDown17.Value = CInt(TmpConf("motion.restart_time.int"))
         Catch ex As Exception
-            NumericUpDown17.Value = CInt(1)
+            NumericUpDown17.Value = 1
         End Try
 
         Dim TmpValue As Integer
@@ -413,8 +413,6 @@ Partial Public Class FrmTop
             ReDim move_condition(TmpMoveSum - 1)
             For i As Integer = 0 To TmpMoveSum - 1
                 ComboBox6.Items.Add(i)
-
-                Dim TmpMoveCondition As New DetectCondition
 
                 move_condition(i).x = TmpConf("motion" & CStr(i) & ".x.int")
                 move_condition(i).y = TmpConf("motion" & CStr(i) & ".y.int")
@@ -463,24 +461,24 @@ Partial Public Class FrmTop
         Try
             NumericUpDown18.Value = CInt(TmpConf("motion.thumb_height.int"))
         Catch ex As Exception
-            NumericUpDown18.Value = CInt(240)
+            NumericUpDown18.Value = 240
         End Try
         Try
             NumericUpDown19.Value = CInt(TmpConf("motion.thumb_width.int"))
         Catch ex As Exception
-            NumericUpDown19.Value = CInt(180)
+            NumericUpDown19.Value = 180
         End Try
         CheckBox69.Checked = TmpConf("motion.animation_flag.bool")
         Try
             NumericUpDown26.Value = CInt(TmpConf("motion.animation_frame.int"))
         Catch ex As Exception
-            NumericUpDown26.Value = CInt(1)
+            NumericUpDown26.Value = 1
         End Try
         CheckBox89.Checked = TmpConf("motion.animation_compose_flag.bool")
         Try
             NumericUpDown32.Value = CInt(TmpConf("motion.animation_compose_frame.int"))
         Catch ex As Exception
-            NumericUpDown32.Value = CInt(1)
+            NumericUpDown32.Value = 1
         End Try
         Try
             NumericUpDown34.Value = CInt(TmpConf("motion.animation_compose_alpha.int"))
@@ -488,7 +486,7 @@ Partial Public Class FrmTop
             ' resets both to 80 so they stay equal.
             TrackBar8.Value = TmpConf("motion.animation_compose_alpha.int")
         Catch ex As Exception
-            NumericUpDown34.Value = CInt(80)
+            NumericUpDown34.Value = 80
             TrackBar8.Value = 80
         End Try
 
@@ -541,7 +539,7 @@ Partial Public Class FrmTop
             NumericUpDown27.Value = CInt(TmpConf("server.snap_port.int"))
         Catch ex As Exception
             ' Fallback used when the stored port is missing or outside NumericUpDown27's range.
-            NumericUpDown27.Value = CInt(48918)
+            NumericUpDown27.Value = DF_LISTEN_PORT
         End Try
         ' TextBoxChanged does not run while a profile loads, so the server follows the flag here.
         If frmServer.isRunning <> CheckBox17.Checked Then
@@ -574,7 +572,7 @@ Partial Public Class FrmTop
         Try
             NumericUpDown24.Value = CInt(TmpConf("image.auto_delete_day.int"))
         Catch ex As Exception
-            NumericUpDown24.Value = CInt(3)
+            NumericUpDown24.Value = 3
         End Try
         TmpString = String.Format("{0}/{1}/{2} {3}", NowTime.Year, NowTime.Month, NowTime.Day, TmpConf("image.auto_delete_time.str"))
         Date.TryParse(TmpString, TmpTime)
@@ -586,7 +584,7 @@ Partial Public Class FrmTop
         Try
             NumericUpDown25.Value = CInt(TmpConf("motion.auto_delete_day.int"))
         Catch ex As Exception
-            NumericUpDown25.Value = CInt(3)
+            NumericUpDown25.Value = 3
         End Try
         TmpString = String.Format("{0}/{1}/{2} {3}", NowTime.Year, NowTime.Month, NowTime.Day, TmpConf("motion.auto_delete_time.str"))
         Date.TryParse(TmpString, TmpTime)

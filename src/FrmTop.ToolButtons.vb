@@ -48,7 +48,7 @@ Partial Public Class FrmTop
         ' Bytes per pixel, found from the row length. For example, 4096 / 1024 = 4.
         Dim p_offset As Integer = CInt(stride / bmpData.Width)
 
-        Dim y As Integer, tmp1 As Integer, tmp2 As Integer
+        Dim y As Integer, row_offset As Integer, offset As Integer
         Dim x As Integer, color As Integer
         sw.Reset()
         sw.Start()
@@ -56,11 +56,11 @@ Partial Public Class FrmTop
             For y = 0 To h - 1
                 ' Byte offset of row y. Adding x * p_offset gives the pixel, so y = 1 and x = 2
                 ' gives 4096 + 8 = 4104.
-                tmp1 = stride * y
+                row_offset = stride * y
                 For x = 0 To w - 1
-                    tmp2 = CInt(tmp1 + x * p_offset)
+                    offset = row_offset + x * p_offset
                     ' The value is read only so the loop measures ReadInt32 itself.
-                    color = Runtime.InteropServices.Marshal.ReadInt32(pPtr, CInt(tmp2))
+                    color = Runtime.InteropServices.Marshal.ReadInt32(pPtr, offset)
                 Next
             Next
         Next
@@ -74,11 +74,11 @@ Partial Public Class FrmTop
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = stride * y
+                row_offset = stride * y
                 For x = 0 To w - 1
-                    tmp2 = CInt(tmp1 + x * p_offset)
+                    offset = row_offset + x * p_offset
                     ' -1 has all 32 bits set, so every byte of the pixel becomes FF.
-                    Call Runtime.InteropServices.Marshal.WriteInt32(pPtr, CInt(tmp2), -1)
+                    Call Runtime.InteropServices.Marshal.WriteInt32(pPtr, offset, -1)
                 Next
             Next
         Next
@@ -101,11 +101,11 @@ Partial Public Class FrmTop
         Dim v As Integer = w * h
         ' Holds one Int32 per pixel (1024 * 768 = 786432). Copying it as one block assumes Stride
         ' = w * 4 = 4096 with no row padding, so the 3145728 bytes match stride * h.
-        Dim tmparr(CInt(v - 1)) As Integer
+        Dim tmparr(v - 1) As Integer
         sw.Reset()
         sw.Start()
         For i = 0 To times - 1
-            Runtime.InteropServices.Marshal.Copy(pPtr2, tmparr, 0, CInt(v))
+            Runtime.InteropServices.Marshal.Copy(pPtr2, tmparr, 0, v)
         Next
         sw.Stop()
         t = sw.ElapsedMilliseconds
@@ -116,7 +116,7 @@ Partial Public Class FrmTop
         sw.Reset()
         sw.Start()
         For i = 0 To times - 1
-            Runtime.InteropServices.Marshal.Copy(tmparr, 0, pPtr2, CInt(v))
+            Runtime.InteropServices.Marshal.Copy(tmparr, 0, pPtr2, v)
         Next
         sw.Stop()
         t = sw.ElapsedMilliseconds
@@ -130,10 +130,10 @@ Partial Public Class FrmTop
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = w * y
+                row_offset = w * y
                 For x = 0 To w - 1
-                    tmp2 = tmp1 + x
-                    color = tmparr(tmp2)
+                    offset = row_offset + x
+                    color = tmparr(offset)
                 Next
             Next
         Next
@@ -147,12 +147,12 @@ Partial Public Class FrmTop
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = w * y
+                row_offset = w * y
                 For x = 0 To w - 1
-                    tmp2 = tmp1 + x
+                    offset = row_offset + x
                     ' In VB this hex literal is the Integer -1, so it fits the Integer array
                     ' without overflow.
-                    tmparr(tmp2) = &HFFFFFFFF
+                    tmparr(offset) = &HFFFFFFFF
                 Next
             Next
         Next
@@ -162,16 +162,16 @@ Partial Public Class FrmTop
         msg = String.Format("配列に書き込み:{0},{1}", i, t)
         disp_TextBox47(msg)
 
-        Dim tmparr2(CInt(v - 1)) As Integer
+        Dim tmparr2(v - 1) As Integer
         sw.Reset()
         sw.Start()
         For i = 0 To times - 1
             For y = 0 To h - 1
-                tmp1 = w * y
+                row_offset = w * y
                 For x = 0 To w - 1
-                    tmp2 = tmp1 + x
+                    offset = row_offset + x
                     'tmparr1をtmparr2にコピー
-                    tmparr2(tmp2) = tmparr(tmp2)
+                    tmparr2(offset) = tmparr(offset)
                 Next
             Next
         Next
@@ -193,23 +193,23 @@ Partial Public Class FrmTop
         disp_TextBox47(msg)
 
         'API(RtlMoveMemory)によるコピー
-        Dim y1 As IntPtr, y2 As IntPtr
+        Dim dst_ptr As IntPtr, src_ptr As IntPtr
         ' Byte size of one full image: 786432 * 4 = 3145728.
         Dim v2 As Integer = v * 4
-        y1 = Runtime.InteropServices.Marshal.AllocHGlobal(CInt(v2))
-        y2 = Runtime.InteropServices.Marshal.AllocHGlobal(CInt(v2))
+        dst_ptr = Runtime.InteropServices.Marshal.AllocHGlobal(v2)
+        src_ptr = Runtime.InteropServices.Marshal.AllocHGlobal(v2)
 
         sw.Reset()
         sw.Start()
         For i = 0 To times - 1
-            CopyMemory(y1, y2, New IntPtr(v2))
+            CopyMemory(dst_ptr, src_ptr, New IntPtr(v2))
         Next
         ' The watch is stopped before the frees, so releasing the two buffers is not counted.
         sw.Stop()
 
         'アンマネージメモリ解放
-        Runtime.InteropServices.Marshal.FreeHGlobal(y1)
-        Runtime.InteropServices.Marshal.FreeHGlobal(y2)
+        Runtime.InteropServices.Marshal.FreeHGlobal(dst_ptr)
+        Runtime.InteropServices.Marshal.FreeHGlobal(src_ptr)
         t = sw.ElapsedMilliseconds
         i = CInt(t / times)
         msg = String.Format("APIによるアンマネージメモリの一括コピー:{0},{1}", i, t)
@@ -281,7 +281,7 @@ Partial Public Class FrmTop
         g2.Dispose()
         g2 = Nothing
         Dim nn As Integer = w * h
-        Dim iiarr(CInt(nn - 1)) As Integer
+        Dim iiarr(nn - 1) As Integer
         Dim b_count As Integer = 4
         Dim p1 As Integer = nn * b_count
         Dim pPtr1 As IntPtr
@@ -291,7 +291,7 @@ Partial Public Class FrmTop
         sw.Reset()
         sw.Start()
         For i = 0 To times - 1
-            Runtime.InteropServices.Marshal.Copy(iiarr, 0, pPtr1, CInt(nn))
+            Runtime.InteropServices.Marshal.Copy(iiarr, 0, pPtr1, nn)
             ' This Bitmap constructor uses pPtr1 as its pixel memory rather than copying it, so
             ' bb1 must be disposed before the FreeHGlobal below. The stride w * 4 = 4096 bytes is
             ' a multiple of 4, as GDI+ requires.
@@ -321,7 +321,7 @@ Partial Public Class FrmTop
             ' pPtr1 is reused here. Its HGlobal block has already been freed, so it now points
             ' into bb3's locked data, which is valid only until UnlockBits.
             pPtr1 = bmpd3.Scan0
-            Runtime.InteropServices.Marshal.Copy(iiarr, 0, pPtr1, CInt(nn))
+            Runtime.InteropServices.Marshal.Copy(iiarr, 0, pPtr1, nn)
             bb3.UnlockBits(bmpd3)
             bb3.Dispose()
             bb3 = Nothing
@@ -439,17 +439,17 @@ Partial Public Class FrmTop
     End Sub
 
     Private Sub Button89_Click(sender As Object, e As EventArgs) Handles Button89.Click
-        Dim s As New OpenFileDialog()
-        If Me.TextBox48.Text <> "" Then s.InitialDirectory = IO.Path.GetDirectoryName(Me.TextBox48.Text)
-        s.Filter = "すべてのファイル(*.*)|*.*|" & _
+        Dim dlg As New OpenFileDialog()
+        If Me.TextBox48.Text <> "" Then dlg.InitialDirectory = IO.Path.GetDirectoryName(Me.TextBox48.Text)
+        dlg.Filter = "すべてのファイル(*.*)|*.*|" & _
         "PNG(*.png)|*.png|" & _
         "JPEG(*.jpg)|*.jpg"
         ' FilterIndex starts at 1, so 2 selects the PNG entry.
-        s.FilterIndex = 2
+        dlg.FilterIndex = 2
         'ダイアログを表示する
-        If s.ShowDialog() = DialogResult.OK Then
+        If dlg.ShowDialog() = DialogResult.OK Then
             Try
-                Me.TextBox48.Text = s.FileName
+                Me.TextBox48.Text = dlg.FileName
             Catch ex As Exception
                 MessageBox.Show("ファイル選択に失敗しました" & ControlChars.CrLf & _
                 "理由：" & ex.Message, ApplicationName)
@@ -472,23 +472,23 @@ Partial Public Class FrmTop
     ''' (TextBox29), Button64 the SnapViewer program (TextBox40).
     ''' </summary>
     Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click, Button46.Click, Button64.Click
-        Dim s As New OpenFileDialog()
+        Dim dlg As New OpenFileDialog()
         Dim box As TextBox = Me.TextBox41
-        s.Filter = "すべてのファイル(*.*)|*.*|" & _
+        dlg.Filter = "すべてのファイル(*.*)|*.*|" & _
         "PNG(*.png)|*.png|" & _
         "JPEG(*.jpg)|*.jpg"
-        s.FilterIndex = 2
+        dlg.FilterIndex = 2
         Select Case CType(sender, Button).Name
             Case "Button46"
                 box = Me.TextBox29
             Case "Button64"
                 box = Me.TextBox40
-                s.Filter = "プログラム(*.exe)|*.exe|すべてのファイル(*.*)|*.*"
-                s.FilterIndex = 1
+                dlg.Filter = "プログラム(*.exe)|*.exe|すべてのファイル(*.*)|*.*"
+                dlg.FilterIndex = 1
         End Select
-        If IO.File.Exists(box.Text) Then s.InitialDirectory = IO.Path.GetDirectoryName(box.Text)
-        If s.ShowDialog() = DialogResult.OK Then
-            box.Text = s.FileName
+        If IO.File.Exists(box.Text) Then dlg.InitialDirectory = IO.Path.GetDirectoryName(box.Text)
+        If dlg.ShowDialog() = DialogResult.OK Then
+            box.Text = dlg.FileName
         End If
     End Sub
 
@@ -655,7 +655,7 @@ Partial Public Class FrmTop
         h = 768
 
         Dim array_count As Integer
-        array_count = CInt(w * h)
+        array_count = w * h
         Dim iarr(array_count - 1) As Integer
 
         Dim x As Integer, y As Integer, tmp As Integer
@@ -670,7 +670,7 @@ Partial Public Class FrmTop
         iArrayAddr = Runtime.InteropServices.Marshal.AllocHGlobal(array_count * p_offset)
         Runtime.InteropServices.Marshal.Copy(iarr, 0, iArrayAddr, array_count)
 
-        Dim bmp As New Bitmap(w, h, w * 4, Imaging.PixelFormat.Format32bppArgb, iArrayAddr)
+        Dim bmp As New Bitmap(w, h, w * p_offset, Imaging.PixelFormat.Format32bppArgb, iArrayAddr)
         Dim filename_red As String = "C:\tmp\snap\オプティカルフロー実験用\street\result1.png"
         Dim filename_blck As String = "C:\tmp\snap\オプティカルフロー実験用\street\result2.png"
         bmp.Save(filename_red)
@@ -701,7 +701,7 @@ Partial Public Class FrmTop
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.Clear(Color.Black)
         Runtime.InteropServices.Marshal.Copy(iArrayAddr, iarr, 0, array_count)
-        Console.WriteLine("{0},{1}", iarr(0), iarr(CInt(array_count - 1)))
+        Console.WriteLine("{0},{1}", iarr(0), iarr(array_count - 1))
         ' bmp draws on the block, so it is freed once, after the bitmaps are gone.
         g.Dispose()
         bmp2.Dispose()
@@ -751,7 +751,7 @@ Partial Public Class FrmTop
         Dim d_cnt As Integer = 4
         Dim c_total As Integer = image_cnt * d_cnt
         ' 10 * 10 pixels * 4 bytes = 400 bytes. The block is freed as soon as median_arr returns.
-        Dim ptr As System.IntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(CInt(c_total))
+        Dim ptr As System.IntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(c_total)
         Dim value As Integer = median_arr(ptr, w, h)
         System.Runtime.InteropServices.Marshal.FreeHGlobal(ptr)
         MessageBox.Show(value)
