@@ -70,19 +70,19 @@ Public Class FormBorderTest
         initial_y = 0
 
         Dim String_size As New SizeF
-        Dim backup_path As New Drawing2D.GraphicsPath
+        Dim measure_path As New Drawing2D.GraphicsPath
         Dim bounds As New RectangleF
         bounds.X = 0
         bounds.Y = 0
         ' This path is built at the origin only to measure the text; the pen width and the path's
         ' offset from the origin are left out of the size.
-        backup_path.AddString(mes, fnt.FontFamily, fnt.Style, font_pix_size, New PointF(0, 0), New StringFormat)
+        measure_path.AddString(mes, fnt.FontFamily, fnt.Style, font_pix_size, New PointF(0, 0), New StringFormat)
         '文字列の外接する長方形を取得する
-        bounds = backup_path.GetBounds
+        bounds = measure_path.GetBounds
         String_size.Width = bounds.Width
         String_size.Height = bounds.Height
 
-        backup_path.Dispose()
+        measure_path.Dispose()
 
         '描画位置に応じて描画基点を決める
         Select Case pos
@@ -116,20 +116,20 @@ Public Class FormBorderTest
         End Select
         'FontFamilyオブジェクトとフォントスタイル、ピクセル単位で指定したフォントサイズ、描画基点座標を
         '指定してpathにパス追加。
-        Dim pass As New System.Drawing.Drawing2D.GraphicsPath
+        Dim gra_path As New System.Drawing.Drawing2D.GraphicsPath
         g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         ' The path is stroked and then filled, so the fill covers the inner half of the pen and
         ' width 2 leaves about 1 pixel of outline.
-        pass.AddString(mes, fnt.FontFamily, fnt.Style, font_pix_size, New PointF(initial_x, initial_y), New StringFormat)
+        gra_path.AddString(mes, fnt.FontFamily, fnt.Style, font_pix_size, New PointF(initial_x, initial_y), New StringFormat)
 
         'フォントの外枠を描画するための枠ペン
         Dim pen As New System.Drawing.Pen(Borderbrush, border_width)
         '外枠を書く
-        g.DrawPath(pen, pass)
+        g.DrawPath(pen, gra_path)
         '内部を塗りつぶす
-        g.FillPath(Mybrush, pass)
+        g.FillPath(Mybrush, gra_path)
 
-        pass.Dispose()
+        gra_path.Dispose()
         Borderbrush.Dispose()
         Mybrush.Dispose()
         pen.Dispose()

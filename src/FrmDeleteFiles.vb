@@ -145,11 +145,11 @@ Public Class FrmDeleteFiles
             End If
 
             Dim invoke_param_msg() As Object = {msg}
-            Dim invoke_param_mode() As Object = {sum}
+            Dim invoke_param_sum() As Object = {sum}
             ' The worker is not the UI thread, so label and button changes go through Invoke.
             Invoke(SetMsgMarshaler, invoke_param_msg)
             If set_flag Then
-                Invoke(SetButtonMarshaler, invoke_param_mode)
+                Invoke(SetButtonMarshaler, invoke_param_sum)
             Else
                 Invoke(ReSetButtonMarshaler)
             End If

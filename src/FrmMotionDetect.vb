@@ -19,17 +19,17 @@ Public Class FrmMotionDetect
 
     Private Sub FrmMotionDetect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'グリッドの大きさ
-        Dim gridX, gridY As Integer
-        Dim offset_X As Integer = 10
+        Dim cell_height, cell_gap As Integer
+        Dim cell_width As Integer = 10
         Dim X, Y As Integer
-        gridX = 20
-        gridY = 1
+        cell_height = 20
+        cell_gap = 1
         For i = 0 To 3
             'Construct Hour Controller
             Y = 42 * i + 26
             For h = 0 To 5
                 ' Each hour label spans four 11 px cells, so hour h starts at 44 * h + 6.
-                X = (offset_X + gridY) * 4 * h + 6
+                X = (cell_width + cell_gap) * 4 * h + 6
                 titles(h) = New Label
                 Me.Panel1.Controls.Add(titles(h))
                 Application.DoEvents()
@@ -37,13 +37,13 @@ Public Class FrmMotionDetect
                 titles(h).BorderStyle = BorderStyle.FixedSingle
                 titles(h).Location = New System.Drawing.Point(X, Y - 16 - 1)
                 titles(h).Name = "Titles"
-                titles(h).Size = New System.Drawing.Size((offset_X + gridY) * 4 - 1, 16)
+                titles(h).Size = New System.Drawing.Size((cell_width + cell_gap) * 4 - 1, 16)
                 titles(h).TabIndex = 1
                 titles(h).Text = CStr(i * 6 + h) & ":00"
             Next
             For s = 0 To 23
                 'Construct Label
-                X = (offset_X + gridY) * s + 6
+                X = (cell_width + cell_gap) * s + 6
                 Dim linerIndex As Integer = i * 24 + s
                 labels(linerIndex) = New Label
                 Me.Panel1.Controls.Add(labels(linerIndex))
@@ -55,7 +55,7 @@ Public Class FrmMotionDetect
                 ' The click handler reads the cell index back from Name, so Name must stay the
                 ' plain number.
                 labels(linerIndex).Name = CStr(linerIndex)
-                labels(linerIndex).Size = New System.Drawing.Size(offset_X, gridX)
+                labels(linerIndex).Size = New System.Drawing.Size(cell_width, cell_height)
                 labels(linerIndex).TabIndex = 1
                 AddHandler labels(linerIndex).Click, AddressOf Me.Label_Click
             Next
@@ -125,12 +125,12 @@ Public Class FrmMotionDetect
         Dim targetLabel As Label
         targetLabel = CType(sender, Label)
         Dim i As Integer = CInt(Val(targetLabel.Name))
-        Dim a As Integer = conditions(i)
-        a += 1
+        Dim state As Integer = conditions(i)
+        state += 1
         ' States cycle 0, 1, 2, 0 and are colored like the legend: gray no picture, green no
         ' motion, red detected.
-        If a > 2 Then a = 0
-        conditions(i) = a
+        If state > 2 Then state = 0
+        conditions(i) = state
         paint_cell(i)
         Me.labels(i).Refresh()
     End Sub

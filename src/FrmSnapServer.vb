@@ -171,19 +171,19 @@ Public Class FrmSnapServer
             reqStream.Write(postDataBytes, 0, postDataBytes.Length)
 
             'ファイルの読み込みとサーバーへの書き込み
-            Dim arrViewStateBytes(4096) As Byte
-            Dim intViewStateByteCount As Integer = 0
+            Dim buffer(4096) As Byte
+            Dim readCount As Integer = 0
             Do
-                intViewStateByteCount = fs.Read(arrViewStateBytes, 0, arrViewStateBytes.Length)
+                readCount = fs.Read(buffer, 0, buffer.Length)
 
                 '読み込んだデータがなければ、ループを抜ける
-                If intViewStateByteCount = 0 Then
+                If readCount = 0 Then
                     Exit Do
                 End If
 
                 'サーバーへ書き込み
                 Try
-                    reqStream.Write(arrViewStateBytes, 0, intViewStateByteCount)
+                    reqStream.Write(buffer, 0, readCount)
                 Catch ex As Exception
                     errmes = "ファイル転送中にエラーが発生しました(1)" & vbCrLf & ex.Message & vbCrLf
                 End Try
@@ -542,10 +542,10 @@ Public Class FrmSnapServer
         '内容をテキストとして読み込む
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("euc-jp")
         Dim st As System.IO.Stream = res.GetResponseStream()
-        Dim str As New System.IO.StreamReader(st, enc)
-        message = str.ReadToEnd()
+        Dim sr As New System.IO.StreamReader(st, enc)
+        message = sr.ReadToEnd()
         '閉じる
-        str.Close()
+        sr.Close()
         res.Close()
         Return True
     End Function
@@ -568,9 +568,9 @@ Public Class FrmSnapServer
         End If
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim fullpath As String = ""
-        Dim strdest As String = ""
-        p_form.Snap(fullpath, strdest, False)
+        Dim folder As String = ""
+        Dim file As String = ""
+        p_form.Snap(folder, file, False)
     End Sub
     'CAPTURE/REPORT/STATUSをtaskid(TextBox3)、email(TextBox10)でこの場で実行する(Timer1が処理)
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button4.Click, Button5.Click
@@ -592,14 +592,14 @@ Public Class FrmSnapServer
         If (CheckBox2.Checked = True) Then
             CheckBox2.Checked = False
             Dim path As String = ""
-            Dim filepath As String = ""
+            Dim filename As String = ""
             Dim taskid As String = ""
             Dim email As String = ""
             taskid = Me.TextBox3.Text
             email = TextBox10.Text
             If (is_listed_email(email, p_form.TextBox22.Text) = True) Then
-                p_form.Snap(path, filepath, False)
-                Dim ret As Boolean = upload_server(path, filepath, taskid)
+                p_form.Snap(path, filename, False)
+                Dim ret As Boolean = upload_server(path, filename, taskid)
                 Me.TextBox3.Text = ""
                 TextBox10.Text = ""
                 If (ret = True) Then

@@ -59,13 +59,12 @@ Public Class MciPlayClass
             Else
                 _msg = "エラー文字列が取得できません"
                 strBuffer = New String(" ", 255)
-                strBuffer = New String(" ", 255)
                 uLength = Len(strBuffer)
                 lResult = mciGetErrorString(ret, strBuffer, _
                       uLength)
                 If lResult > 0 Then
                     If strBuffer IsNot Nothing Then
-                        _msg = strBuffer.ToString()
+                        _msg = strBuffer
                     End If
                 End If
             End If

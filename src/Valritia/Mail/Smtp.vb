@@ -374,11 +374,11 @@ Public Class Smtp
                 End If
             End If
 
-            Dim aic As String = ""
+            Dim credentials As String = ""
             ' PLAIN takes authzid NUL authcid NUL password, with the user name used for both. For
             ' example, "u" and "p" give "u\0u\0p", which is "dQB1AHA=".
-            aic = AuthUserName & Chr(0) & AuthUserName & Chr(0) & AuthPassword
-            SendData(GetBase64String(aic) & vbCrLf, True)
+            credentials = AuthUserName & Chr(0) & AuthUserName & Chr(0) & AuthPassword
+            SendData(GetBase64String(credentials) & vbCrLf, True)
             ReceiveData()
             If Not _recMsg.StartsWith("235") Then
                 _message = _recMsg
