@@ -567,6 +567,7 @@ Partial Public Class FrmTop
         set_listbox_time_str(ListBox1, TmpConf("report.capture_time.str"))
         CheckBox102.Checked = TmpConf("report.log_send.bool")
         CheckBox116.Checked = TmpConf("report.log_clear.bool")
+        CheckBox136.Checked = TmpConf("report.image_processing.bool")
 
         CheckBox64.Checked = TmpConf("image.auto_delete_flag.bool")
         Try

@@ -30,6 +30,7 @@ Public Class StartTests
         f.RadioButton36.Checked = True
         f.RadioButton4.Checked = True
         f.ListBox1.Items.Add("9:30")
+        f.CheckBox136.Checked = True
         f.Button55.PerformClick()
         f.Close()
 
@@ -40,6 +41,7 @@ Public Class StartTests
         Assert.True(f.RadioButton36.Checked)
         Assert.True(f.RadioButton4.Checked)
         Assert.Equal("9:30", f.ListBox1.Items(0))
+        Assert.True(f.CheckBox136.Checked)
         Assert.False(f.Button6.Enabled)
         f.Close()
     End Sub
