@@ -137,14 +137,14 @@ Public Class FormBorderTest
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         For i As Integer = 1 To 5
-            disp_conpose_font("これは場所を表す文字列です", i)
+            disp_compose_font("これは場所を表す文字列です", i)
         Next
     End Sub
 
     ''' <summary>
     ''' Drawing through CreateGraphics is not kept, so a repaint of the PictureBox clears it.
     ''' </summary>
-    Sub disp_conpose_font(ByVal place As String, ByVal place_pos As Integer)
+    Sub disp_compose_font(ByVal place As String, ByVal place_pos As Integer)
         '(place_pos 1:左上 2:左下 3 右上 4右下 5中央)
         Dim color As Color = Color.White
         Dim fnt As Font = New Font("MS UI Gothic", 18, FontStyle.Regular, GraphicsUnit.Point)
@@ -172,7 +172,7 @@ Public Class FormBorderTest
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormBorderTest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

@@ -26,7 +26,7 @@ Public Class FrmMonitor
     Public mGrp As DirectShowDefine.IGraphBuilder
     Public mSmp As DirectShowDefine.ISampleGrabber
 
-    Private Sub FrmPic_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub FrmMonitor_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Call disp_view()
 
         If mGrp Is Nothing = False Then
@@ -58,7 +58,7 @@ Public Class FrmMonitor
         End If
     End Sub
 
-    Private Sub FrmPic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmMonitor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Cancelling the close keeps the form and its controls for reuse; it is only hidden, and
         ' the parent's CheckBox11 is flipped to match. An application exit or shutdown closes it.
         If e.CloseReason = CloseReason.UserClosing Then
@@ -153,7 +153,7 @@ Public Class FrmMonitor
             originalSize.Width, originalSize.Height)
     End Sub
 
-    Private Sub FrmPic_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmMonitor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         _form = Me
 
