@@ -4,7 +4,7 @@ Partial Class FrmTop
     'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です
     'Windows フォーム デザイナを使用して変更できます。  
     'コード エディタを使って変更しないでください。
-    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeBasicTab()
         '
         'NumericUpDown2
         '

@@ -1120,13 +1120,13 @@ Partial Class FrmTop
         Me.GroupBox24.TabIndex = 217
         Me.GroupBox24.TabStop = False
         Me.GroupBox24.Text = "撮影ボタンで撮影した後のプレビュー表示"
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
-        InitializeComponentPart6()
-        InitializeComponentPart7()
-        InitializeComponentPart8()
+        InitializeBasicTab()
+        InitializeStartIntervalMotionTabs()
+        InitializeMotionTabs()
+        InitializeSoundMailLogTabs()
+        InitializeMailImageReportTabs()
+        InitializeExperimentTabs()
+        InitializeHeaderPanel()
     End Sub
 
 End Class

@@ -5,7 +5,7 @@ Partial Class FrmTop
     'Windows フォーム デザイナーを使用して変更できます。  
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart8()
+    Private Sub InitializeHeaderPanel()
         '
         'CheckBox77
         '

@@ -1,7 +1,7 @@
 Partial Public Class FrmTop
     Inherits System.Windows.Forms.Form
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart6()
+    Private Sub InitializeMailImageReportTabs()
 
         Me.GroupBox13.Controls.Add(Me.Label96)
         Me.GroupBox13.Controls.Add(Me.TextBox35)

@@ -5,7 +5,7 @@ Partial Public Class FrmTop
     'Windows フォーム デザイナーを使用して変更できます。
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeMotionTabs()
         'GroupBox15
         Me.GroupBox15.Controls.Add(Me.Label66)
         Me.GroupBox15.Location = New System.Drawing.Point(4, 3)

@@ -2,7 +2,7 @@ Partial Class FrmTop
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeSoundMailLogTabs()
         Me.GroupBox14.Controls.Add(Me.CheckBox61)
         Me.GroupBox14.Controls.Add(Me.Label127)
         Me.GroupBox14.Controls.Add(Me.CheckBox60)

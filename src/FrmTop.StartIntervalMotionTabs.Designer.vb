@@ -4,7 +4,7 @@ Partial Public Class FrmTop
 #Region "Windows フォーム デザイナで生成されたコード "
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeStartIntervalMotionTabs()
 
         '
         'CheckBox53
